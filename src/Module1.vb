@@ -1,0 +1,83 @@
+Imports System.Data.OleDb
+Imports System.Drawing.Printing
+Module Module1
+    ''' <summary>
+    ''' A single connection is shared by every form.
+    ''' </summary>
+    Public Conn As New OleDbConnection
+    Public Path As String
+    Public str As String
+    Public strUser As String
+    Public strCur As String
+    Public strID As String
+    Public isLang As Boolean
+    Public canAdd, canEdit, canPrint, canDelete, canSet As Boolean
+
+    ''' <summary>
+    ''' These edit forms are created once when the module loads, so every caller shares the same
+    ''' instances.
+    ''' </summary>
+    Public frmEditRecA As New frmEditRec3
+    Public frmEditRecEn As New frmEditRecE
+    Public frmEditPmtA As New frmEditPmt
+    Public frmEditPmtEn As New frmEditPmtE
+    Public isSaved As Boolean = False
+    'Begin functions
+    Public Sub G(ByVal lbl As Windows.Forms.Label)
+        lbl.BackColor = Drawing.Color.LightSteelBlue
+    End Sub
+    Public Sub L(ByVal lbl As Windows.Forms.Label)
+        lbl.BackColor = Drawing.Color.Lavender
+    End Sub
+    Public Sub BoxEN(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal s As String, ByVal F As Font)
+        ' The rectangle is built from x, y, width and height, so x2 and y2 are sizes, not corner
+        ' coordinates.
+        Dim Recf As New RectangleF
+        Dim Strf As New StringFormat
+        Recf = New RectangleF(x1, y1, x2, y2)
+        ' Near alignment puts English text at the left edge, and BoxAR uses Far to put Arabic text
+        ' at the right.
+        Strf.Alignment = StringAlignment.Near
+        ' Text that overflows the box is cut at a word boundary.
+        Strf.Trimming = StringTrimming.Word
+        ev.Graphics.DrawString(s, F, Brushes.Black, Recf, Strf)
+    End Sub
+    Public Sub BoxAR(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal s As String, ByVal F As Font)
+        Dim Recf As New RectangleF
+        Dim Strf As New StringFormat
+        Recf = New RectangleF(x1, y1, x2, y2)
+        Strf.Alignment = StringAlignment.Far
+        Strf.Trimming = StringTrimming.Word
+        ev.Graphics.DrawString(s, F, Brushes.Black, Recf, Strf)
+    End Sub
+    Public Sub BoxCenter(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal s As String, ByVal F As Font)
+        Dim Recf As New RectangleF
+        Dim Strf As New StringFormat
+        Recf = New RectangleF(x1, y1, x2, y2)
+        Strf.Alignment = StringAlignment.Center
+        Strf.Trimming = StringTrimming.Word
+        ev.Graphics.DrawString(s, F, Brushes.Black, Recf, Strf)
+    End Sub
+    Public Sub BoxRed(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal s As String, ByVal F As Font)
+        Dim Recf As New RectangleF
+        Dim Strf As New StringFormat
+        Recf = New RectangleF(x1, y1, x2, y2)
+        Strf.Alignment = StringAlignment.Center
+        Strf.Trimming = StringTrimming.Word
+        ev.Graphics.DrawString(s, F, Brushes.Red, Recf, Strf)
+    End Sub
+    Public Sub sTrial(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal C As Integer)
+        Dim strFont As New Font("Arial", 10)
+        ' The mark repeats every 15 units from y = 150 down to C at x = 260. Nothing is drawn when
+        ' C is below 150.
+        For i As Integer = 150 To C Step 15
+            ev.Graphics.DrawString("نسخة تجريبية", strFont, Brushes.Black, 260, i)
+        Next
+    End Sub
+    Public Sub sTrialE(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal C As Integer)
+        Dim strFont As New Font("Arial", 10)
+        For i As Integer = 150 To C Step 15
+            ev.Graphics.DrawString("Trial Version", strFont, Brushes.Black, 260, i)
+        Next
+    End Sub
+End Module
