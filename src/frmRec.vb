@@ -29,6 +29,420 @@ Partial Public Class frmRec
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.gbCus = New System.Windows.Forms.GroupBox
+        Me.lblNameC = New System.Windows.Forms.Label
+        Me.cboName = New System.Windows.Forms.ComboBox
+        Me.lblNo = New System.Windows.Forms.Label
+        Me.btnFind = New System.Windows.Forms.Button
+        Me.lblRec = New System.Windows.Forms.Label
+        Me.cboRec = New System.Windows.Forms.ComboBox
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.txtDate = New System.Windows.Forms.TextBox
+        Me.lblUser = New System.Windows.Forms.Label
+        Me.lblAmount = New System.Windows.Forms.Label
+        Me.txtAmount = New System.Windows.Forms.TextBox
+        Me.lblMethod = New System.Windows.Forms.Label
+        Me.cboMethod = New System.Windows.Forms.ComboBox
+        Me.lblChq = New System.Windows.Forms.Label
+        Me.txtChq = New System.Windows.Forms.TextBox
+        Me.lblChqDate = New System.Windows.Forms.Label
+        Me.txtChqDate = New System.Windows.Forms.TextBox
+        Me.lblBank = New System.Windows.Forms.Label
+        Me.txtBank = New System.Windows.Forms.TextBox
+        Me.lblFor = New System.Windows.Forms.Label
+        Me.txtFor = New System.Windows.Forms.TextBox
+        Me.btnSave = New System.Windows.Forms.Button
+        Me.btnPrint = New System.Windows.Forms.Button
+        Me.btnClose = New System.Windows.Forms.Button
+        Me.gbCustomer = New System.Windows.Forms.GroupBox
+        Me.dgCus = New System.Windows.Forms.DataGrid
+        Me.lblName = New System.Windows.Forms.Label
+        Me.txtName = New System.Windows.Forms.TextBox
+        Me.lblTel = New System.Windows.Forms.Label
+        Me.txtTel = New System.Windows.Forms.TextBox
+        Me.lblFax = New System.Windows.Forms.Label
+        Me.txtFax = New System.Windows.Forms.TextBox
+        Me.lblCell = New System.Windows.Forms.Label
+        Me.txtMobile = New System.Windows.Forms.TextBox
+        Me.lblEmail = New System.Windows.Forms.Label
+        Me.txtEmail = New System.Windows.Forms.TextBox
+        Me.lblAdd = New System.Windows.Forms.Label
+        Me.txtAdd = New System.Windows.Forms.TextBox
+        Me.btnUpdateCus = New System.Windows.Forms.Button
+        Me.btnRefresh = New System.Windows.Forms.Button
+        Me.btnCloseCus = New System.Windows.Forms.Button
+        Me.pd = New System.Drawing.Printing.PrintDocument
+        Me.ppd = New System.Windows.Forms.PrintPreviewDialog
+        CType(Me.dgCus, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gbCus.SuspendLayout()
+        Me.gbCustomer.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'gbCus
+        '
+        Me.gbCus.Controls.Add(Me.lblNameC)
+        Me.gbCus.Controls.Add(Me.cboName)
+        Me.gbCus.Controls.Add(Me.lblNo)
+        Me.gbCus.Controls.Add(Me.btnFind)
+        Me.gbCus.Location = New System.Drawing.Point(10, 5)
+        Me.gbCus.Name = "gbCus"
+        Me.gbCus.Size = New System.Drawing.Size(620, 55)
+        Me.gbCus.Text = "العميل"
+        '
+        'lblNameC
+        '
+        Me.lblNameC.Location = New System.Drawing.Point(530, 22)
+        Me.lblNameC.Name = "lblNameC"
+        Me.lblNameC.Size = New System.Drawing.Size(80, 20)
+        Me.lblNameC.Text = "اسم العميل"
+        '
+        'cboName
+        '
+        Me.cboName.Location = New System.Drawing.Point(250, 20)
+        Me.cboName.Name = "cboName"
+        Me.cboName.Size = New System.Drawing.Size(270, 21)
+        '
+        'lblNo
+        '
+        Me.lblNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblNo.Location = New System.Drawing.Point(170, 22)
+        Me.lblNo.Name = "lblNo"
+        Me.lblNo.Size = New System.Drawing.Size(70, 20)
+        Me.lblNo.Text = ""
+        '
+        'btnFind
+        '
+        Me.btnFind.Location = New System.Drawing.Point(20, 18)
+        Me.btnFind.Name = "btnFind"
+        Me.btnFind.Size = New System.Drawing.Size(130, 25)
+        Me.btnFind.Text = "عميل جديد"
+        '
+        'lblRec
+        '
+        Me.lblRec.Location = New System.Drawing.Point(540, 72)
+        Me.lblRec.Name = "lblRec"
+        Me.lblRec.Size = New System.Drawing.Size(80, 20)
+        Me.lblRec.Text = "رقم السند"
+        '
+        'cboRec
+        '
+        Me.cboRec.Location = New System.Drawing.Point(400, 70)
+        Me.cboRec.Name = "cboRec"
+        Me.cboRec.Size = New System.Drawing.Size(130, 21)
+        '
+        'lblDate
+        '
+        Me.lblDate.Location = New System.Drawing.Point(300, 72)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(80, 20)
+        Me.lblDate.Text = "التاريخ"
+        '
+        'txtDate
+        '
+        Me.txtDate.Location = New System.Drawing.Point(170, 70)
+        Me.txtDate.Name = "txtDate"
+        Me.txtDate.Size = New System.Drawing.Size(120, 21)
+        Me.txtDate.Text = ""
+        '
+        'lblUser
+        '
+        Me.lblUser.Location = New System.Drawing.Point(20, 72)
+        Me.lblUser.Name = "lblUser"
+        Me.lblUser.Size = New System.Drawing.Size(140, 20)
+        Me.lblUser.Text = ""
+        '
+        'lblAmount
+        '
+        Me.lblAmount.Location = New System.Drawing.Point(540, 102)
+        Me.lblAmount.Name = "lblAmount"
+        Me.lblAmount.Size = New System.Drawing.Size(80, 20)
+        Me.lblAmount.Text = "المبلغ"
+        '
+        'txtAmount
+        '
+        Me.txtAmount.Location = New System.Drawing.Point(400, 100)
+        Me.txtAmount.Name = "txtAmount"
+        Me.txtAmount.Size = New System.Drawing.Size(130, 21)
+        Me.txtAmount.Text = ""
+        '
+        'lblMethod
+        '
+        Me.lblMethod.Location = New System.Drawing.Point(300, 102)
+        Me.lblMethod.Name = "lblMethod"
+        Me.lblMethod.Size = New System.Drawing.Size(80, 20)
+        Me.lblMethod.Text = "طريقة الدفع"
+        '
+        'cboMethod
+        '
+        Me.cboMethod.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboMethod.Location = New System.Drawing.Point(170, 100)
+        Me.cboMethod.Name = "cboMethod"
+        Me.cboMethod.Size = New System.Drawing.Size(120, 21)
+        '
+        'lblChq
+        '
+        Me.lblChq.Location = New System.Drawing.Point(540, 132)
+        Me.lblChq.Name = "lblChq"
+        Me.lblChq.Size = New System.Drawing.Size(80, 20)
+        Me.lblChq.Text = "رقم الشيك"
+        '
+        'txtChq
+        '
+        Me.txtChq.Location = New System.Drawing.Point(400, 130)
+        Me.txtChq.Name = "txtChq"
+        Me.txtChq.Size = New System.Drawing.Size(130, 21)
+        Me.txtChq.Text = ""
+        '
+        'lblChqDate
+        '
+        Me.lblChqDate.Location = New System.Drawing.Point(300, 132)
+        Me.lblChqDate.Name = "lblChqDate"
+        Me.lblChqDate.Size = New System.Drawing.Size(80, 20)
+        Me.lblChqDate.Text = "تاريخ الشيك"
+        '
+        'txtChqDate
+        '
+        Me.txtChqDate.Location = New System.Drawing.Point(170, 130)
+        Me.txtChqDate.Name = "txtChqDate"
+        Me.txtChqDate.Size = New System.Drawing.Size(120, 21)
+        Me.txtChqDate.Text = ""
+        '
+        'lblBank
+        '
+        Me.lblBank.Location = New System.Drawing.Point(540, 162)
+        Me.lblBank.Name = "lblBank"
+        Me.lblBank.Size = New System.Drawing.Size(80, 20)
+        Me.lblBank.Text = "البنك"
+        '
+        'txtBank
+        '
+        Me.txtBank.Location = New System.Drawing.Point(170, 160)
+        Me.txtBank.Name = "txtBank"
+        Me.txtBank.Size = New System.Drawing.Size(360, 21)
+        Me.txtBank.Text = ""
+        '
+        'lblFor
+        '
+        Me.lblFor.Location = New System.Drawing.Point(540, 192)
+        Me.lblFor.Name = "lblFor"
+        Me.lblFor.Size = New System.Drawing.Size(80, 20)
+        Me.lblFor.Text = "وذلك عن"
+        '
+        'txtFor
+        '
+        Me.txtFor.Location = New System.Drawing.Point(170, 190)
+        Me.txtFor.Name = "txtFor"
+        Me.txtFor.Size = New System.Drawing.Size(360, 21)
+        Me.txtFor.Text = ""
+        '
+        'btnSave
+        '
+        Me.btnSave.Location = New System.Drawing.Point(450, 230)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(80, 30)
+        Me.btnSave.Text = "حفظ"
+        '
+        'btnPrint
+        '
+        Me.btnPrint.Location = New System.Drawing.Point(360, 230)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(80, 30)
+        Me.btnPrint.Text = "طباعة"
+        '
+        'btnClose
+        '
+        Me.btnClose.Location = New System.Drawing.Point(270, 230)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(80, 30)
+        Me.btnClose.Text = "اغلاق"
+        '
+        'gbCustomer
+        '
+        Me.gbCustomer.Controls.Add(Me.dgCus)
+        Me.gbCustomer.Controls.Add(Me.lblName)
+        Me.gbCustomer.Controls.Add(Me.txtName)
+        Me.gbCustomer.Controls.Add(Me.lblTel)
+        Me.gbCustomer.Controls.Add(Me.txtTel)
+        Me.gbCustomer.Controls.Add(Me.lblFax)
+        Me.gbCustomer.Controls.Add(Me.txtFax)
+        Me.gbCustomer.Controls.Add(Me.lblCell)
+        Me.gbCustomer.Controls.Add(Me.txtMobile)
+        Me.gbCustomer.Controls.Add(Me.lblEmail)
+        Me.gbCustomer.Controls.Add(Me.txtEmail)
+        Me.gbCustomer.Controls.Add(Me.lblAdd)
+        Me.gbCustomer.Controls.Add(Me.txtAdd)
+        Me.gbCustomer.Controls.Add(Me.btnUpdateCus)
+        Me.gbCustomer.Controls.Add(Me.btnRefresh)
+        Me.gbCustomer.Controls.Add(Me.btnCloseCus)
+        Me.gbCustomer.Visible = False
+        Me.gbCustomer.Location = New System.Drawing.Point(10, 270)
+        Me.gbCustomer.Name = "gbCustomer"
+        Me.gbCustomer.Size = New System.Drawing.Size(620, 200)
+        Me.gbCustomer.Text = "اضافة عميل"
+        '
+        'dgCus
+        '
+        Me.dgCus.DataMember = ""
+        Me.dgCus.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.dgCus.ReadOnly = True
+        Me.dgCus.Location = New System.Drawing.Point(10, 20)
+        Me.dgCus.Name = "dgCus"
+        Me.dgCus.Size = New System.Drawing.Size(300, 170)
+        '
+        'lblName
+        '
+        Me.lblName.Location = New System.Drawing.Point(540, 22)
+        Me.lblName.Name = "lblName"
+        Me.lblName.Size = New System.Drawing.Size(70, 20)
+        Me.lblName.Text = "الاسم"
+        '
+        'txtName
+        '
+        Me.txtName.Location = New System.Drawing.Point(320, 20)
+        Me.txtName.Name = "txtName"
+        Me.txtName.Size = New System.Drawing.Size(210, 21)
+        Me.txtName.Text = ""
+        '
+        'lblTel
+        '
+        Me.lblTel.Location = New System.Drawing.Point(540, 47)
+        Me.lblTel.Name = "lblTel"
+        Me.lblTel.Size = New System.Drawing.Size(70, 20)
+        Me.lblTel.Text = "هاتف"
+        '
+        'txtTel
+        '
+        Me.txtTel.Location = New System.Drawing.Point(320, 45)
+        Me.txtTel.Name = "txtTel"
+        Me.txtTel.Size = New System.Drawing.Size(210, 21)
+        Me.txtTel.Text = ""
+        '
+        'lblFax
+        '
+        Me.lblFax.Location = New System.Drawing.Point(540, 72)
+        Me.lblFax.Name = "lblFax"
+        Me.lblFax.Size = New System.Drawing.Size(70, 20)
+        Me.lblFax.Text = "فاكس"
+        '
+        'txtFax
+        '
+        Me.txtFax.Location = New System.Drawing.Point(320, 70)
+        Me.txtFax.Name = "txtFax"
+        Me.txtFax.Size = New System.Drawing.Size(210, 21)
+        Me.txtFax.Text = ""
+        '
+        'lblCell
+        '
+        Me.lblCell.Location = New System.Drawing.Point(540, 97)
+        Me.lblCell.Name = "lblCell"
+        Me.lblCell.Size = New System.Drawing.Size(70, 20)
+        Me.lblCell.Text = "موبايل"
+        '
+        'txtMobile
+        '
+        Me.txtMobile.Location = New System.Drawing.Point(320, 95)
+        Me.txtMobile.Name = "txtMobile"
+        Me.txtMobile.Size = New System.Drawing.Size(210, 21)
+        Me.txtMobile.Text = ""
+        '
+        'lblEmail
+        '
+        Me.lblEmail.Location = New System.Drawing.Point(540, 122)
+        Me.lblEmail.Name = "lblEmail"
+        Me.lblEmail.Size = New System.Drawing.Size(70, 20)
+        Me.lblEmail.Text = "ايميل"
+        '
+        'txtEmail
+        '
+        Me.txtEmail.Location = New System.Drawing.Point(320, 120)
+        Me.txtEmail.Name = "txtEmail"
+        Me.txtEmail.Size = New System.Drawing.Size(210, 21)
+        Me.txtEmail.Text = ""
+        '
+        'lblAdd
+        '
+        Me.lblAdd.Location = New System.Drawing.Point(540, 147)
+        Me.lblAdd.Name = "lblAdd"
+        Me.lblAdd.Size = New System.Drawing.Size(70, 20)
+        Me.lblAdd.Text = "العنوان"
+        '
+        'txtAdd
+        '
+        Me.txtAdd.Location = New System.Drawing.Point(320, 145)
+        Me.txtAdd.Name = "txtAdd"
+        Me.txtAdd.Size = New System.Drawing.Size(210, 21)
+        Me.txtAdd.Text = ""
+        '
+        'btnUpdateCus
+        '
+        Me.btnUpdateCus.Location = New System.Drawing.Point(460, 170)
+        Me.btnUpdateCus.Name = "btnUpdateCus"
+        Me.btnUpdateCus.Size = New System.Drawing.Size(70, 25)
+        Me.btnUpdateCus.Text = "اضافة"
+        '
+        'btnRefresh
+        '
+        Me.btnRefresh.Location = New System.Drawing.Point(385, 170)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(70, 25)
+        Me.btnRefresh.Text = "تحديث"
+        '
+        'btnCloseCus
+        '
+        Me.btnCloseCus.Location = New System.Drawing.Point(320, 170)
+        Me.btnCloseCus.Name = "btnCloseCus"
+        Me.btnCloseCus.Size = New System.Drawing.Size(60, 25)
+        Me.btnCloseCus.Text = "اغلاق"
+        '
+        'pd
+        '
+        Me.pd.DocumentName = "سند قبض"
+        '
+        'ppd
+        '
+        Me.ppd.ClientSize = New System.Drawing.Size(800, 600)
+        Me.ppd.Document = Me.pd
+        Me.ppd.Name = "ppd"
+        '
+        'frmRec
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.BackColor = System.Drawing.Color.Lavender
+        Me.ClientSize = New System.Drawing.Size(640, 480)
+        Me.Controls.Add(Me.gbCus)
+        Me.Controls.Add(Me.lblRec)
+        Me.Controls.Add(Me.cboRec)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.txtDate)
+        Me.Controls.Add(Me.lblUser)
+        Me.Controls.Add(Me.lblAmount)
+        Me.Controls.Add(Me.txtAmount)
+        Me.Controls.Add(Me.lblMethod)
+        Me.Controls.Add(Me.cboMethod)
+        Me.Controls.Add(Me.lblChq)
+        Me.Controls.Add(Me.txtChq)
+        Me.Controls.Add(Me.lblChqDate)
+        Me.Controls.Add(Me.txtChqDate)
+        Me.Controls.Add(Me.lblBank)
+        Me.Controls.Add(Me.txtBank)
+        Me.Controls.Add(Me.lblFor)
+        Me.Controls.Add(Me.txtFor)
+        Me.Controls.Add(Me.btnSave)
+        Me.Controls.Add(Me.btnPrint)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.gbCustomer)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.Name = "frmRec"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.Text = "سند قبض قياسي"
+        CType(Me.dgCus, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gbCus.ResumeLayout(False)
+        Me.gbCustomer.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
     ''' <summary>
     ''' WithEvents lets handlers bind to these controls through Handles clauses, and Friend exposes
     ''' them to other code in the same assembly.
@@ -125,7 +539,7 @@ Partial Public Class frmRec
     Friend WithEvents txtTel As System.Windows.Forms.TextBox
     Friend WithEvents btnUpdateCus As System.Windows.Forms.Button
     Friend WithEvents lblRec As System.Windows.Forms.Label
-    Friend WithEvents DsRecA1 As Zalvobex.dsRecA
+    Friend WithEvents DsRecA1 As Zalvobex.dsRecE
     Friend WithEvents DsLineA21 As Zalvobex.dsLineA2
 #End Region
     ''' <summary>

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmList
+Partial Class frmDetails
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -27,7 +27,7 @@ Partial Class frmList
     'using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmList))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmDetails))
         Me.lvRec = New System.Windows.Forms.ListView
         Me.Label2 = New System.Windows.Forms.Label
         Me.lblCount = New System.Windows.Forms.Label
@@ -119,7 +119,7 @@ Partial Class frmList
         Me.dg.Size = New System.Drawing.Size(760, 448)
         Me.dg.TabIndex = 35
         '
-        'frmList
+        'frmDetails
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 14)
         Me.BackColor = System.Drawing.Color.Lavender
@@ -135,7 +135,7 @@ Partial Class frmList
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
-        Me.Name = "frmList"
+        Me.Name = "frmDetails"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Public Class frmList
+Public Class frmDetails
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
 

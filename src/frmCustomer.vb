@@ -1,0 +1,3 @@
+Public Class frmCustomer
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmEditPmt
+
+End Class

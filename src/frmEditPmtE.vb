@@ -1,0 +1,3 @@
+Public Class frmEditPmtE
+
+End Class

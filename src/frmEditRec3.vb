@@ -1,0 +1,3 @@
+Public Class frmEditRec3
+
+End Class

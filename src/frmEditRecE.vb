@@ -1,0 +1,3 @@
+Public Class frmEditRecE
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmPmt
+
+End Class

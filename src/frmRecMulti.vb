@@ -1,0 +1,3 @@
+Public Class frmRecMulti
+
+End Class
