@@ -33,11 +33,11 @@ Public Class frmAcc
         Dim daCus As New OleDbDataAdapter
         daCus.SelectCommand = cmdCus
         daCus.Fill(dsCus, "tblCustomer")
-        cboName.DataSource = dsCus
-        cboName.DisplayMember = "tblCustomer.fldName"
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
         ' lblNo binds to the same DataSet and table path as cboName, so both share one position
         ' and lblNo always shows the fldCus of the selected name.
-        Dim binding As New Binding("Text", dsCus, "tblCustomer.fldCus")
+        Dim binding As New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus")
         lblNo.DataBindings.Add(binding)
         Dim cmdCo As New OleDbCommand
         cmdCo.CommandText = "SELECT * FROM tblCo"

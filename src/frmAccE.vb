@@ -34,9 +34,9 @@ Public Class frmAccE
         DA.Fill(dsCus, "tblCustomer")
         ' The combo box and lblNo share dsCus and the tblCustomer member, so they share one
         ' binding position. Picking a name therefore moves lblNo to that customer's fldCus.
-        cboName.DataSource = dsCus
-        cboName.DisplayMember = "tblCustomer.fldName"
-        Dim bind2 As New Binding("Text", dsCus, "tblCustomer.fldCus")
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
+        Dim bind2 As New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus")
         lblNo.DataBindings.Add(bind2)
 
         Dim objComm5 As New OleDb.OleDbCommand

@@ -17,8 +17,8 @@ Public Class frmQDetailedE
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
         da.Fill(dsCus, "tblCustomer")
-        cboName.DataSource = dsCus
-        cboName.DisplayMember = "tblCustomer.fldName"
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
     End Sub
 
     Private Sub cboName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboName.SelectedIndexChanged
@@ -35,8 +35,8 @@ Public Class frmQDetailedE
         ' Fill adds to existing rows, so the previous customer's receipts are cleared first.
         dsR.Clear()
         da.Fill(dsR, "tblRec")
-        cboRec.DataSource = dsR
-        cboRec.DisplayMember = "tblRec.fldRec"
+        cboRec.DataSource = dsR.Tables("tblRec")
+        cboRec.DisplayMember = "fldRec"
         ' Clears the previous receipt's lines, date and user when another customer is picked.
         DSii.Clear()
         lblDate.Text = ""

@@ -26,8 +26,8 @@ Partial Public Class frmQDetailedPmtE
         Dim daCus As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
         daCus.SelectCommand = cmdCus
         daCus.Fill(dsCus, "tblCustomer")
-        cboName.DataSource = dsCus
-        cboName.DisplayMember = "tblCustomer.fldName"
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
 
     End Sub
 
@@ -129,8 +129,8 @@ Partial Public Class frmQDetailedPmtE
         ' up on the next.
         dsP.Clear()
         da.Fill(dsP, "tblPmt")
-        cboPmt.DataSource = dsP
-        cboPmt.DisplayMember = "tblPmt.fldPmt"
+        cboPmt.DataSource = dsP.Tables("tblPmt")
+        cboPmt.DisplayMember = "fldPmt"
 
         DSii.Clear()
         lblDate.Text = ""

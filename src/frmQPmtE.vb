@@ -108,10 +108,10 @@ Public Class frmQPmtE
         Da = New OleDbDataAdapter
         Da.SelectCommand = cmd
         Da.Fill(dsCus, "tblCustomer")
-        ' Binding to the DataSet with a "table.column" DisplayMember shows fldName, and the
+        ' Binding to the customer table with fldName as DisplayMember shows the names, and the
         ' combo's order is the query's ORDER BY fldName.
-        cboCus.DataSource = dsCus
-        cboCus.DisplayMember = "tblCustomer.fldName"
+        cboCus.DataSource = dsCus.Tables("tblCustomer")
+        cboCus.DisplayMember = "fldName"
 
         Dim cmd3 As New OleDbCommand
         cmd3.CommandText = "SELECT fldUser FROM tblUser "
@@ -122,8 +122,8 @@ Public Class frmQPmtE
         Dim ds3 As New DataSet
         Da3.Fill(ds3, "tblUser")
         ' ds3 is local, but the combo's DataSource keeps it reachable after Load returns.
-        cboUser.DataSource = ds3
-        cboUser.DisplayMember = "tblUser.fldUser"
+        cboUser.DataSource = ds3.Tables("tblUser")
+        cboUser.DisplayMember = "fldUser"
 
         dsByCus.Clear()
         dsByUser.Clear()

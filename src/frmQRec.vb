@@ -165,8 +165,8 @@ Public Class frmQRec
         daRecMch.SelectCommand = cmRecMch
         daRecMch.Fill(dsCus, "tblCustomer")
 
-        cboCus.DataSource = dsCus
-        cboCus.DisplayMember = "tblCustomer.fldName"
+        cboCus.DataSource = dsCus.Tables("tblCustomer")
+        cboCus.DisplayMember = "fldName"
 
         Dim cmU As New OleDb.OleDbCommand
         cmU.CommandText = "SELECT fldUser FROM tblUser "
@@ -176,8 +176,8 @@ Public Class frmQRec
         Dim dsU As New DataSet
         daU.Fill(dsU, "tblUser")
 
-        cboUser.DataSource = dsU
-        cboUser.DisplayMember = "tblUser.fldUser"
+        cboUser.DataSource = dsU.Tables("tblUser")
+        cboUser.DisplayMember = "fldUser"
 
 
         ' Runs after both combos are bound. Binding can raise their SelectedIndexChanged handlers,

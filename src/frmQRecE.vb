@@ -150,8 +150,8 @@ Public Class frmQRecE
         da1.Fill(dsCus, "tblCustomer")
         ' Setting DataSource raises SelectedIndexChanged, so the first customer's vouchers are
         ' queried into dsByCus while the form loads.
-        cboCus.DataSource = dsCus
-        cboCus.DisplayMember = "tblCustomer.fldName"
+        cboCus.DataSource = dsCus.Tables("tblCustomer")
+        cboCus.DisplayMember = "fldName"
         'Get Users
         Dim sqlU As New OleDbCommand()
         sqlU.CommandText = "SELECT fldUser FROM tblUser "
@@ -161,8 +161,8 @@ Public Class frmQRecE
         Dim dsU As New DataSet
         da2.Fill(dsU, "tblUser")
         ' Binding raises cboUser_SelectedIndexChanged the same way, which rebinds dg to dsByUser.
-        cboUser.DataSource = dsU
-        cboUser.DisplayMember = "tblUser.fldUser"
+        cboUser.DataSource = dsU.Tables("tblUser")
+        cboUser.DisplayMember = "fldUser"
         'Clear Data Sets
         dsByCus.Clear()
         dsByUser.Clear()

@@ -75,8 +75,8 @@ Public Class frmQPmt
         Dim adp As New OleDbDataAdapter
         adp.SelectCommand = cmd
         adp.Fill(dsCus, "tblCustomer")
-        cboCus.DataSource = dsCus
-        cboCus.DisplayMember = "tblCustomer.fldName"
+        cboCus.DataSource = dsCus.Tables("tblCustomer")
+        cboCus.DisplayMember = "fldName"
 
         Dim cmdUser As New OleDbCommand
         cmdUser.CommandText = "SELECT fldUser FROM tblUser "
@@ -86,8 +86,8 @@ Public Class frmQPmt
         ' dsUser is local, but the cboUser binding keeps it referenced after Load returns.
         Dim dsUser As New DataSet
         adpUser.Fill(dsUser, "tblUser")
-        cboUser.DataSource = dsUser
-        cboUser.DisplayMember = "tblUser.fldUser"
+        cboUser.DataSource = dsUser.Tables("tblUser")
+        cboUser.DisplayMember = "fldUser"
 
         ' This puts the form into customer mode, matching the designer defaults: gbCus visible and
         ' ppd.Document = pdCus.
