@@ -2,6 +2,7 @@
 # Builds the program and its tests, then runs the tests under a virtual display.
 set -eo pipefail
 cd "$(dirname "$0")"
+./printer.sh
 dotnet build tests/Zalvobex.Tests/Zalvobex.Tests.vbproj
 xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
   tests/Zalvobex.Tests/bin/Debug/net48/Zalvobex.Tests.dll | tee /tmp/zalvobex-tests.log

@@ -30,6 +30,48 @@ Public Module Db
         End Using
     End Function
 
+    ' Customers Ali (1) and Sara (2); receipts 1 (Ali: 100 cash + 50 cheque) and 2 (Sara: 300),
+    ' payment 1 (Ali: 40), all dated today; receipt 3 (Ali: 70) of last year.
+    Public Sub Seed()
+        Dim d As String = Today.ToString("yyyy-MM-dd")
+        Exec("INSERT INTO tblCustomer (fldName, fldTel) VALUES ('Ali', '0501'), ('Sara', '0402')")
+        Exec("INSERT INTO tblRec VALUES (1, ?, 1, 'Admin '), (2, ?, 2, 'Admin '), (3, ?, 1, 'Admin ')", d, d, Today.AddYears(-1).ToString("yyyy-MM-dd"))
+        Exec("INSERT INTO tblLine VALUES (1, 'REC', 100, 'Cash', '', '', 'rent'), (1, 'REC', 50, '777', ?, 'ENBD', 'goods'), (2, 'REC', 300, 'Cash', '', '', 'fees'), (3, 'REC', 70, 'Cash', '', '', 'old')", d)
+        Exec("INSERT INTO tblPmt VALUES (1, ?, 1, 'Admin ')", d)
+        Exec("INSERT INTO tblLine VALUES (1, 'PMT', 40, 'Cash', '', '', 'refund')")
+    End Sub
+
+    ' Raises a control's event as Windows would, through its protected On... method.
+    Public Sub Raise(ByVal c As Control, ByVal name As String)
+        c.GetType().GetMethod("On" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' A private field of a form, as its handlers left it.
+    Public Function Field(ByVal f As Object, ByVal name As String) As Object
+        Return f.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
+    End Function
+
+    ' Runs a click that opens modal windows (a message, a print preview) and closes each once it
+    ' shows; returns their titles.
+    Public Function Modal(ByVal act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If Not before.Contains(f) AndAlso f.Modal Then
+                                       seen.Add(f.Text)
+                                       If f.Text = "Error" Then seen.Add(String.Join("/", f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Select(Function(x) x.Name & "=" & Convert.ToString(x.GetValue(f)))))
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        act()
+        t.Stop()
+        Return seen
+    End Function
+
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).LastOrDefault()
     End Function
