@@ -14,6 +14,8 @@ Public Module Db
         Dim sql As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dbS.sql")
         Dim p As Process = Process.Start(New ProcessStartInfo("sh", "-c ""sqlite3 dbS.mdb < '" & sql & "'""") With {.WorkingDirectory = dir, .UseShellExecute = False})
         p.WaitForExit()
+        ' tblCo.fldLogo names the logo that ships beside the exe, read from the working folder.
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "blank.png"), IO.Path.Combine(dir, "blank.png"))
         IO.Directory.SetCurrentDirectory(dir)
         Dim splash As New frmSplash
         splash.Show()
@@ -54,14 +56,13 @@ Public Module Db
     ' Runs a click that opens modal windows (a message, a print preview) and closes each once it
     ' shows; returns their titles.
     Public Function Modal(ByVal act As Action) As List(Of String)
-        Dim seen As New List(Of String)
+        Dim seen As New List(Of Form)
         Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If Not before.Contains(f) AndAlso f.Modal Then
-                                       seen.Add(f.Text)
-                                       If f.Text = "Error" Then seen.Add(String.Join("/", f.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Select(Function(x) x.Name & "=" & Convert.ToString(x.GetValue(f)))))
+                                       If Not seen.Contains(f) Then seen.Add(f)
                                        f.Close()
                                    End If
                                Next
@@ -69,7 +70,12 @@ Public Module Db
         t.Start()
         act()
         t.Stop()
-        Return seen
+        Return seen.Select(Function(f) f.Text).ToList()
+    End Function
+
+    ' Rows a DataGrid shows.
+    Public Function Rows(ByVal dg As DataGrid) As Integer
+        Return dg.BindingContext(dg.DataSource, dg.DataMember).Count
     End Function
 
     Public Function Opened(Of T As Form)() As T

@@ -1,21 +1,211 @@
 Imports Zalvobex
 
 Public Class QueryTests
-    <Fact>
-    Public Sub ReceiptQueryByCustomerShowsTotalAndPrints()
+    Public Sub New()
         Db.Fresh()
         Db.Seed()
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptQueryByCustomerShowsTotalAndPrints()
         Dim f As New frmQRec
         f.Show()
         f.btnCus.PerformClick()
         f.cboCus.SelectedIndex = 1
         f.cboCus.SelectedIndex = 0
         Assert.Equal("1", f.lblNo.Text)
-        Assert.Equal(1, f.dg.BindingContext(f.dg.DataSource, f.dg.DataMember).Count)
+        Assert.Equal(1, Rows(f.dg))
         Raise(f.cboCus, "LostFocus")
-        Dim shown As List(Of String) = Modal(Sub() f.btnPrint.PerformClick())
-        Assert.Single(shown)
+        Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(150.0F, Field(f, "tRec"))
         Assert.Equal(2, Field(f, "SN"))
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptQueryRefusesAReversedNumberRange()
+        Dim f As New frmQRec
+        f.Show()
+        f.btnNumber.PerformClick()
+        f.txtFrom.Text = "2"
+        f.txtTo.Text = "1"
+        Assert.Equal({"خطأ"}, Modal(Sub() f.btnNr.PerformClick()))
+        f.txtFrom.Text = "1"
+        f.txtTo.Text = "2"
+        f.btnNr.PerformClick()
+        Assert.Equal(2, Rows(f.dg))
+    End Sub
+
+    <Fact>
+    Public Sub EnglishReceiptQueryByMonthTotalsTheMonth()
+        Dim f As New frmQRecE
+        f.Show()
+        f.btnDate.PerformClick()
+        f.cboMonth.SelectedIndex = Today.Month - 1
+        Assert.Equal(2, Rows(f.dg))
+        Assert.Contains("450.00", f.lblTotal.Text)
+        Raise(f.cboMonth, "LostFocus")
+        Assert.Single(Modal(Sub() f.btnM.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentQueryByNumberPrints()
+        Dim f As New frmQPmt
+        f.Show()
+        f.btnNumber.PerformClick()
+        f.txtFrom.Text = "1"
+        f.txtTo.Text = "1"
+        f.btnNr.PerformClick()
+        Assert.Equal(1, Rows(f.dg))
+        Assert.Contains("40.00", f.lblTotal.Text)
+        Assert.Single(Modal(Sub() f.btnPrintNr.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub EnglishPaymentQueryByUserFindsTheUsersVouchers()
+        Dim f As New frmQPmtE
+        f.Show()
+        f.btnUser.PerformClick()
+        Raise(f.cboUser, "SelectedIndexChanged")
+        Assert.Equal(1, Rows(f.dg))
+        Raise(f.cboUser, "LostFocus")
+        Assert.Single(Modal(Sub() f.btnPrintU.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub QuickSearchFindsAReceiptShowsItsLinesAndPrintsItInWords()
+        Dim f As New frmQuickSearch
+        f.Show()
+        f.txtFind.Text = "2"
+        f.btnRec.PerformClick()
+        Assert.Equal("Sara", f.lblName.Text)
+        Assert.Equal({"تفاصيل سند قبض رقم 2"}, Modal(Sub() f.btnDetailsRec.PerformClick()))
+        Assert.Equal({"طباعة سند قبض قياسي"}, Modal(Sub() f.btnPrintRec.PerformClick()))
+        Assert.Equal(TAF.Digital(300, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        f.txtFind.Text = "1"
+        f.btnRec.PerformClick()
+        Assert.Equal({"طباعة سند قبض متعدد"}, Modal(Sub() f.btnPrintRec.PerformClick()))
+        Assert.Equal(TAF.Digital(150, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+    End Sub
+
+    <Fact>
+    Public Sub QuickSearchBlinksForAnUnknownNumber()
+        Dim f As New frmQuickSearchE
+        f.Show()
+        f.txtFind.Text = "99"
+        f.btnRec.PerformClick()
+        Assert.True(f.Timer1.Enabled)
+        Assert.Equal("", f.lblNo.Text)
+        f.txtFind.Text = "1"
+        f.rbPmt.Checked = True
+        f.btnPmt.PerformClick()
+        Assert.False(f.Timer1.Enabled)
+        Assert.Equal("Ali", f.lblName.Text)
+        Assert.Single(Modal(Sub() f.btnPrintPmt.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub StatementTotalsReceiptsAndPayments()
+        Dim f As New frmAccE
+        f.Show()
+        f.Button1.PerformClick()
+        Assert.Equal(3, f.lvRec.Items.Count)
+        Assert.Contains("220.00", f.lblTRec.Text)
+        Assert.Contains("40.00", f.lblTPmt.Text)
+        Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
+        Assert.Equal(40.0F, Field(f, "tPmt"))
+    End Sub
+
+    <Fact>
+    Public Sub ArabicStatementPrints()
+        Dim f As New frmAcc
+        f.Show()
+        f.cboName.SelectedIndex = 1
+        Assert.Equal("2", f.lblNo.Text)
+        f.Button1.PerformClick()
+        Assert.Single(f.lvRec.Items)
+        Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub AddressBookSearchesByNameAndTelephone()
+        Dim f As New frmAddressBook
+        f.Show()
+        Assert.Equal(2, Rows(f.dgAll))
+        f.txtName.Text = "Sa"
+        Assert.Equal(1, Rows(f.dgName))
+        f.txtTel.Text = "05"
+        Assert.Equal(1, Rows(f.dgTel))
+        Dim en As New frmAddressBookE
+        en.Show()
+        en.txtName.Text = "X"
+        Assert.Equal(0, Rows(en.dgName))
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveShowsTheChosenYear()
+        Dim f As New frmArchive
+        f.Show()
+        Assert.Equal(2, Rows(f.dg))
+        f.cboYearR.SelectedIndex = 1
+        Assert.Equal(1, Rows(f.dg))
+        Dim en As New frmArchiveE
+        en.Show()
+        en.cboYearP.SelectedIndex = 0
+        Assert.Equal(1, Rows(en.dgP))
+    End Sub
+
+    <Fact>
+    Public Sub ListAllNamesEachVouchersCustomer()
+        Dim f As New frmListALl
+        f.Show()
+        Assert.Equal(4, f.lvRec.Items.Count)
+        Assert.Equal({"Ali", "Ali", "Ali", "Sara"}, f.lvRec.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).OrderBy(Function(x) x))
+    End Sub
+
+    <Fact>
+    Public Sub DetailedQueriesShowAVouchersLines()
+        Dim f As New frmQDetailedE
+        f.Show()
+        f.cboName.SelectedIndex = 1
+        f.cboName.SelectedIndex = 0
+        Assert.Equal(2, f.cboRec.Items.Count)
+        f.cboRec.SelectedIndex = 1
+        f.cboRec.SelectedIndex = 0
+        Assert.Equal(2, Rows(f.dg))
+        Dim p As New frmQDetailedPmtE
+        p.Show()
+        p.cboName.SelectedIndex = 1
+        p.cboName.SelectedIndex = 0
+        Raise(p.cboPmt, "SelectedIndexChanged")
+        Assert.Equal(1, Rows(p.dg))
+    End Sub
+End Class
+
+Public Class CalcTests
+    <Fact>
+    Public Sub SplitsAnAmountIntoDatedInstalments()
+        Dim f As New frmCalc
+        f.Show()
+        f.txtAmount.Text = "1200"
+        f.cboPmt.SelectedIndex = 1
+        f.dtpDate.Value = New Date(2026, 1, 31)
+        f.btnCount.PerformClick()
+        Assert.Equal("400.00", f.lblAmt3.Text)
+        Assert.Equal(New Date(2026, 9, 30).ToShortDateString, f.lblDate3.Text)
+    End Sub
+
+    <Fact>
+    Public Sub RefusesAnEmptyOrNonNumericAmount()
+        Dim f As New frmCalcE
+        f.Show()
+        f.txtAmount.Text = ""
+        Assert.Single(Modal(Sub() f.btnCount.PerformClick()))
+        f.txtAmount.Text = "abc"
+        Assert.Single(Modal(Sub() f.btnCount.PerformClick()))
+        Assert.Equal("", f.lblAmt1.Text)
+        f.txtAmount.Text = "1000"
+        f.cboPmt.SelectedIndex = 2
+        f.btnCount.PerformClick()
+        Assert.Equal("250.00", f.lblAmt4.Text)
     End Sub
 End Class
