@@ -90,7 +90,7 @@ Partial Public Class frmRec
         myFont = New Font("Arial", 25, FontStyle.Underline)
     End Sub
 
-    Private Sub dgCus_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgCus_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgCus.CurrentCellChanged
         On Error Resume Next
         ' SelectedIndex is used directly as the row index, so the combo items must be in the same
         ' order as the rows of dsCus.Tables(0). With no selection the index is -1, and the error

@@ -73,6 +73,7 @@ Partial Public Class frmRec
         Me.btnRefresh = New System.Windows.Forms.Button
         Me.btnCloseCus = New System.Windows.Forms.Button
         Me.pd = New System.Drawing.Printing.PrintDocument
+        Me.DsRecA1 = New Zalvobex.dsRecE
         Me.ppd = New System.Windows.Forms.PrintPreviewDialog
         CType(Me.dgCus, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gbCus.SuspendLayout()
@@ -563,4 +564,254 @@ Partial Public Class frmRec
     ''' A table style changes nothing until it is added to a grid's TableStyles collection.
     ''' </summary>
     Dim dgSS As New DataGridTableStyle
+
+    Private Sub frmRec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        Dim cmdCo As New OleDbCommand
+        cmdCo.CommandText = "SELECT * FROM tblCo"
+        cmdCo.Connection = Conn
+        Dim daCo As New OleDbDataAdapter
+        daCo.SelectCommand = cmdCo
+        daCo.Fill(dsCo, "tblCo")
+        Dim cmdCur As New OleDbCommand
+        cmdCur.CommandText = "SELECT * FROM tblCur"
+        cmdCur.Connection = Conn
+        Dim daCur As New OleDbDataAdapter
+        daCur.SelectCommand = cmdCur
+        Dim dsCur As New DataSet
+        daCur.Fill(dsCur, "tblCur")
+        DR = dsCur.Tables(0).Rows(0)("fldD")
+        DRs = dsCur.Tables(0).Rows(0)("fldDs")
+        FL = dsCur.Tables(0).Rows(0)("fldF")
+        FLs = dsCur.Tables(0).Rows(0)("fldFs")
+        DRE = dsCur.Tables(0).Rows(0)("fldE")
+
+        GetCustomers()
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
+        lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
+        dgCus.DataSource = dsCus
+        dgCus.DataMember = "tblCustomer"
+        dgSS.MappingName = "tblCustomer"
+        dgSS.AlternatingBackColor = Color.LightBlue
+        dgSS.ReadOnly = True
+        dgCus.TableStyles.Add(dgSS)
+        dgSS.GridColumnStyles(0).HeaderText = "الرقم"
+        dgSS.GridColumnStyles(1).HeaderText = "الاسم"
+        dgSS.GridColumnStyles(2).HeaderText = "هاتف"
+
+        txtDate.Text = Today.ToString("yyyy-MM-dd")
+        lblUser.Text = strUser
+        cboMethod.Items.Add("نقدا")
+        cboMethod.Items.Add("شيك")
+        cboMethod.SelectedIndex = 0
+        GetReceipts()
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the customers into dsCus, in name order, for cboName and dgCus.
+    ''' </summary>
+    Private Sub GetCustomers()
+        dsCus.Clear()
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "SELECT * FROM tblCustomer ORDER BY fldName"
+        cmd.Connection = Conn
+        Dim da As New OleDbDataAdapter
+        da.SelectCommand = cmd
+        da.Fill(dsCus, "tblCustomer")
+    End Sub
+
+    ''' <summary>
+    ''' Lists the chosen customer's receipt numbers in cboRec; DsRecA1 keeps their rows.
+    ''' </summary>
+    Private Sub GetReceipts()
+        DsRecA1.Clear()
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "SELECT * FROM tblRec WHERE fldCus = ?"
+        cmd.Parameters.AddWithValue("?", lblNo.Text)
+        cmd.Connection = Conn
+        Dim da As New OleDbDataAdapter
+        da.SelectCommand = cmd
+        da.Fill(DsRecA1, "tblRec")
+        cboRec.Items.Clear()
+        For Each r As dsRecE.tblRecRow In DsRecA1.tblRec
+            cboRec.Items.Add(r.fldRec)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' What the voucher prints under "Cash/Chq. No.": the cash caption or the cheque number.
+    ''' </summary>
+    Private Function Method() As String
+        If cboMethod.SelectedIndex = 0 Then Return cboMethod.Text
+        Return txtChq.Text
+    End Function
+
+    Private Sub cboRec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRec.SelectedIndexChanged
+        On Error Resume Next
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "SELECT * FROM QRecDetail WHERE fldNr = ?"
+        cmd.Parameters.AddWithValue("?", cboRec.Text)
+        cmd.Connection = Conn
+        Dim da As New OleDbDataAdapter
+        da.SelectCommand = cmd
+        Dim ds As New DataSet
+        da.Fill(ds, "QRecDetail")
+        Dim r As DataRow = ds.Tables(0).Rows(0)
+        txtDate.Text = DsRecA1.tblRec(cboRec.SelectedIndex).fldDate
+        txtAmount.Text = r("fldAmount")
+        If r("fldMethod") = cboMethod.Items(0) Then
+            cboMethod.SelectedIndex = 0
+            txtChq.Text = ""
+        Else
+            cboMethod.SelectedIndex = 1
+            txtChq.Text = r("fldMethod")
+        End If
+        txtChqDate.Text = r("fldChqDate")
+        txtBank.Text = r("fldBank")
+        txtFor.Text = r("fldDetails")
+        blnSave = True
+    End Sub
+
+    Private Sub Box_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRec.GotFocus, txtAmount.GotFocus, txtBank.GotFocus, txtChq.GotFocus, txtChqDate.GotFocus, txtFor.GotFocus
+        G(Caption(sender))
+    End Sub
+
+    Private Sub Box_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRec.LostFocus, txtAmount.LostFocus, txtBank.LostFocus, txtChq.LostFocus, txtChqDate.LostFocus, txtFor.LostFocus
+        L(Caption(sender))
+    End Sub
+
+    ''' <summary>
+    ''' The caption label beside a box, lit while the box has the focus.
+    ''' </summary>
+    Private Function Caption(ByVal box As Object) As Label
+        If box Is cboRec Then Return lblRec
+        If box Is txtAmount Then Return lblAmount
+        If box Is txtBank Then Return lblBank
+        If box Is txtChq Then Return lblChq
+        If box Is txtChqDate Then Return lblChqDate
+        Return lblFor
+    End Function
+
+    Private Sub Box_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmount.TextChanged, txtBank.TextChanged, txtChq.TextChanged, txtChqDate.TextChanged, txtFor.TextChanged
+        blnSave = False
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If cboName.SelectedIndex = -1 Or lblNo.Text = "" Then
+            MessageBox.Show("يرجى اختيار اسم العميل", "تحديد العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If txtAmount.Text = "" Then
+            MessageBox.Show("يرجى تحديد المبلغ ", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If Not IsNumeric(txtAmount.Text) Then
+            MessageBox.Show("يرجى كاتبة المبلغ بصيغة ارقام", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If blnSave Then
+            MessageBox.Show("السند محفوظ", "حفظ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "INSERT INTO tblRec (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
+        cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))
+        cmd.Parameters.AddWithValue("?", CInt(lblNo.Text))
+        cmd.Parameters.AddWithValue("?", strUser)
+        cmd.Connection = Conn
+        cmd.ExecuteNonQuery()
+        Dim cmdNr As New OleDbCommand
+        cmdNr.CommandText = "SELECT MAX(fldRec) FROM tblRec"
+        cmdNr.Connection = Conn
+        Dim nr As Integer = cmdNr.ExecuteScalar()
+        Dim cmdLine As New OleDbCommand
+        cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, 'REC', ?, ?, ?, ?, ?)"
+        cmdLine.Parameters.AddWithValue("?", nr)
+        cmdLine.Parameters.AddWithValue("?", CDbl(txtAmount.Text))
+        cmdLine.Parameters.AddWithValue("?", Method())
+        cmdLine.Parameters.AddWithValue("?", txtChqDate.Text)
+        cmdLine.Parameters.AddWithValue("?", txtBank.Text)
+        cmdLine.Parameters.AddWithValue("?", txtFor.Text)
+        cmdLine.Connection = Conn
+        cmdLine.ExecuteNonQuery()
+        GetReceipts()
+        cboRec.SelectedItem = nr
+        MessageBox.Show("تم حفظ السند رقم " & nr, "حفظ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        If Not blnSave Then
+            MessageBox.Show("يرجى حفظ السند اولا", "طباعة", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        ppd.Text = "طباعة سند قبض قياسي"
+        ppd.WindowState = FormWindowState.Maximized
+        ppd.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The voucher on screen over PrintPageTitles, at the places frmQuickSearch's pdS_PrintPage
+    ''' uses.
+    ''' </summary>
+    Private Sub pd_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
+        On Error Resume Next
+        PrintPageTitles(e)
+        Dim amount As Single = CSng(txtAmount.Text)
+        Dim f As New Font("Arial", 12, FontStyle.Bold)
+        BoxRed(e, 90, 180, 80, 20, cboRec.Text, f)
+        BoxCenter(e, 615, 180, 110, 20, txtDate.Text, f)
+        BoxCenter(e, 92, 227, 150, 25, amount.ToString("###,###,###.00"), f)
+        BoxEN(e, 256, 227, 100, 20, DR, f)
+        BoxAR(e, 38, 227, 45, 20, DRE, f)
+        BoxAR(e, 245, 275, 390, 20, cboName.Text, f)
+        Words = TAF.Digital(amount, DR, DRs, FL, FLs)
+        BoxAR(e, 185, 305, 500, 20, Words, f)
+        BoxAR(e, 590, 340, 85, 20, Method(), f)
+        BoxAR(e, 330, 340, 100, 20, txtChqDate.Text, f)
+        BoxAR(e, 90, 340, 150, 20, txtBank.Text, f)
+        BoxAR(e, 100, 365, 600, 20, txtFor.Text, f)
+        BoxEN(e, 290, 530, 120, 20, strUser, f)
+        If blnActive = False Then sTrial(e, 600)
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+        gbCustomer.Visible = True
+    End Sub
+
+    Private Sub btnUpdateCus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateCus.Click
+        If txtName.Text = "" Then
+            MessageBox.Show("يرجى ادخال اسم العميل", "اسم العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "INSERT INTO tblCustomer (fldName, fldTel, fldFax, fldMobile, fldEmail, fldAdd) VALUES (?, ?, ?, ?, ?, ?)"
+        cmd.Parameters.AddWithValue("?", txtName.Text)
+        cmd.Parameters.AddWithValue("?", txtTel.Text)
+        cmd.Parameters.AddWithValue("?", txtFax.Text)
+        cmd.Parameters.AddWithValue("?", txtMobile.Text)
+        cmd.Parameters.AddWithValue("?", txtEmail.Text)
+        cmd.Parameters.AddWithValue("?", txtAdd.Text)
+        cmd.Connection = Conn
+        cmd.ExecuteNonQuery()
+        Dim name As String = txtName.Text
+        For Each box As TextBox In New TextBox() {txtName, txtTel, txtFax, txtMobile, txtEmail, txtAdd}
+            box.Text = ""
+        Next
+        GetCustomers()
+        cboName.SelectedIndex = cboName.FindStringExact(name)
+    End Sub
+
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        GetCustomers()
+    End Sub
+
+    Private Sub btnCloseCus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseCus.Click
+        gbCustomer.Visible = False
+    End Sub
 End Class
+
