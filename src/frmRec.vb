@@ -277,9 +277,9 @@ Partial Public Class frmRec
         Me.gbCustomer.Controls.Add(Me.btnRefresh)
         Me.gbCustomer.Controls.Add(Me.btnCloseCus)
         Me.gbCustomer.Visible = False
-        Me.gbCustomer.Location = New System.Drawing.Point(10, 270)
+        Me.gbCustomer.Location = New System.Drawing.Point(10, 265)
         Me.gbCustomer.Name = "gbCustomer"
-        Me.gbCustomer.Size = New System.Drawing.Size(620, 200)
+        Me.gbCustomer.Size = New System.Drawing.Size(620, 182)
         Me.gbCustomer.Text = "اضافة عميل"
         '
         'dgCus
@@ -289,109 +289,109 @@ Partial Public Class frmRec
         Me.dgCus.ReadOnly = True
         Me.dgCus.Location = New System.Drawing.Point(10, 20)
         Me.dgCus.Name = "dgCus"
-        Me.dgCus.Size = New System.Drawing.Size(300, 170)
+        Me.dgCus.Size = New System.Drawing.Size(300, 155)
         '
         'lblName
         '
-        Me.lblName.Location = New System.Drawing.Point(540, 22)
+        Me.lblName.Location = New System.Drawing.Point(540, 20)
         Me.lblName.Name = "lblName"
         Me.lblName.Size = New System.Drawing.Size(70, 20)
         Me.lblName.Text = "الاسم"
         '
         'txtName
         '
-        Me.txtName.Location = New System.Drawing.Point(320, 20)
+        Me.txtName.Location = New System.Drawing.Point(320, 18)
         Me.txtName.Name = "txtName"
         Me.txtName.Size = New System.Drawing.Size(210, 21)
         Me.txtName.Text = ""
         '
         'lblTel
         '
-        Me.lblTel.Location = New System.Drawing.Point(540, 47)
+        Me.lblTel.Location = New System.Drawing.Point(540, 42)
         Me.lblTel.Name = "lblTel"
         Me.lblTel.Size = New System.Drawing.Size(70, 20)
         Me.lblTel.Text = "هاتف"
         '
         'txtTel
         '
-        Me.txtTel.Location = New System.Drawing.Point(320, 45)
+        Me.txtTel.Location = New System.Drawing.Point(320, 40)
         Me.txtTel.Name = "txtTel"
         Me.txtTel.Size = New System.Drawing.Size(210, 21)
         Me.txtTel.Text = ""
         '
         'lblFax
         '
-        Me.lblFax.Location = New System.Drawing.Point(540, 72)
+        Me.lblFax.Location = New System.Drawing.Point(540, 64)
         Me.lblFax.Name = "lblFax"
         Me.lblFax.Size = New System.Drawing.Size(70, 20)
         Me.lblFax.Text = "فاكس"
         '
         'txtFax
         '
-        Me.txtFax.Location = New System.Drawing.Point(320, 70)
+        Me.txtFax.Location = New System.Drawing.Point(320, 62)
         Me.txtFax.Name = "txtFax"
         Me.txtFax.Size = New System.Drawing.Size(210, 21)
         Me.txtFax.Text = ""
         '
         'lblCell
         '
-        Me.lblCell.Location = New System.Drawing.Point(540, 97)
+        Me.lblCell.Location = New System.Drawing.Point(540, 86)
         Me.lblCell.Name = "lblCell"
         Me.lblCell.Size = New System.Drawing.Size(70, 20)
         Me.lblCell.Text = "موبايل"
         '
         'txtMobile
         '
-        Me.txtMobile.Location = New System.Drawing.Point(320, 95)
+        Me.txtMobile.Location = New System.Drawing.Point(320, 84)
         Me.txtMobile.Name = "txtMobile"
         Me.txtMobile.Size = New System.Drawing.Size(210, 21)
         Me.txtMobile.Text = ""
         '
         'lblEmail
         '
-        Me.lblEmail.Location = New System.Drawing.Point(540, 122)
+        Me.lblEmail.Location = New System.Drawing.Point(540, 108)
         Me.lblEmail.Name = "lblEmail"
         Me.lblEmail.Size = New System.Drawing.Size(70, 20)
         Me.lblEmail.Text = "ايميل"
         '
         'txtEmail
         '
-        Me.txtEmail.Location = New System.Drawing.Point(320, 120)
+        Me.txtEmail.Location = New System.Drawing.Point(320, 106)
         Me.txtEmail.Name = "txtEmail"
         Me.txtEmail.Size = New System.Drawing.Size(210, 21)
         Me.txtEmail.Text = ""
         '
         'lblAdd
         '
-        Me.lblAdd.Location = New System.Drawing.Point(540, 147)
+        Me.lblAdd.Location = New System.Drawing.Point(540, 130)
         Me.lblAdd.Name = "lblAdd"
         Me.lblAdd.Size = New System.Drawing.Size(70, 20)
         Me.lblAdd.Text = "العنوان"
         '
         'txtAdd
         '
-        Me.txtAdd.Location = New System.Drawing.Point(320, 145)
+        Me.txtAdd.Location = New System.Drawing.Point(320, 128)
         Me.txtAdd.Name = "txtAdd"
         Me.txtAdd.Size = New System.Drawing.Size(210, 21)
         Me.txtAdd.Text = ""
         '
         'btnUpdateCus
         '
-        Me.btnUpdateCus.Location = New System.Drawing.Point(460, 170)
+        Me.btnUpdateCus.Location = New System.Drawing.Point(460, 152)
         Me.btnUpdateCus.Name = "btnUpdateCus"
         Me.btnUpdateCus.Size = New System.Drawing.Size(70, 25)
         Me.btnUpdateCus.Text = "اضافة"
         '
         'btnRefresh
         '
-        Me.btnRefresh.Location = New System.Drawing.Point(385, 170)
+        Me.btnRefresh.Location = New System.Drawing.Point(385, 152)
         Me.btnRefresh.Name = "btnRefresh"
         Me.btnRefresh.Size = New System.Drawing.Size(70, 25)
         Me.btnRefresh.Text = "تحديث"
         '
         'btnCloseCus
         '
-        Me.btnCloseCus.Location = New System.Drawing.Point(320, 170)
+        Me.btnCloseCus.Location = New System.Drawing.Point(320, 152)
         Me.btnCloseCus.Name = "btnCloseCus"
         Me.btnCloseCus.Size = New System.Drawing.Size(60, 25)
         Me.btnCloseCus.Text = "اغلاق"
@@ -410,7 +410,7 @@ Partial Public Class frmRec
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.Lavender
-        Me.ClientSize = New System.Drawing.Size(640, 480)
+        Me.ClientSize = New System.Drawing.Size(640, 455)
         Me.Controls.Add(Me.gbCus)
         Me.Controls.Add(Me.lblRec)
         Me.Controls.Add(Me.cboRec)
@@ -587,11 +587,6 @@ Partial Public Class frmRec
         DRE = dsCur.Tables(0).Rows(0)("fldE")
 
         GetCustomers()
-        cboName.DataSource = dsCus.Tables("tblCustomer")
-        cboName.DisplayMember = "fldName"
-        lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
-        dgCus.DataSource = dsCus
-        dgCus.DataMember = "tblCustomer"
         dgSS.MappingName = "tblCustomer"
         dgSS.AlternatingBackColor = Color.LightBlue
         dgSS.ReadOnly = True
@@ -609,34 +604,45 @@ Partial Public Class frmRec
     End Sub
 
     ''' <summary>
-    ''' Reloads the customers into dsCus, in name order, for cboName and dgCus.
+    ''' Reloads the customers, in name order, into a new dsCus and binds cboName, lblNo and dgCus
+    ''' to it: Mono's bound controls do not follow a table that is cleared and filled again.
     ''' </summary>
     Private Sub GetCustomers()
-        dsCus.Clear()
+        dsCus = New DataSet
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM tblCustomer ORDER BY fldName"
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
         da.Fill(dsCus, "tblCustomer")
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
+        lblNo.DataBindings.Clear()
+        lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
+        dgCus.DataSource = dsCus.Tables("tblCustomer")
     End Sub
 
     ''' <summary>
     ''' Lists the chosen customer's receipt numbers in cboRec; DsRecA1 keeps their rows.
     ''' </summary>
     Private Sub GetReceipts()
+        On Error Resume Next
         DsRecA1.Clear()
+        cboRec.Items.Clear()
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM tblRec WHERE fldCus = ?"
-        cmd.Parameters.AddWithValue("?", lblNo.Text)
+        cmd.Parameters.AddWithValue("?", dsCus.Tables(0).Rows(cboName.SelectedIndex)("fldCus"))
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
         da.Fill(DsRecA1, "tblRec")
-        cboRec.Items.Clear()
         For Each r As dsRecE.tblRecRow In DsRecA1.tblRec
             cboRec.Items.Add(r.fldRec)
         Next
+    End Sub
+
+    Private Sub cboName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboName.SelectedIndexChanged
+        GetReceipts()
     End Sub
 
     ''' <summary>
