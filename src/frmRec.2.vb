@@ -48,8 +48,8 @@ Partial Public Class frmRec
         BoxAR(ev, ev.PageBounds.Left + 485, ev.PageBounds.Top + 115, 300, myFont.Height + 5, dsCo.Tables(0).Rows(0).Item("fldEmail") & " :ايميل ", myFont)
 
         myFont = New Font("Arial", 16, FontStyle.Bold)
-        BoxCenter(ev, ev.PageBounds.Left + 280, ev.PageBounds.Top + 170, 270, myFont.Height + 5, "سند قبض", myFont)
-        BoxCenter(ev, ev.PageBounds.Left + 280, ev.PageBounds.Top + 200, 270, myFont.Height + 5, "Receipt Voucher", myFont)
+        BoxCenter(ev, ev.PageBounds.Left + 280, ev.PageBounds.Top + 170, 270, myFont.Height + 5, strKind, myFont)
+        BoxCenter(ev, ev.PageBounds.Left + 280, ev.PageBounds.Top + 200, 270, myFont.Height + 5, strKindE, myFont)
 
         'Date
         myFont = New Font("Arial", 12, FontStyle.Regular)

@@ -564,6 +564,15 @@ Partial Public Class frmRec
     ''' A table style changes nothing until it is added to a grid's TableStyles collection.
     ''' </summary>
     Dim dgSS As New DataGridTableStyle
+    ''' <summary>
+    ''' The kind of voucher the form writes; frmPmt, its payment twin, sets the payment ones.
+    ''' </summary>
+    Protected strTable As String = "tblRec"
+    Protected strNr As String = "fldRec"
+    Protected strType As String = "REC"
+    Protected strDetail As String = "QRecDetail"
+    Protected strKind As String = "سند قبض"
+    Protected strKindE As String = "Receipt Voucher"
 
     Private Sub frmRec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
@@ -630,7 +639,7 @@ Partial Public Class frmRec
         DsRecA1.Clear()
         cboRec.Items.Clear()
         Dim cmd As New OleDbCommand
-        cmd.CommandText = "SELECT * FROM tblRec WHERE fldCus = ?"
+        cmd.CommandText = "SELECT " & strNr & " AS fldRec, fldDate, fldCus, fldUser FROM " & strTable & " WHERE fldCus = ?"
         cmd.Parameters.AddWithValue("?", dsCus.Tables(0).Rows(cboName.SelectedIndex)("fldCus"))
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
@@ -656,13 +665,13 @@ Partial Public Class frmRec
     Private Sub cboRec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRec.SelectedIndexChanged
         On Error Resume Next
         Dim cmd As New OleDbCommand
-        cmd.CommandText = "SELECT * FROM QRecDetail WHERE fldNr = ?"
+        cmd.CommandText = "SELECT * FROM " & strDetail & " WHERE fldNr = ?"
         cmd.Parameters.AddWithValue("?", cboRec.Text)
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
         Dim ds As New DataSet
-        da.Fill(ds, "QRecDetail")
+        da.Fill(ds, strDetail)
         Dim r As DataRow = ds.Tables(0).Rows(0)
         txtDate.Text = DsRecA1.tblRec(cboRec.SelectedIndex).fldDate
         txtAmount.Text = r("fldAmount")
@@ -721,19 +730,20 @@ Partial Public Class frmRec
             Exit Sub
         End If
         Dim cmd As New OleDbCommand
-        cmd.CommandText = "INSERT INTO tblRec (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
+        cmd.CommandText = "INSERT INTO " & strTable & " (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
         cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))
         cmd.Parameters.AddWithValue("?", CInt(lblNo.Text))
         cmd.Parameters.AddWithValue("?", strUser)
         cmd.Connection = Conn
         cmd.ExecuteNonQuery()
         Dim cmdNr As New OleDbCommand
-        cmdNr.CommandText = "SELECT MAX(fldRec) FROM tblRec"
+        cmdNr.CommandText = "SELECT MAX(" & strNr & ") FROM " & strTable
         cmdNr.Connection = Conn
         Dim nr As Integer = cmdNr.ExecuteScalar()
         Dim cmdLine As New OleDbCommand
-        cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, 'REC', ?, ?, ?, ?, ?)"
+        cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, ?, ?, ?, ?, ?, ?)"
         cmdLine.Parameters.AddWithValue("?", nr)
+        cmdLine.Parameters.AddWithValue("?", strType)
         cmdLine.Parameters.AddWithValue("?", CDbl(txtAmount.Text))
         cmdLine.Parameters.AddWithValue("?", Method())
         cmdLine.Parameters.AddWithValue("?", txtChqDate.Text)
@@ -751,7 +761,7 @@ Partial Public Class frmRec
             MessageBox.Show("يرجى حفظ السند اولا", "طباعة", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ppd.Text = "طباعة سند قبض قياسي"
+        ppd.Text = "طباعة " & strKind & " قياسي"
         ppd.WindowState = FormWindowState.Maximized
         ppd.ShowDialog()
     End Sub
@@ -790,24 +800,8 @@ Partial Public Class frmRec
     End Sub
 
     Private Sub btnUpdateCus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateCus.Click
-        If txtName.Text = "" Then
-            MessageBox.Show("يرجى ادخال اسم العميل", "اسم العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Exit Sub
-        End If
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "INSERT INTO tblCustomer (fldName, fldTel, fldFax, fldMobile, fldEmail, fldAdd) VALUES (?, ?, ?, ?, ?, ?)"
-        cmd.Parameters.AddWithValue("?", txtName.Text)
-        cmd.Parameters.AddWithValue("?", txtTel.Text)
-        cmd.Parameters.AddWithValue("?", txtFax.Text)
-        cmd.Parameters.AddWithValue("?", txtMobile.Text)
-        cmd.Parameters.AddWithValue("?", txtEmail.Text)
-        cmd.Parameters.AddWithValue("?", txtAdd.Text)
-        cmd.Connection = Conn
-        cmd.ExecuteNonQuery()
         Dim name As String = txtName.Text
-        For Each box As TextBox In New TextBox() {txtName, txtTel, txtFax, txtMobile, txtEmail, txtAdd}
-            box.Text = ""
-        Next
+        If Not frmCustomer.Add(New TextBox() {txtName, txtTel, txtFax, txtMobile, txtEmail, txtAdd}) Then Exit Sub
         GetCustomers()
         cboName.SelectedIndex = cboName.FindStringExact(name)
     End Sub

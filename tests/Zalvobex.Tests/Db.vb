@@ -50,7 +50,11 @@ Public Module Db
 
     ' A private field of a form, as its handlers left it.
     Public Function Field(ByVal f As Object, ByVal name As String) As Object
-        Return f.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
+        Dim t As Type = f.GetType()
+        While t.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing
+            t = t.BaseType
+        End While
+        Return t.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
     End Function
 
     ' Runs a click that opens modal windows (a message, a print preview) and closes each once it
