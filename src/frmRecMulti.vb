@@ -1,3 +1,99 @@
+''' <summary>
+''' A receipt with several lines: one tblRec row and a REC line in tblLine for each grid row.
+''' </summary>
 Public Class frmRecMulti
+    Dim dsCus As New DataSet
+    ''' <summary>
+    ''' The lines typed in dg, in tblLine's order: amount, cash or cheque number, cheque date,
+    ''' bank, details.
+    ''' </summary>
+    Friend WithEvents dtLines As New DataTable("tblLine")
 
+    Private Sub frmRecMulti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "SELECT fldCus, fldName FROM tblCustomer ORDER BY fldName ASC"
+        cmd.Connection = Conn
+        Dim da As New OleDbDataAdapter
+        da.SelectCommand = cmd
+        da.Fill(dsCus, "tblCustomer")
+        cboName.DataSource = dsCus.Tables("tblCustomer")
+        cboName.DisplayMember = "fldName"
+        lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
+        txtDate.Text = Today.ToString("yyyy-MM-dd")
+        For Each col As String In New String() {"المبلغ", "نقدا\شيك", "تاريخ الشيك", "البنك", "التفاصيل"}
+            dtLines.Columns.Add(col)
+        Next
+        dg.DataSource = dtLines
+    End Sub
+
+    Private Sub dtLines_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles dtLines.ColumnChanged, dtLines.RowChanged, dtLines.RowDeleted, dtLines.TableCleared
+        Dim total As Single
+        For Each r As DataRow In dtLines.Rows
+            If r.RowState <> DataRowState.Deleted AndAlso IsNumeric(r(0)) Then total = total + CSng(r(0))
+        Next
+        lblTotal.Text = total.ToString(strCur & " ###,###,###.00")
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If cboName.SelectedIndex = -1 Or lblNo.Text = "" Then
+            MessageBox.Show("يرجى اختيار اسم العميل", "تحديد العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        If dtLines.Rows.Count = 0 Then
+            MessageBox.Show("يرجى ادخال سطر واحد على الاقل", "سطور السند", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        For Each r As DataRow In dtLines.Rows
+            If Not IsNumeric(r(0)) Then
+                MessageBox.Show("يرجى كاتبة المبلغ بصيغة ارقام", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+        Next
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "INSERT INTO tblRec (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
+        cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))
+        cmd.Parameters.AddWithValue("?", CInt(lblNo.Text))
+        cmd.Parameters.AddWithValue("?", strUser)
+        cmd.Connection = Conn
+        cmd.ExecuteNonQuery()
+        Dim cmdNr As New OleDbCommand
+        cmdNr.CommandText = "SELECT MAX(fldRec) FROM tblRec"
+        cmdNr.Connection = Conn
+        Dim nr As Integer = cmdNr.ExecuteScalar()
+        For Each r As DataRow In dtLines.Rows
+            Dim cmdLine As New OleDbCommand
+            cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, 'REC', ?, ?, ?, ?, ?)"
+            cmdLine.Parameters.AddWithValue("?", nr)
+            cmdLine.Parameters.AddWithValue("?", CDbl(r(0)))
+            For i As Integer = 1 To 4
+                cmdLine.Parameters.AddWithValue("?", Convert.ToString(r(i)))
+            Next
+            cmdLine.Connection = Conn
+            cmdLine.ExecuteNonQuery()
+        Next
+        dtLines.Clear()
+        lblRec.Text = nr
+        MessageBox.Show("تم حفظ السند رقم " & nr, "حفظ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the saved receipt as frmQuickSearch prints a multi-line receipt, through that form.
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        If lblRec.Text = "" Then
+            MessageBox.Show("يرجى حفظ السند اولا", "طباعة", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        Dim f As New frmQuickSearch
+        f.Show()
+        f.txtFind.Text = lblRec.Text
+        f.btnRec.PerformClick()
+        f.btnPrintRec.PerformClick()
+        f.Close()
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
 End Class
