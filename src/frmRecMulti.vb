@@ -40,6 +40,11 @@ Public Class frmRecMulti
             MessageBox.Show("يرجى اختيار اسم العميل", "تحديد العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        ' A row the grid added and nothing was typed in is no line.
+        For Each r As DataRow In dtLines.Select()
+            If String.Join("", r.ItemArray).Trim() = "" Then r.Delete()
+        Next
+        dtLines.AcceptChanges()
         If dtLines.Rows.Count = 0 Then
             MessageBox.Show("يرجى ادخال سطر واحد على الاقل", "سطور السند", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
