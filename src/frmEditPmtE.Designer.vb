@@ -1,17 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditPmtE
-    Inherits System.Windows.Forms.Form
-
-    'Form overrides dispose to clean up the component list.
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then
-            components.Dispose()
-        End If
-        MyBase.Dispose(disposing)
-    End Sub
-
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
+    Inherits frmEditRecE
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -19,10 +8,6 @@ Partial Class frmEditPmtE
         '
         'frmEditPmtE
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.BackColor = System.Drawing.Color.Lavender
-        Me.ClientSize = New System.Drawing.Size(600, 400)
-        Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
         Me.Name = "frmEditPmtE"
         Me.Text = "Edit Payment Voucher"
         Me.ResumeLayout(False)
