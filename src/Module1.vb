@@ -22,6 +22,41 @@ Module Module1
     Public frmEditPmtA As New frmEditPmt
     Public frmEditPmtEn As New frmEditPmtE
     Public isSaved As Boolean = False
+
+    ''' <summary>
+    ''' Adds a voucher's header to its table (tblRec with fldRec, or tblPmt with fldPmt) for the
+    ''' current user and returns the new voucher's number.
+    ''' </summary>
+    Public Function AddVoucher(ByVal table As String, ByVal nrField As String, ByVal vDate As Date, ByVal cus As Integer) As Integer
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "INSERT INTO " & table & " (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
+        cmd.Parameters.AddWithValue("?", vDate)
+        cmd.Parameters.AddWithValue("?", cus)
+        cmd.Parameters.AddWithValue("?", strUser)
+        cmd.Connection = Conn
+        cmd.ExecuteNonQuery()
+        Dim cmdNr As New OleDbCommand
+        cmdNr.CommandText = "SELECT MAX(" & nrField & ") FROM " & table
+        cmdNr.Connection = Conn
+        Return cmdNr.ExecuteScalar()
+    End Function
+
+    ''' <summary>
+    ''' Adds one line of voucher nr (type REC or PMT) to tblLine: the amount, then the cash or
+    ''' cheque number, cheque date, bank and details.
+    ''' </summary>
+    Public Sub AddLine(ByVal nr As Integer, ByVal type As String, ByVal amount As Double, ByVal ParamArray texts() As String)
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, ?, ?, ?, ?, ?, ?)"
+        cmd.Parameters.AddWithValue("?", nr)
+        cmd.Parameters.AddWithValue("?", type)
+        cmd.Parameters.AddWithValue("?", amount)
+        For Each s As String In texts
+            cmd.Parameters.AddWithValue("?", s)
+        Next
+        cmd.Connection = Conn
+        cmd.ExecuteNonQuery()
+    End Sub
     'Begin functions
     Public Sub G(ByVal lbl As Windows.Forms.Label)
         lbl.BackColor = Drawing.Color.LightSteelBlue

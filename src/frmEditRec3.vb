@@ -122,16 +122,7 @@ Public Class frmEditRec3
         cmdDel.Connection = Conn
         cmdDel.ExecuteNonQuery()
         For Each r As DataRow In dtLines.Rows
-            Dim cmdLine As New OleDbCommand
-            cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, ?, ?, ?, ?, ?, ?)"
-            cmdLine.Parameters.AddWithValue("?", lngNr)
-            cmdLine.Parameters.AddWithValue("?", strType)
-            cmdLine.Parameters.AddWithValue("?", CDbl(r(0)))
-            For i As Integer = 1 To 4
-                cmdLine.Parameters.AddWithValue("?", Convert.ToString(r(i)))
-            Next
-            cmdLine.Connection = Conn
-            cmdLine.ExecuteNonQuery()
+            AddLine(lngNr, strType, CDbl(r(0)), Convert.ToString(r(1)), Convert.ToString(r(2)), Convert.ToString(r(3)), Convert.ToString(r(4)))
         Next
         isSaved = True
         MessageBox.Show(Msg("تم حفظ السند رقم ", "Saved voucher No. ") & lngNr, Msg("حفظ", "Save"), MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -729,28 +729,8 @@ Partial Public Class frmRec
             MessageBox.Show("السند محفوظ", "حفظ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "INSERT INTO " & strTable & " (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
-        cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))
-        cmd.Parameters.AddWithValue("?", CInt(lblNo.Text))
-        cmd.Parameters.AddWithValue("?", strUser)
-        cmd.Connection = Conn
-        cmd.ExecuteNonQuery()
-        Dim cmdNr As New OleDbCommand
-        cmdNr.CommandText = "SELECT MAX(" & strNr & ") FROM " & strTable
-        cmdNr.Connection = Conn
-        Dim nr As Integer = cmdNr.ExecuteScalar()
-        Dim cmdLine As New OleDbCommand
-        cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, ?, ?, ?, ?, ?, ?)"
-        cmdLine.Parameters.AddWithValue("?", nr)
-        cmdLine.Parameters.AddWithValue("?", strType)
-        cmdLine.Parameters.AddWithValue("?", CDbl(txtAmount.Text))
-        cmdLine.Parameters.AddWithValue("?", Method())
-        cmdLine.Parameters.AddWithValue("?", txtChqDate.Text)
-        cmdLine.Parameters.AddWithValue("?", txtBank.Text)
-        cmdLine.Parameters.AddWithValue("?", txtFor.Text)
-        cmdLine.Connection = Conn
-        cmdLine.ExecuteNonQuery()
+        Dim nr As Integer = AddVoucher(strTable, strNr, CDate(txtDate.Text), CInt(lblNo.Text))
+        AddLine(nr, strType, CDbl(txtAmount.Text), Method(), txtChqDate.Text, txtBank.Text, txtFor.Text)
         GetReceipts()
         cboRec.SelectedItem = nr
         MessageBox.Show("تم حفظ السند رقم " & nr, "حفظ", MessageBoxButtons.OK, MessageBoxIcon.Information)

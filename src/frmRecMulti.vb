@@ -55,27 +55,9 @@ Public Class frmRecMulti
                 Exit Sub
             End If
         Next
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "INSERT INTO tblRec (fldDate, fldCus, fldUser) VALUES (?, ?, ?)"
-        cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))
-        cmd.Parameters.AddWithValue("?", CInt(lblNo.Text))
-        cmd.Parameters.AddWithValue("?", strUser)
-        cmd.Connection = Conn
-        cmd.ExecuteNonQuery()
-        Dim cmdNr As New OleDbCommand
-        cmdNr.CommandText = "SELECT MAX(fldRec) FROM tblRec"
-        cmdNr.Connection = Conn
-        Dim nr As Integer = cmdNr.ExecuteScalar()
+        Dim nr As Integer = AddVoucher("tblRec", "fldRec", CDate(txtDate.Text), CInt(lblNo.Text))
         For Each r As DataRow In dtLines.Rows
-            Dim cmdLine As New OleDbCommand
-            cmdLine.CommandText = "INSERT INTO tblLine (fldNr, fldType, fldAmount, fldMethod, fldChqDate, fldBank, fldDetails) VALUES (?, 'REC', ?, ?, ?, ?, ?)"
-            cmdLine.Parameters.AddWithValue("?", nr)
-            cmdLine.Parameters.AddWithValue("?", CDbl(r(0)))
-            For i As Integer = 1 To 4
-                cmdLine.Parameters.AddWithValue("?", Convert.ToString(r(i)))
-            Next
-            cmdLine.Connection = Conn
-            cmdLine.ExecuteNonQuery()
+            AddLine(nr, "REC", CDbl(r(0)), Convert.ToString(r(1)), Convert.ToString(r(2)), Convert.ToString(r(3)), Convert.ToString(r(4)))
         Next
         dtLines.Clear()
         lblRec.Text = nr

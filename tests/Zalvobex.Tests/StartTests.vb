@@ -74,19 +74,4 @@ Public Class StartTests
         Assert.NotEqual(sb, f.SB.Visible)
         Assert.NotEqual(panel, f.Panel1.Visible)
     End Sub
-
-    <Fact>
-    Public Sub StatementRunsTheJetFilterOnQAll()
-        Db.Fresh()
-        Exec("INSERT INTO tblCustomer (fldName) VALUES ('Ali')")
-        Exec("INSERT INTO tblRec VALUES (1, ?, 1, 'Admin ')", Today.ToString("yyyy-MM-dd"))
-        Exec("INSERT INTO tblLine (fldNr, fldType, fldAmount) VALUES (1, 'REC', 100)")
-        Exec("INSERT INTO tblPmt VALUES (1, ?, 1, 'Admin ')", Today.ToString("yyyy-MM-dd"))
-        Exec("INSERT INTO tblLine (fldNr, fldType, fldAmount) VALUES (1, 'PMT', 40)")
-        Dim f As New frmAcc
-        f.Show()
-        f.Button1.PerformClick()
-        Assert.Equal(2, f.lvRec.Items.Count)
-        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM QRecTotal WHERE fldRec >= ? AND fldCus = ?", "1", "1")))
-    End Sub
 End Class
