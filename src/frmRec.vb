@@ -632,7 +632,7 @@ Partial Public Class frmRec
     End Sub
 
     ''' <summary>
-    ''' Lists the chosen customer's receipt numbers in cboRec; DsRecA1 keeps their rows.
+    ''' Lists the numbers of the chosen customer's vouchers in cboRec; DsRecA1 keeps their rows.
     ''' </summary>
     Private Sub GetReceipts()
         On Error Resume Next
