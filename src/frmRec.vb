@@ -609,7 +609,6 @@ Partial Public Class frmRec
         cboMethod.Items.Add("نقدا")
         cboMethod.Items.Add("شيك")
         cboMethod.SelectedIndex = 0
-        GetReceipts()
     End Sub
 
     ''' <summary>
