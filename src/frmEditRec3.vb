@@ -108,6 +108,10 @@ Public Class frmEditRec3
                 Exit Sub
             End If
         Next
+        If Not IsDate(txtDate.Text) Then
+            MessageBox.Show(Msg("يرجى كتابة التاريخ بصيغة صحيحة", "Please type a valid date"), Msg("خطأ", "Error"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Dim cmd As New OleDbCommand
         cmd.CommandText = "UPDATE " & strTable & " SET fldDate = ?, fldCus = ? WHERE " & strNr & " = ?"
         cmd.Parameters.AddWithValue("?", CDate(txtDate.Text))

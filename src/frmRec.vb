@@ -613,7 +613,8 @@ Partial Public Class frmRec
 
     ''' <summary>
     ''' Reloads the customers, in name order, into a new dsCus and binds cboName, lblNo and dgCus
-    ''' to it: Mono's bound controls do not follow a table that is cleared and filled again.
+    ''' to it: Mono's bound controls do not follow a table that is cleared and filled again. dgCus
+    ''' keeps a position of its own, so the combo's choice does not move the hidden panel's grid.
     ''' </summary>
     Private Sub GetCustomers()
         dsCus = New DataSet
@@ -627,16 +628,19 @@ Partial Public Class frmRec
         cboName.DisplayMember = "fldName"
         lblNo.DataBindings.Clear()
         lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
-        dgCus.DataSource = dsCus.Tables("tblCustomer")
+        dgCus.SetDataBinding(dsCus, "tblCustomer")
     End Sub
 
     ''' <summary>
     ''' Lists the numbers of the chosen customer's vouchers in cboRec; DsRecA1 keeps their rows.
+    ''' Another customer starts a new, unsaved voucher.
     ''' </summary>
     Private Sub GetReceipts()
         On Error Resume Next
         DsRecA1.Clear()
         cboRec.Items.Clear()
+        cboRec.Text = ""
+        blnSave = False
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT " & strNr & " AS fldRec, fldDate, fldCus, fldUser FROM " & strTable & " WHERE fldCus = ?"
         cmd.Parameters.AddWithValue("?", dsCus.Tables(0).Rows(cboName.SelectedIndex)("fldCus"))
@@ -722,6 +726,10 @@ Partial Public Class frmRec
         End If
         If Not IsNumeric(txtAmount.Text) Then
             MessageBox.Show("يرجى كاتبة المبلغ بصيغة ارقام", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If Not IsDate(txtDate.Text) Then
+            MessageBox.Show("يرجى كتابة التاريخ بصيغة صحيحة", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
         If blnSave Then

@@ -55,6 +55,10 @@ Public Class frmRecMulti
                 Exit Sub
             End If
         Next
+        If Not IsDate(txtDate.Text) Then
+            MessageBox.Show("يرجى كتابة التاريخ بصيغة صحيحة", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Dim nr As Integer = AddVoucher("tblRec", "fldRec", CDate(txtDate.Text), CInt(lblNo.Text))
         For Each r As DataRow In dtLines.Rows
             AddLine(nr, "REC", CDbl(r(0)), Convert.ToString(r(1)), Convert.ToString(r(2)), Convert.ToString(r(3)), Convert.ToString(r(4)))

@@ -73,8 +73,11 @@ Public Module Db
                                Next
                            End Sub
         t.Start()
-        act()
-        t.Stop()
+        Try
+            act()
+        Finally
+            t.Stop()
+        End Try
         Return seen.Select(Function(f) f.Text).ToList()
     End Function
 

@@ -55,6 +55,9 @@ Public Class EditTests
         f.btnFind.PerformClick()
         f.dtLines.Rows(0)(0) = "lots"
         Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
+        f.dtLines.Rows(0)(0) = "310"
+        f.txtDate.Text = "2026-02-30"
+        Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
         Assert.False(isSaved)
         Assert.Equal(300.0, Exec("SELECT SumOffldAmount FROM QRecTotal WHERE fldRec = 2"))
     End Sub

@@ -34,6 +34,9 @@ Public Class RecMultiTests
         f.dtLines.Rows.Add("ten")
         Assert.Equal("AED 100.00", f.lblTotal.Text)
         Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
+        f.dtLines.Rows(1)(0) = "5"
+        f.txtDate.Text = "30/12/2026"
+        Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
         Assert.Equal({"طباعة"}, Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(0L, Exec("SELECT COUNT(*) FROM tblRec"))
         Assert.Equal(0L, Exec("SELECT COUNT(*) FROM tblLine"))

@@ -83,8 +83,29 @@ Public Class RecTests
         Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
         f.txtAmount.Text = "ten"
         Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
+        f.txtAmount.Text = "10"
+        f.txtDate.Text = "2026-13-45"
+        Assert.Equal({"خطأ"}, Modal(Sub() f.btnSave.PerformClick()))
         Assert.Equal(0L, Exec("SELECT COUNT(*) FROM tblRec"))
         Assert.Equal(0L, Exec("SELECT COUNT(*) FROM tblLine"))
+    End Sub
+
+    <Fact>
+    Public Sub AnotherCustomerStartsANewVoucherAndLeavesThePanelsGridAlone()
+        Dim f As frmRec = Open()
+        AddCustomer(f, "Omar")
+        AddCustomer(f, "Zaid")
+        f.btnCloseCus.PerformClick()
+        f.cboName.SelectedIndex = 0
+        f.txtAmount.Text = "80"
+        Save(f)
+        f.cboName.SelectedIndex = 1
+        Assert.Equal("2", f.lblNo.Text)
+        Assert.Equal(0, f.BindingContext(f.dgCus.DataSource, f.dgCus.DataMember).Position)
+        Assert.Equal("", f.cboRec.Text)
+        Assert.Equal({"طباعة"}, Modal(Sub() f.btnPrint.PerformClick()))
+        Save(f)
+        Assert.Equal(1L, Exec("SELECT COUNT(*) FROM tblRec WHERE fldCus = 2"))
     End Sub
 
     <Fact>
