@@ -91,10 +91,13 @@ Public Class frmEditRec3
         daLine.SelectCommand = cmdLine
         Dim dsLine As New DataSet
         daLine.Fill(dsLine, strDetail)
+        ' Off the grid while refilled: Mono's DataGrid writes a cell left in edit into the new first row.
+        dg.DataSource = Nothing
         dtLines.Clear()
         For Each l As DataRow In dsLine.Tables(0).Rows
             dtLines.Rows.Add(Convert.ToString(l("fldAmount")), Convert.ToString(l("fldMethod")), Convert.ToString(l("fldChqDate")), Convert.ToString(l("fldBank")), Convert.ToString(l("fldDetails")))
         Next
+        dg.DataSource = dtLines
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click

@@ -81,6 +81,16 @@ Public Module Db
         Return seen.Select(Function(f) f.Text).ToList()
     End Function
 
+    ' Types text into a grid's current cell and presses Tab, through the cell's text box as the
+    ' keyboard does.
+    Public Sub TypeInCell(ByVal dg As DataGrid, ByVal text As String)
+        Dim box As TextBox = dg.Controls.OfType(Of TextBox)().First(Function(t) t.Visible)
+        Dim wnd As Reflection.MethodInfo = GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        For Each m As Message In text.Select(Function(c) Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)).Concat({Message.Create(box.Handle, &H100, New IntPtr(9), IntPtr.Zero), Message.Create(box.Handle, &H102, New IntPtr(9), IntPtr.Zero)})
+            wnd.Invoke(box, New Object() {m})
+        Next
+    End Sub
+
     ' Rows a DataGrid shows.
     Public Function Rows(ByVal dg As DataGrid) As Integer
         Return dg.BindingContext(dg.DataSource, dg.DataMember).Count

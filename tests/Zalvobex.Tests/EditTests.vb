@@ -46,6 +46,23 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub AFindShowsOnlyTheStoredLinesWhateverWasTyped()
+        Dim f As frmEditRec3 = OpenArabic()
+        For Each reopen As Boolean In {False, True}
+            f.txtNo.Text = "1"
+            f.btnFind.PerformClick()
+            f.dg.CurrentCell = New DataGridCell(0, 0)
+            TypeInCell(f.dg, "777")
+            If reopen Then f.btnClose.PerformClick() : OpenArabic()
+            f.txtNo.Text = "2"
+            f.btnFind.PerformClick()
+            Assert.Equal("300", f.dtLines.Rows(0)(0))
+        Next
+        Assert.Equal({"حفظ"}, Modal(Sub() f.btnSave.PerformClick()))
+        Assert.Equal(300.0, Exec("SELECT SumOffldAmount FROM QRecTotal WHERE fldRec = 2"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnUnknownNumberAndANonNumericAmount()
         Dim f As frmEditRec3 = OpenArabic()
         f.txtNo.Text = "99"
