@@ -173,13 +173,12 @@ Partial Public Class frmArchive
         tmpCmd2.Connection = Conn
         Dim tmpDa As New OleDb.OleDbDataAdapter
         tmpDa.SelectCommand = tmpCmd2
-        Dim tmpDS As New DataSet
+        Dim tmpDS As DataSet = dg.DataSource
+        tmpDS.Clear()
         tmpDa.Fill(tmpDS, "QRecYear")
 
-        ' The new DataSet keeps the table name "QRecYear", so the style set up at load still
-        ' applies after a reload. Renaming it in Fill would lose the headers and widths.
-        dg.DataSource = tmpDS
-        dg.DataMember = "QRecYear"
+        ' The grid's own DataSet is filled again, so the style set up at load still applies: under
+        ' Mono binding the grid anew loses it, as renaming the table in Fill would.
 
 
     End Sub
@@ -197,11 +196,9 @@ Partial Public Class frmArchive
         tmpCmd2.Connection = Conn
         Dim tmpDa As New OleDb.OleDbDataAdapter
         tmpDa.SelectCommand = tmpCmd2
-        Dim tmpDS As New DataSet
+        Dim tmpDS As DataSet = dgP.DataSource
+        tmpDS.Clear()
         tmpDa.Fill(tmpDS, "QPmtYear")
-
-        dgP.DataSource = tmpDS
-        dgP.DataMember = "QPmtYear"
 
 
 

@@ -151,12 +151,11 @@ Public Class frmArchiveE
         cmr.Connection = Conn
         Dim dar As New OleDb.OleDbDataAdapter
         dar.SelectCommand = cmr
-        Dim ds As New DataSet
+        Dim ds As DataSet = Me.dg.DataSource
+        ds.Clear()
         dar.Fill(ds, "QRecYear")
-        ' Each year swaps in a new DataSet with the same table name, so the style set at load
-        ' still applies and headers and widths survive the change.
-        Me.dg.DataSource = ds
-        Me.dg.DataMember = "QRecYear"
+        ' Each year refills the grid's own DataSet, so the style set at load still applies and
+        ' headers and widths survive the change; under Mono binding the grid anew loses them.
 
     End Sub
 
@@ -174,9 +173,8 @@ Public Class frmArchiveE
         cmp.Connection = Conn
         Dim darp As New OleDb.OleDbDataAdapter
         darp.SelectCommand = cmp
-        Dim dsP As New DataSet
+        Dim dsP As DataSet = Me.dgP.DataSource
+        dsP.Clear()
         darp.Fill(dsP, "QPmtYear")
-        Me.dgP.DataSource = dsP
-        Me.dgP.DataMember = "QPmtYear"
     End Sub
 End Class

@@ -14,6 +14,13 @@ Public Class frmCalc
             MessageBox.Show("يرجى كاتبة المبلغ بصيغة ارقام", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
+        ' Rows 3 and 4 are emptied first, so a split into fewer payments leaves none of an earlier one.
+        lblNo3.Text = ""
+        lblNo4.Text = ""
+        lblDate3.Text = ""
+        lblDate4.Text = ""
+        lblAmt3.Text = ""
+        lblAmt4.Text = ""
         ' Indexes 0, 1 and 2 mean two, three and four payments, spaced 6, 4 and 3 months apart.
         Select Case cboPmt.SelectedIndex
             Case 0

@@ -32,15 +32,17 @@ Public Class frmQDetailedE
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
+        ' Clears the previous receipt's lines, date, user and total when another customer is
+        ' picked, before the bound combo shows the first receipt's.
+        DSii.Clear()
+        lblDate.Text = ""
+        lblUser.Text = ""
+        lblTotal.Text = ""
         ' Fill adds to existing rows, so the previous customer's receipts are cleared first.
         dsR.Clear()
         da.Fill(dsR, "tblRec")
         cboRec.DataSource = dsR.Tables("tblRec")
         cboRec.DisplayMember = "fldRec"
-        ' Clears the previous receipt's lines, date and user when another customer is picked.
-        DSii.Clear()
-        lblDate.Text = ""
-        lblUser.Text = ""
     End Sub
 
     Private Sub cboRec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRec.SelectedIndexChanged

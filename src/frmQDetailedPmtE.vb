@@ -125,16 +125,18 @@ Partial Public Class frmQDetailedPmtE
         Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
         da.SelectCommand = cmd
 
+        DSii.Clear()
+        lblDate.Text = ""
+        lblUser.Text = ""
+        lblTotal.Text = ""
+
         ' Cleared before Fill for the same reason as DSii, so one customer's vouchers do not pile
         ' up on the next.
         dsP.Clear()
         da.Fill(dsP, "tblPmt")
-        cboPmt.DataSource = dsP.Tables("tblPmt")
+        ' DisplayMember first, so the first voucher is looked up by its number.
         cboPmt.DisplayMember = "fldPmt"
-
-        DSii.Clear()
-        lblDate.Text = ""
-        lblUser.Text = ""
+        cboPmt.DataSource = dsP.Tables("tblPmt")
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -127,6 +127,7 @@ Public Class frmQPmtE
 
         dsByCus.Clear()
         dsByUser.Clear()
+        blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
         dsByNr.Clear()
         ' Load opens in customer mode to match the designer, where gbCus is the only visible
@@ -352,6 +353,7 @@ Public Class frmQPmtE
 
     Private Sub cboUser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
         On Error Resume Next
+        blnUser = True
 
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -497,6 +499,7 @@ Public Class frmQPmtE
 
     Private Sub cboMonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMonth.SelectedIndexChanged
         On Error Resume Next
+        blnMonth = True
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM QPmtTotal WHERE  fldD = ?"
         ' cboMonth holds the strings "1" to "12", so fldD is compared with a month number.
@@ -1132,7 +1135,8 @@ Public Class frmQPmtE
         On Error Resume Next
         Dim i As Integer
 
-        ' blnUser, like blnCus and blnMonth, is set True in the combo's LostFocus handler.
+        ' blnUser, like blnCus and blnMonth, is set True in the combo's LostFocus handler, and also
+        ' where the user is chosen.
         If Me.blnUser = False Then
             MessageBox.Show("Please Select User First", "Select User", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

@@ -51,8 +51,8 @@ Public Class frmQRec
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' Set to True when the matching combo loses focus and never cleared in this form. The print
-    ''' buttons refuse to preview until it is True.
+    ''' Set to True when the matching combo loses focus, blnUser and blnMonth also when their choice
+    ''' is made, and never cleared after Load. The print buttons refuse to preview until it is True.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -184,6 +184,7 @@ Public Class frmQRec
         ' which fill these sets, so clearing here opens the form with no results.
         dsByCus.Clear()
         dsByUser.Clear()
+        blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
         dsByNr.Clear()
 
@@ -203,6 +204,7 @@ Public Class frmQRec
     ''' </summary>
     Private Sub cboUser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
         On Error Resume Next
+        blnUser = True
 
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -421,6 +423,7 @@ Public Class frmQRec
 
             Dim IntC As Integer
             For IntC = 0 To dsByNr.Tables(0).Rows.Count - 1
+                Total += dsByNr.Tables(0).Rows(IntC).Item("SumOffldAmount")
             Next
             lblTotal.Text = Total.ToString(strCur & " ###,###,###.00")
 
@@ -541,6 +544,7 @@ Public Class frmQRec
     ''' </summary>
     Private Sub cboMonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMonth.SelectedIndexChanged
         On Error Resume Next
+        blnMonth = True
         Dim cmRecTable As New OleDb.OleDbCommand
         cmRecTable.CommandText = "SELECT * FROM QRecTotal WHERE  fldD =" & cboMonth.Text
         cmRecTable.Connection = Conn

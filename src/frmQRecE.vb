@@ -30,8 +30,8 @@ Public Class frmQRecE
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' Print gates. Each becomes True through a combo losing focus or a range search, and nothing
-    ''' in this form sets one back to False.
+    ''' Print gates. Each becomes True through a combo losing focus or a range search, blnUser and
+    ''' blnMonth also through their combo's choice, and nothing after Load sets one back to False.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -166,6 +166,7 @@ Public Class frmQRecE
         'Clear Data Sets
         dsByCus.Clear()
         dsByUser.Clear()
+        blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
         dsByNr.Clear()
         'Display Statistics Groupbox As Default
@@ -190,6 +191,7 @@ Public Class frmQRecE
 
     Private Sub cboMonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMonth.SelectedIndexChanged
         On Error Resume Next
+        blnMonth = True
         Dim sqlD As New OleDbCommand()
         sqlD.CommandText = "SELECT * FROM QRecTotal WHERE  fldD = ?"
         ' cboMonth is a DropDownList of "1" to "12", so CInt always gets a month number here,
@@ -450,6 +452,7 @@ Public Class frmQRecE
 
     Private Sub cboUser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
         On Error Resume Next
+        blnUser = True
         lblTotal.Text = ""
         lblCount.Text = ""
         'Get Details From QRecTotal

@@ -48,8 +48,9 @@ Public Class frmQPmt
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' These flags are set by the LostFocus handlers, and blnNr by btnNr_Click. The print buttons
-    ''' refuse to preview while their flag is False.
+    ''' These flags are set by the LostFocus handlers, blnUser and blnMonth also where their combo's
+    ''' choice is made, and blnNr by btnNr_Click. The print buttons refuse to preview while their
+    ''' flag is False.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -93,6 +94,7 @@ Public Class frmQPmt
         ' ppd.Document = pdCus.
         dsByCus.Clear()
         dsByUser.Clear()
+        blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
         dsByNr.Clear()
         btnCus.BackColor = Color.LightBlue
@@ -232,6 +234,7 @@ Public Class frmQPmt
 
     Private Sub cboUser_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUser.SelectedIndexChanged
         On Error Resume Next
+        blnUser = True
         lblTotal.Text = ""
         lblCount.Text = ""
         Dim cmd As New OleDbCommand
@@ -300,6 +303,7 @@ Public Class frmQPmt
 
     Private Sub cboMonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMonth.SelectedIndexChanged
         On Error Resume Next
+        blnMonth = True
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM QPmtTotal WHERE  fldD = ?"
         ' cboMonth holds the strings "1" to "12", so fldD is compared with a month number from 1

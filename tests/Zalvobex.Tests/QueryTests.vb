@@ -33,6 +33,26 @@ Public Class QueryTests
         f.txtTo.Text = "2"
         f.btnNr.PerformClick()
         Assert.Equal(2, Rows(f.dg))
+        Assert.Contains("450.00", f.lblTotal.Text)
+    End Sub
+
+    ' A user or a month chosen with the mouse unlocks its print, whatever the focus did; the
+    ' user that binding shows at load does not.
+    <Fact>
+    Public Sub UserAndMonthPrintsFollowTheChoice()
+        For Each f As Form In New Form() {New frmQRec, New frmQRecE, New frmQPmt, New frmQPmtE}
+            f.Show()
+            Dim c As Func(Of String, Control) = Function(name) f.Controls.Find(name, True).Single()
+            Dim refusals As String() = {"تحديد المستخدم", "تحديد الشهر", "Select User", "Select Month"}
+            CType(c("btnUser"), Button).PerformClick()
+            Assert.Contains(Modal(Sub() CType(c("btnPrintU"), Button).PerformClick()).Single(), refusals)
+            Raise(c("cboUser"), "SelectedIndexChanged")
+            Dim titles As List(Of String) = Modal(Sub() CType(c("btnPrintU"), Button).PerformClick())
+            CType(c("btnDate"), Button).PerformClick()
+            Raise(c("cboMonth"), "SelectedIndexChanged")
+            titles.AddRange(Modal(Sub() CType(c(If(TypeOf f Is frmQRecE, "btnM", "btnPrintM")), Button).PerformClick()))
+            Assert.Equal(2, titles.Except(refusals).Count())
+        Next
     End Sub
 
     <Fact>
@@ -148,10 +168,12 @@ Public Class QueryTests
         Assert.Equal(2, Rows(f.dg))
         f.cboYearR.SelectedIndex = 1
         Assert.Equal(1, Rows(f.dg))
+        Assert.Equal("Ali", f.dg(0, 2))
         Dim en As New frmArchiveE
         en.Show()
         en.cboYearP.SelectedIndex = 0
         Assert.Equal(1, Rows(en.dgP))
+        Assert.Equal("Ali", en.dgP(0, 2))
     End Sub
 
     <Fact>
@@ -167,17 +189,19 @@ Public Class QueryTests
         Dim f As New frmQDetailedE
         f.Show()
         f.cboName.SelectedIndex = 1
+        Assert.Equal(1, Rows(f.dg))
+        Assert.Contains("300.00", f.lblTotal.Text)
         f.cboName.SelectedIndex = 0
         Assert.Equal(2, f.cboRec.Items.Count)
-        f.cboRec.SelectedIndex = 1
-        f.cboRec.SelectedIndex = 0
         Assert.Equal(2, Rows(f.dg))
+        Assert.NotEqual("", f.lblDate.Text)
         Dim p As New frmQDetailedPmtE
         p.Show()
         p.cboName.SelectedIndex = 1
+        Assert.DoesNotContain("40.00", p.lblTotal.Text)
         p.cboName.SelectedIndex = 0
-        Raise(p.cboPmt, "SelectedIndexChanged")
         Assert.Equal(1, Rows(p.dg))
+        Assert.Contains("40.00", p.lblTotal.Text)
     End Sub
 End Class
 
@@ -187,10 +211,13 @@ Public Class CalcTests
         Dim f As New frmCalc
         f.Show()
         f.txtAmount.Text = "1200"
+        f.cboPmt.SelectedIndex = 2
+        f.btnCount.PerformClick()
         f.cboPmt.SelectedIndex = 1
         f.dtpDate.Value = New Date(2026, 1, 31)
         f.btnCount.PerformClick()
         Assert.Equal("400.00", f.lblAmt3.Text)
+        Assert.Equal("", f.lblAmt4.Text)
         Assert.Equal(New Date(2026, 9, 30).ToShortDateString, f.lblDate3.Text)
     End Sub
 
