@@ -57,6 +57,21 @@ Module Module1
         cmd.Connection = Conn
         cmd.ExecuteNonQuery()
     End Sub
+
+    ''' <summary>
+    ''' The customers in name order, as table tblCustomer of a new DataSet, for the entry forms'
+    ''' customer combos.
+    ''' </summary>
+    Public Function Customers() As DataSet
+        Dim cmd As New OleDbCommand
+        cmd.CommandText = "SELECT * FROM tblCustomer ORDER BY fldName"
+        cmd.Connection = Conn
+        Dim da As New OleDbDataAdapter
+        da.SelectCommand = cmd
+        Dim ds As New DataSet
+        da.Fill(ds, "tblCustomer")
+        Return ds
+    End Function
     'Begin functions
     Public Sub G(ByVal lbl As Windows.Forms.Label)
         lbl.BackColor = Drawing.Color.LightSteelBlue

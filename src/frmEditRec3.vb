@@ -5,7 +5,7 @@
 ''' instance only hides it; each showing reloads its data.
 ''' </summary>
 Public Class frmEditRec3
-    Dim dsCus As New DataSet
+    Dim dsCus As DataSet
     Friend dtLines As New DataTable("tblLine")
     ''' <summary>
     ''' The number of the voucher on screen; 0 while none is.
@@ -42,13 +42,7 @@ Public Class frmEditRec3
             Next
             dg.DataSource = dtLines
         End If
-        dsCus = New DataSet
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "SELECT fldCus, fldName FROM tblCustomer ORDER BY fldName ASC"
-        cmd.Connection = Conn
-        Dim da As New OleDbDataAdapter
-        da.SelectCommand = cmd
-        da.Fill(dsCus, "tblCustomer")
+        dsCus = Customers()
         cboName.DataSource = dsCus.Tables("tblCustomer")
         cboName.DisplayMember = "fldName"
         lngNr = 0

@@ -617,13 +617,7 @@ Partial Public Class frmRec
     ''' keeps a position of its own, so the combo's choice does not move the hidden panel's grid.
     ''' </summary>
     Private Sub GetCustomers()
-        dsCus = New DataSet
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "SELECT * FROM tblCustomer ORDER BY fldName"
-        cmd.Connection = Conn
-        Dim da As New OleDbDataAdapter
-        da.SelectCommand = cmd
-        da.Fill(dsCus, "tblCustomer")
+        dsCus = Customers()
         cboName.DataSource = dsCus.Tables("tblCustomer")
         cboName.DisplayMember = "fldName"
         lblNo.DataBindings.Clear()

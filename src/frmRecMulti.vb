@@ -2,7 +2,7 @@
 ''' A receipt with several lines: one tblRec row and a REC line in tblLine for each grid row.
 ''' </summary>
 Public Class frmRecMulti
-    Dim dsCus As New DataSet
+    Dim dsCus As DataSet
     ''' <summary>
     ''' The lines typed in dg, in tblLine's order: amount, cash or cheque number, cheque date,
     ''' bank, details.
@@ -11,12 +11,7 @@ Public Class frmRecMulti
 
     Private Sub frmRecMulti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
-        Dim cmd As New OleDbCommand
-        cmd.CommandText = "SELECT fldCus, fldName FROM tblCustomer ORDER BY fldName ASC"
-        cmd.Connection = Conn
-        Dim da As New OleDbDataAdapter
-        da.SelectCommand = cmd
-        da.Fill(dsCus, "tblCustomer")
+        dsCus = Customers()
         cboName.DataSource = dsCus.Tables("tblCustomer")
         cboName.DisplayMember = "fldName"
         lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
