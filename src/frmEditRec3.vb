@@ -94,6 +94,14 @@ Public Class frmEditRec3
         dg.DataSource = dtLines
     End Sub
 
+    ''' <summary>
+    ''' Adds the new row at the end before Mono's DataGrid edits it, as frmRecMulti's dg_Enter does,
+    ''' so the first value typed into a line added there is kept.
+    ''' </summary>
+    Private Sub dg_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dg.Enter
+        dg.CurrentCell = dg.CurrentCell
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If lngNr = 0 Then
             MessageBox.Show(Msg("رقم السند غير موجود", "Voucher not found"), Msg("رقم السند", "Voucher No."), MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -92,10 +92,10 @@ Partial Public Class frmRec
 
     Private Sub dgCus_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgCus.CurrentCellChanged
         On Error Resume Next
-        ' SelectedIndex is used directly as the row index, so the combo items must be in the same
-        ' order as the rows of dsCus.Tables(0). With no selection the index is -1, and the error
-        ' this raises is skipped, so the label keeps its old text.
-        lblNo.Text = dsCus.Tables(0).Rows(cboName.SelectedIndex).Item("fldCus")
+        ' SelectedIndex indexes the table's view, which a click on the grid's column header sorts.
+        ' With no selection the index is -1, and the error this raises is skipped, so the label
+        ' keeps its old text.
+        lblNo.Text = dsCus.Tables(0).DefaultView(cboName.SelectedIndex).Item("fldCus")
     End Sub
 
     Private Sub cboMethod_GiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs)

@@ -613,8 +613,10 @@ Partial Public Class frmRec
 
     ''' <summary>
     ''' Reloads the customers, in name order, into a new dsCus and binds cboName, lblNo and dgCus
-    ''' to it: Mono's bound controls do not follow a table that is cleared and filled again. dgCus
-    ''' keeps a position of its own, so the combo's choice does not move the hidden panel's grid.
+    ''' to it: Mono's bound controls do not follow a table that is cleared and filled again. They
+    ''' share one position, so a row clicked in the panel's grid chooses that customer. Mono's
+    ''' DataGrid cannot follow a position before it has a window, which the grid of a panel never
+    ''' shown lacks, so its window is made first.
     ''' </summary>
     Private Sub GetCustomers()
         dsCus = Customers()
@@ -622,7 +624,8 @@ Partial Public Class frmRec
         cboName.DisplayMember = "fldName"
         lblNo.DataBindings.Clear()
         lblNo.DataBindings.Add(New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus"))
-        dgCus.SetDataBinding(dsCus, "tblCustomer")
+        Dim h As IntPtr = dgCus.Handle
+        dgCus.DataSource = dsCus.Tables("tblCustomer")
     End Sub
 
     ''' <summary>
@@ -637,7 +640,7 @@ Partial Public Class frmRec
         blnSave = False
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT " & strNr & " AS fldRec, fldDate, fldCus, fldUser FROM " & strTable & " WHERE fldCus = ?"
-        cmd.Parameters.AddWithValue("?", dsCus.Tables(0).Rows(cboName.SelectedIndex)("fldCus"))
+        cmd.Parameters.AddWithValue("?", dsCus.Tables(0).DefaultView(cboName.SelectedIndex)("fldCus"))
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd

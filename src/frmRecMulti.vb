@@ -30,6 +30,14 @@ Public Class frmRecMulti
         lblTotal.Text = total.ToString(strCur & " ###,###,###.00")
     End Sub
 
+    ''' <summary>
+    ''' Entering the grid edits its current cell. On the new row at the end, Mono's DataGrid would
+    ''' edit a row not yet added and drop the first value typed; setting the cell adds that row first.
+    ''' </summary>
+    Private Sub dg_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles dg.Enter
+        dg.CurrentCell = dg.CurrentCell
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If cboName.SelectedIndex = -1 Or lblNo.Text = "" Then
             MessageBox.Show("يرجى اختيار اسم العميل", "تحديد العميل", MessageBoxButtons.OK, MessageBoxIcon.Error)

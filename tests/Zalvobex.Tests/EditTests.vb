@@ -63,6 +63,22 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub ALineAddedAtTheEndKeepsTheFirstValueTyped()
+        Dim f As frmEditRec3 = OpenArabic()
+        f.txtNo.Text = "2"
+        f.btnFind.PerformClick()
+        ' The new row, left and entered again.
+        f.dg.CurrentCell = New DataGridCell(1, 0)
+        Raise(f.dg, "Leave")
+        Raise(f.dg, "Enter")
+        TypeInCell(f.dg, "66")
+        TypeInCell(f.dg, "cash")
+        Raise(f.dg, "Leave")
+        Assert.Equal({"حفظ"}, Modal(Sub() f.btnSave.PerformClick()))
+        Assert.Equal(366.0, Exec("SELECT SumOffldAmount FROM QRecTotal WHERE fldRec = 2"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesAnUnknownNumberAndANonNumericAmount()
         Dim f As frmEditRec3 = OpenArabic()
         f.txtNo.Text = "99"

@@ -28,6 +28,19 @@ Public Class RecMultiTests
     End Sub
 
     <Fact>
+    Public Sub TheFirstAmountTypedIntoTheNewRowIsKept()
+        ' On the fresh form, then on the first line after a save.
+        For Each amount As String In {"1500", "200"}
+            Raise(f.dg, "Enter")
+            TypeInCell(f.dg, amount)
+            TypeInCell(f.dg, "cash")
+            Raise(f.dg, "Leave")
+            Assert.Equal({"حفظ"}, Modal(Sub() f.btnSave.PerformClick()))
+        Next
+        Assert.Equal("1500.0|200.0", Exec("SELECT group_concat(fldAmount, '|') FROM tblLine"))
+    End Sub
+
+    <Fact>
     Public Sub RefusesNoLineAndANonNumericAmount()
         Assert.Equal({"سطور السند"}, Modal(Sub() f.btnSave.PerformClick()))
         f.dtLines.Rows.Add("100")

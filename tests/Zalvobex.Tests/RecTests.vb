@@ -91,21 +91,27 @@ Public Class RecTests
     End Sub
 
     <Fact>
-    Public Sub AnotherCustomerStartsANewVoucherAndLeavesThePanelsGridAlone()
+    Public Sub TheComboOrARowClickedInThePanelsGridChoosesTheCustomerForANewVoucher()
+        Exec("INSERT INTO tblCustomer (fldName) VALUES ('Omar'), ('Zaid'), ('Amal')")
         Dim f As frmRec = Open()
-        AddCustomer(f, "Omar")
-        AddCustomer(f, "Zaid")
-        f.btnCloseCus.PerformClick()
-        f.cboName.SelectedIndex = 0
+        ' Chosen before the panel, and so its grid, was ever shown.
+        f.cboName.SelectedIndex = 1
         f.txtAmount.Text = "80"
         Save(f)
-        f.cboName.SelectedIndex = 1
+        f.btnFind.PerformClick()
+        f.dgCus.CurrentCell = New DataGridCell(2, 1)
+        Assert.Equal("Zaid", f.cboName.Text)
         Assert.Equal("2", f.lblNo.Text)
-        Assert.Equal(0, f.BindingContext(f.dgCus.DataSource, f.dgCus.DataMember).Position)
         Assert.Equal("", f.cboRec.Text)
         Assert.Equal({"طباعة"}, Modal(Sub() f.btnPrint.PerformClick()))
+        ' Sorted by number, as a click on the column's header sorts it: Omar, Zaid, Amal.
+        CType(f.dgCus.DataSource, DataTable).DefaultView.Sort = "fldCus"
+        f.dgCus.CurrentCell = New DataGridCell(0, 1)
+        Assert.Equal("1", f.lblNo.Text)
+        Assert.Equal(1, f.cboRec.Items.Count)
+        f.dgCus.CurrentCell = New DataGridCell(2, 1)
         Save(f)
-        Assert.Equal(1L, Exec("SELECT COUNT(*) FROM tblRec WHERE fldCus = 2"))
+        Assert.Equal("1,3", Exec("SELECT group_concat(fldCus) FROM tblRec"))
     End Sub
 
     <Fact>
