@@ -38,7 +38,9 @@ Public Class frmQDetailedE
         lblDate.Text = ""
         lblUser.Text = ""
         lblTotal.Text = ""
-        ' Fill adds to existing rows, so the previous customer's receipts are cleared first.
+        ' Fill adds to existing rows, so the previous customer's receipts are cleared first, with
+        ' the combo off the table: Mono's bound combo drops its choice while the rows are added.
+        cboRec.DataSource = Nothing
         dsR.Clear()
         da.Fill(dsR, "tblRec")
         cboRec.DataSource = dsR.Tables("tblRec")

@@ -131,7 +131,8 @@ Partial Public Class frmQDetailedPmtE
         lblTotal.Text = ""
 
         ' Cleared before Fill for the same reason as DSii, so one customer's vouchers do not pile
-        ' up on the next.
+        ' up on the next, with the combo off the table as in frmQDetailedE.
+        cboPmt.DataSource = Nothing
         dsP.Clear()
         da.Fill(dsP, "tblPmt")
         ' DisplayMember first, so the first voucher is looked up by its number.

@@ -126,6 +126,7 @@ Public Class frmQPmtE
         cboUser.DisplayMember = "fldUser"
 
         dsByCus.Clear()
+        blnCus = False ' The binding above ran the customer search; no customer is chosen yet.
         dsByUser.Clear()
         blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
@@ -259,6 +260,7 @@ Public Class frmQPmtE
 
     Private Sub cboCus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCus.SelectedIndexChanged
         On Error Resume Next
+        blnCus = True
         ' lblNo carries the selected customer's fldCus, and the print button later reads its
         ' customer number from here. The lookup by SelectedIndex relies on the combo listing
         ' tblCustomer rows in table order, which holds because it is bound straight to dsCus. With
@@ -592,8 +594,8 @@ Public Class frmQPmtE
     Private Sub btnPrintCus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCus.Click
         On Error Resume Next
 
-        ' blnCus turns True only when cboCus loses focus, so the preview is refused until the
-        ' customer combo has been left at least once.
+        ' blnCus turns True when a customer is chosen or cboCus loses focus, so the preview is
+        ' refused until then.
         If Me.blnCus = False Then
             MessageBox.Show("Please Select Customer First", "Select Customer", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

@@ -51,8 +51,9 @@ Public Class frmQRec
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' Set to True when the matching combo loses focus, blnUser and blnMonth also when their choice
-    ''' is made, and never cleared after Load. The print buttons refuse to preview until it is True.
+    ''' Set to True when the matching combo loses focus, blnCus, blnUser and blnMonth also when their
+    ''' choice is made, and never cleared after Load. The print buttons refuse to preview until it is
+    ''' True.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -183,6 +184,7 @@ Public Class frmQRec
         ' Runs after both combos are bound. Binding can raise their SelectedIndexChanged handlers,
         ' which fill these sets, so clearing here opens the form with no results.
         dsByCus.Clear()
+        blnCus = False ' The binding above ran the customer search; no customer is chosen yet.
         dsByUser.Clear()
         blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
@@ -285,6 +287,7 @@ Public Class frmQRec
     ''' </summary>
     Private Sub cboCus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCus.SelectedIndexChanged
         On Error Resume Next
+        blnCus = True
         ' cboCus also accepts typed text. With SelectedIndex -1, this lookup fails, the error is
         ' skipped and lblNo keeps its last number, which the query then uses.
         lblNo.Text = dsCus.Tables(0).Rows(cboCus.SelectedIndex).Item("fldCus")

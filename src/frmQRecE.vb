@@ -30,8 +30,9 @@ Public Class frmQRecE
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' Print gates. Each becomes True through a combo losing focus or a range search, blnUser and
-    ''' blnMonth also through their combo's choice, and nothing after Load sets one back to False.
+    ''' Print gates. Each becomes True through a combo losing focus or a range search, blnCus,
+    ''' blnUser and blnMonth also through their combo's choice, and nothing after Load sets one back
+    ''' to False.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -45,6 +46,7 @@ Public Class frmQRecE
 
     Private Sub cboCus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCus.SelectedIndexChanged
         On Error Resume Next
+        blnCus = True
         ' Looking up the row by SelectedIndex works only while cboCus stays bound to this same
         ' tblCustomer table in the same order. Sorting one and not the other picks the wrong
         ' customer number.
@@ -165,6 +167,7 @@ Public Class frmQRecE
         cboUser.DisplayMember = "fldUser"
         'Clear Data Sets
         dsByCus.Clear()
+        blnCus = False ' The binding above ran the customer search; no customer is chosen yet.
         dsByUser.Clear()
         blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
@@ -1305,7 +1308,7 @@ Public Class frmQRecE
 
     Private Sub cboCus_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCus.LostFocus
         On Error Resume Next
-        ' The gate opens when the combo loses focus, not when an item is chosen. Tabbing through
+        ' The gate opens when the combo loses focus, as when an item is chosen. Tabbing through
         ' without changing the item sets it too.
         blnCus = True
     End Sub

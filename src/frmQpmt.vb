@@ -48,9 +48,9 @@ Public Class frmQPmt
     Dim strCri As String
     Dim strCriE As String
     ''' <summary>
-    ''' These flags are set by the LostFocus handlers, blnUser and blnMonth also where their combo's
-    ''' choice is made, and blnNr by btnNr_Click. The print buttons refuse to preview while their
-    ''' flag is False.
+    ''' These flags are set by the LostFocus handlers, blnCus, blnUser and blnMonth also where their
+    ''' combo's choice is made, and blnNr by btnNr_Click. The print buttons refuse to preview while
+    ''' their flag is False.
     ''' </summary>
     Dim blnCus As Boolean
     Dim blnUser As Boolean
@@ -93,6 +93,7 @@ Public Class frmQPmt
         ' This puts the form into customer mode, matching the designer defaults: gbCus visible and
         ' ppd.Document = pdCus.
         dsByCus.Clear()
+        blnCus = False ' The binding above ran the customer search; no customer is chosen yet.
         dsByUser.Clear()
         blnUser = False ' The binding above ran the user search; no user is chosen yet.
         dsByDate.Clear()
@@ -115,6 +116,7 @@ Public Class frmQPmt
 
     Private Sub cboCus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCus.SelectedIndexChanged
         On Error Resume Next
+        blnCus = True
         ' SelectedIndex is used as a row index into dsCus.Tables(0). This works because cboCus is
         ' bound to that same table, so list position and row position match. lblNo then carries
         ' the customer number to this query and to btnPrintCus_Click.

@@ -36,22 +36,27 @@ Public Class QueryTests
         Assert.Contains("450.00", f.lblTotal.Text)
     End Sub
 
-    ' A user or a month chosen with the mouse unlocks its print, whatever the focus did; the
-    ' user that binding shows at load does not.
+    ' A customer, a user or a month chosen with the mouse unlocks its print, whatever the focus
+    ' did; the customer and user that binding shows at load do not.
     <Fact>
-    Public Sub UserAndMonthPrintsFollowTheChoice()
+    Public Sub CustomerUserAndMonthPrintsFollowTheChoice()
         For Each f As Form In New Form() {New frmQRec, New frmQRecE, New frmQPmt, New frmQPmtE}
             f.Show()
             Dim c As Func(Of String, Control) = Function(name) f.Controls.Find(name, True).Single()
-            Dim refusals As String() = {"تحديد المستخدم", "تحديد الشهر", "Select User", "Select Month"}
+            Dim refusals As String() = {"تحديد العميل", "تحديد المستخدم", "تحديد الشهر", "Select Customer", "Select User", "Select Month"}
+            Dim printCus As Button = c(If(TypeOf f Is frmQPmt Or TypeOf f Is frmQPmtE, "btnPrintCus", "btnPrint"))
+            CType(c("btnCus"), Button).PerformClick()
+            Assert.Contains(Modal(Sub() printCus.PerformClick()).Single(), refusals)
+            Raise(c("cboCus"), "SelectedIndexChanged")
+            Dim titles As List(Of String) = Modal(Sub() printCus.PerformClick())
             CType(c("btnUser"), Button).PerformClick()
             Assert.Contains(Modal(Sub() CType(c("btnPrintU"), Button).PerformClick()).Single(), refusals)
             Raise(c("cboUser"), "SelectedIndexChanged")
-            Dim titles As List(Of String) = Modal(Sub() CType(c("btnPrintU"), Button).PerformClick())
+            titles.AddRange(Modal(Sub() CType(c("btnPrintU"), Button).PerformClick()))
             CType(c("btnDate"), Button).PerformClick()
             Raise(c("cboMonth"), "SelectedIndexChanged")
             titles.AddRange(Modal(Sub() CType(c(If(TypeOf f Is frmQRecE, "btnM", "btnPrintM")), Button).PerformClick()))
-            Assert.Equal(2, titles.Except(refusals).Count())
+            Assert.Equal(3, titles.Except(refusals).Count())
         Next
     End Sub
 
@@ -193,13 +198,17 @@ Public Class QueryTests
         Assert.Contains("300.00", f.lblTotal.Text)
         f.cboName.SelectedIndex = 0
         Assert.Equal(2, f.cboRec.Items.Count)
+        Assert.Equal("1", f.cboRec.Text)
         Assert.Equal(2, Rows(f.dg))
         Assert.NotEqual("", f.lblDate.Text)
+        Exec("INSERT INTO tblPmt VALUES (2, ?, 1, 'Admin ')", Today.ToString("yyyy-MM-dd"))
+        Exec("INSERT INTO tblLine VALUES (2, 'PMT', 60, 'Cash', '', '', 'fee')")
         Dim p As New frmQDetailedPmtE
         p.Show()
         p.cboName.SelectedIndex = 1
         Assert.DoesNotContain("40.00", p.lblTotal.Text)
         p.cboName.SelectedIndex = 0
+        Assert.Equal("1", p.cboPmt.Text)
         Assert.Equal(1, Rows(p.dg))
         Assert.Contains("40.00", p.lblTotal.Text)
     End Sub
