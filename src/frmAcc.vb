@@ -131,7 +131,7 @@ Public Class frmAcc
         daR.Fill(dsPrint, "QALL")
         myLine = dsPrint.Tables(0).Rows.Count - 1
         For I As Integer = 0 To dsPrint.Tables(0).Rows.Count - 1
-            ' TotalAmount covers every row of any type. pd_PrintPage uses it to spot the last row.
+            ' TotalAmount covers every row of any type.
             TotalAmount = TotalAmount + dsPrint.Tables(0).Rows(I)("SumOffldAmount")
         Next
         For I As Integer = 0 To dsPrint.Tables(0).Rows.Count - 1
@@ -230,7 +230,7 @@ Public Class frmAcc
 
     ''' <summary>
     ''' Prints one page of rows from dsPrint, starting at row SN - 1. It writes the totals and ends
-    ''' the document once the printed amounts add up to TotalAmount.
+    ''' the document after the last row.
     ''' </summary>
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
         On Error Resume Next
@@ -269,9 +269,8 @@ Public Class frmAcc
                 SN = SN + 1
                 myLine = myLine - 1
 
-                ' The running sum is built in the same row order as TotalAmount. For amounts 100
-                ' and 250, TotalAmount is 350 and the totals print right after the second row.
-                If CurAmount >= TotalAmount Then
+                ' The totals print right after the last row, whatever its amount.
+                If R >= intSn Then
                     BoxAR(e, 630, curY + 20, 145, 19, " :اجمالي قيمة سندات القبض", pFont)
                     BoxEN(e, 40, curY + 20, 175, 19, "Receipt Vouchers Amount: ", pFont)
                     pFont = New Font("Arial", 10, FontStyle.Bold)

@@ -121,8 +121,6 @@ Public Class frmAccE
         myLine = dsPrint.Tables(0).Rows.Count - 1
 
         Dim i As Integer
-        ' TotalAmount must cover every row before the preview opens, because pd_PrintPage uses it
-        ' to find the last row.
         For i = 0 To dsPrint.Tables(0).Rows.Count - 1
             TotalAmount = TotalAmount + dsPrint.Tables(0).Rows(i).Item("SumOffldAmount")
         Next
@@ -248,9 +246,10 @@ Public Class frmAccE
         Dim myFont As Font = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
 
-            ' Each page draws rows SN-1 through SN-1+37, which is 38 rows. SN carries over between
-            ' pages, so with 80 rows page one draws rows 0 to 37 and page two starts at row 38.
-            For i = SN - 1 To SN - 1 + myx
+            ' Each page draws rows SN-1 through SN-1+37, which is 38 rows, and none past the last.
+            ' SN carries over between pages, so with 80 rows page one draws rows 0 to 37 and page
+            ' two starts at row 38.
+            For i = SN - 1 To Math.Min(SN - 1 + myx, s)
                 BoxCenter(e, 682, myy, 90, 19, SN, myFont)
                 If dsPrint.Tables(0).Rows(i).Item("fldType") = "REC" Then
                     BoxCenter(e, 575, myy, 90, 19, "سند قبض", myFont)
@@ -268,9 +267,9 @@ Public Class frmAccE
                 SN = SN + 1
 
                 myLine = myLine - 1
-                ' The statement ends once the running sum reaches TotalAmount from btnPrint_Click.
-                ' The totals are drawn only on that page, below the last row.
-                If CurAmount >= TotalAmount Then
+                ' The statement ends on the last row, whatever its amount. The totals are drawn
+                ' only on that page, below it.
+                If i >= s Then
                     BoxAR(e, 630, myy + 20, 145, 19, " :اجمالي قيمة سندات القبض", myFont)
                     BoxEN(e, 40, myy + 20, 175, 19, "Receipt Vouchers Amount: ", myFont)
                     myFont = New Font("Arial", 10, FontStyle.Bold)
@@ -288,7 +287,9 @@ Public Class frmAccE
                     Exit Sub
                 End If
             Next
-            e.HasMorePages = True
+            ' A full page leaves i on the next row. A customer with no vouchers has no rows, and
+            ' the statement ends with the headings alone.
+            e.HasMorePages = i <= s
         End If
     End Sub
 

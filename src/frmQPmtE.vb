@@ -657,7 +657,7 @@ Public Class frmQPmtE
 
     ''' <summary>
     ''' Draws one page of the customer statement: titles, up to 38 rows from dsPrint, and the totals
-    ''' footer once the running amount reaches the total.
+    ''' footer after the last row.
     ''' </summary>
     Private Sub pdCus_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdCus.PrintPage
         On Error Resume Next
@@ -680,9 +680,10 @@ Public Class frmQPmtE
 
 
         If msngCurrentPage <= msngPages Then
-            ' Each page draws rows for i = 0 To 37, so up to 38 rows. The first row sits at y 310
-            ' and each step adds 20, so the 38th row starts at 310 + 37 × 20 = 1050.
-            For i = 0 To LstDiv
+            ' Each page draws rows SN - 1 to SN - 1 + 37, so up to 38 rows, and the next page goes on
+            ' from SN. The first row sits at y 310 and each step adds 20, so the 38th row starts at
+            ' 310 + 37 × 20 = 1050.
+            For i = SN - 1 To SN - 1 + LstDiv
                 'print row
                 BoxCenter(e, 53, Row, 90, 19, SN, drawFont)
                 BoxCenter(e, 157, Row, 100, 19, dsPrint.Tables(0).Rows(i)("fldPmt"), drawFont)
@@ -699,26 +700,24 @@ Public Class frmQPmtE
                 SN = SN + 1
                 myLine = myLine - 1
 
-                ' The page loop ends on money, not on row count. Once the running CurAmount
-                ' reaches TotalAmount, the footer is drawn and printing stops. TotalAmount is the
-                ' sum of every row, so with positive amounts this fires on the last row. CurAmount
-                ' is reset to 0 so the next preview or print starts from zero.
-                If CurAmount >= TotalAmount Then
+                ' The page loop ends on the last row, whatever the amounts: the footer is drawn and
+                ' printing stops. CurAmount and SN are reset so the next preview or print starts
+                ' from the first row.
+                If i >= LastRow Then
                     BoxAR(e, 630, Row + 40, 145, 19, " :اجمالي قيمة سندات الصرف", drawFont)
                     BoxEN(e, 40, Row + 40, 185, 19, "Payment Vouchers Amount: ", drawFont)
                     drawFont = New Font("Arial", 10, FontStyle.Bold)
-                    ' The footer prints tRec. It and TotalAmount are both the sum of
-                    ' SumOffldAmount over the same rows; one is shown and the other serves as the
-                    ' stop threshold.
+                    ' The footer prints tRec, the sum of SumOffldAmount over the same rows.
                     BoxAR(e, 320, Row + 40, 300, 20, (strCur & tRec.ToString(" ###,###,###.00")), drawFont)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
                 End If
             Next
-            ' Reached only when 38 rows were drawn without the running amount reaching the total,
-            ' so another PrintPage call is requested.
+            ' Reached only when 38 rows were drawn without reaching the last row, so another
+            ' PrintPage call is requested.
             e.HasMorePages = True
         End If
 
@@ -1089,7 +1088,7 @@ Public Class frmQPmtE
         PrintPageTitlesUser(e)
 
         Dim LstDiv As Integer = 37
-        Dim LastRow As Integer = dsPrint.Tables(0).Rows.Count - 1
+        Dim LastRow As Integer = dsByUser.Tables(0).Rows.Count - 1
         Dim i As Integer
         Dim Row As Integer = 310
 
@@ -1099,7 +1098,7 @@ Public Class frmQPmtE
 
 
         If msngCurrentPage <= msngPages Then
-            For i = 0 To LstDiv
+            For i = SN - 1 To SN - 1 + LstDiv
                 'print row
                 BoxCenter(e, 53, Row, 90, 19, SN, drawFont)
                 BoxCenter(e, 157, Row, 100, 19, dsByUser.Tables(0).Rows(i)("fldPmt"), drawFont)
@@ -1113,12 +1112,13 @@ Public Class frmQPmtE
                 SN = SN + 1
                 myLine = myLine - 1
 
-                If CurAmount >= TotalAmount Then
+                If i >= LastRow Then
                     BoxAR(e, 630, Row + 40, 145, 19, " :اجمالي قيمة سندات الصرف", drawFont)
                     BoxEN(e, 40, Row + 40, 185, 19, "Payment Vouchers Amount: ", drawFont)
                     drawFont = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Row + 40, 300, 20, (strCur & tRec.ToString(" ###,###,###.00")), drawFont)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
@@ -1194,7 +1194,7 @@ Public Class frmQPmtE
 
 
         If msngCurrentPage <= msngPages Then
-            For i = 0 To LstDiv
+            For i = SN - 1 To SN - 1 + LstDiv
                 'print row
                 BoxCenter(e, 52, Row, 70, 19, SN, drawFont)
                 BoxCenter(e, 137, Row, 90, 19, dsByDate.Tables(0).Rows(i)("fldPmt"), drawFont)
@@ -1209,12 +1209,13 @@ Public Class frmQPmtE
                 SN = SN + 1
                 myLine = myLine - 1
 
-                If CurAmount >= TotalAmount Then
+                If i >= LastRow Then
                     BoxAR(e, 630, Row + 40, 145, 19, " :اجمالي قيمة سندات الصرف", drawFont)
                     BoxEN(e, 40, Row + 40, 185, 19, "Payment Vouchers Amount: ", drawFont)
                     drawFont = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Row + 40, 300, 20, (strCur & tRec.ToString(" ###,###,###.00")), drawFont)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
@@ -1285,7 +1286,7 @@ Public Class frmQPmtE
 
 
         If msngCurrentPage <= msngPages Then
-            For i = 0 To LstDiv
+            For i = SN - 1 To SN - 1 + LstDiv
                 'print row
                 BoxCenter(e, 52, Row, 70, 19, SN, drawFont)
                 BoxCenter(e, 137, Row, 90, 19, dsByNr.Tables(0).Rows(i)("fldPmt"), drawFont)
@@ -1300,12 +1301,13 @@ Public Class frmQPmtE
                 SN = SN + 1
                 myLine = myLine - 1
 
-                If CurAmount >= TotalAmount Then
+                If i >= LastRow Then
                     BoxAR(e, 630, Row + 40, 145, 19, " :اجمالي قيمة سندات الصرف", drawFont)
                     BoxEN(e, 40, Row + 40, 185, 19, "Payment Vouchers Amount: ", drawFont)
                     drawFont = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Row + 40, 300, 20, (strCur & tRec.ToString(" ###,###,###.00")), drawFont)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub

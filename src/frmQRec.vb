@@ -36,8 +36,8 @@ Public Class frmQRec
     Dim dsPrint As New DataSet
     ''' <summary>
     ''' Print state kept across PrintPage calls, since each page is a separate event. SN is the
-    ''' running serial, CurAmount the sum printed so far, TotalAmount the end mark and tRec the
-    ''' total printed at the end. The print buttons reset them before each preview.
+    ''' running serial (row SN - 1 prints next), CurAmount the sum printed so far, TotalAmount the
+    ''' sum of all rows and tRec the total printed at the end. The print buttons reset them before each preview.
     ''' </summary>
     Dim SN As Integer
     Dim tRec As Single
@@ -677,8 +677,7 @@ Public Class frmQRec
             daPrint.Fill(dsPrint, "QRecTotal")
 
             Dim tRow, i As Integer
-            ' tRec and TotalAmount hold the same sum; tRec is printed, while TotalAmount marks
-            ' where printing stops.
+            ' tRec and TotalAmount hold the same sum; tRec is printed.
             For tRow = 0 To dsPrint.Tables(0).Rows.Count - 1
                 tRec = tRec + dsPrint.Tables(0).Rows(tRow).Item("SumOffldAmount")
             Next
@@ -694,9 +693,6 @@ Public Class frmQRec
             myLine = dsPrint.Tables(0).Rows.Count - 1
 
             Dim Row As Integer
-            ' Summed over the same rows in the same order as pd_PrintPage adds them, so the Single
-            ' running total there reaches exactly this value on the last row. Summing in another
-            ' order could leave it short through rounding.
             For Row = 0 To dsPrint.Tables(0).Rows.Count - 1
                 TotalAmount = TotalAmount + dsPrint.Tables(0).Rows(Row).Item("SumOffldAmount")
             Next
@@ -736,12 +732,12 @@ Public Class frmQRec
         msngPages = Convert.ToSingle(intRows / intMaxRows + 1)
         fntArial10Reg = New Font("Arial", 10, FontStyle.Regular)
 
-        ' Holds while msngCurrentPage is 0; the end of printing is decided by the total check
+        ' Holds while msngCurrentPage is 0; the end of printing is decided by the last-row check
         ' below.
         If msngCurrentPage <= msngPages Then
             Dim Amount As Single
 
-            For intRow = 0 To intMaxRows
+            For intRow = SN - 1 To SN - 1 + intMaxRows
                 ' The x positions and widths match the column boxes drawn in PrintPageTitles.
                 BoxCenter(e, 682, intY, 90, 19, SN, fntArial10Reg)
                 BoxCenter(e, 572, intY, 100, 19, dsPrint.Tables(0).Rows(intRow).Item("fldRec"), fntArial10Reg)
@@ -753,24 +749,24 @@ Public Class frmQRec
                 intY = intY + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                ' Printing stops at the first row where the running sum reaches TotalAmount, which
-                ' is the last row only while no amount is negative. With no rows, the row reads
-                ' fail and are skipped, and CurAmount stays 0 and meets a zero TotalAmount. The
-                ' page then shows the headings and a total of .00.
-                If CurAmount >= TotalAmount Then
+                ' Printing stops at the last row, whatever its amount. With no rows, the row reads
+                ' fail and are skipped, and row 0 is past the last (-1). The page then shows the
+                ' headings and a total of .00.
+                If intRow >= intRows Then
                     ' The total line sits 40 units below the next row position.
                     BoxAR(e, 630, intY + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntArial10Reg)
                     BoxEN(e, 40, intY + 40, 175, 19, "Receipt Vouchers Amount: ", fntArial10Reg)
                     fntArial10Reg = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, intY + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntArial10Reg)
                     ' Reset so a second render from the same preview, such as printing it, starts
-                    ' its running sum from zero.
+                    ' its running sum from zero and its rows from the first.
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
             Next
-            ' Reached only after a full page of rows without reaching the total.
+            ' Reached only after a full page of rows without reaching the last.
             e.HasMorePages = True
         End If
         ' blnActive comes from outside this form; the mark is drawn after the rows, so it lies
@@ -899,7 +895,7 @@ Public Class frmQRec
         Dim intY As Integer
         Dim sngTotal As Single
         intMaxRows = 37
-        intRows = dsPrint.Tables(0).Rows.Count - 1
+        intRows = dsByUser.Tables(0).Rows.Count - 1
 
         intY = 310
         msngPages = Convert.ToSingle(intRows / intMaxRows + 1)
@@ -909,7 +905,7 @@ Public Class frmQRec
         If msngCurrentPage <= msngPages Then
             Dim Amount As Single
 
-            For intRow = 0 To intMaxRows
+            For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 682, intY, 90, 19, SN, fntArial10Reg)
                 BoxCenter(e, 572, intY, 100, 19, dsByUser.Tables(0).Rows(intRow).Item("fldRec"), fntArial10Reg)
                 BoxCenter(e, 432, intY, 120, 19, dsByUser.Tables(0).Rows(intRow).Item("fldDate"), fntArial10Reg)
@@ -920,12 +916,13 @@ Public Class frmQRec
                 intY = intY + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If intRow >= intRows Then
                     BoxAR(e, 630, intY + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntArial10Reg)
                     BoxEN(e, 40, intY + 40, 175, 19, "Receipt Vouchers Amount: ", fntArial10Reg)
                     fntArial10Reg = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, intY + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntArial10Reg)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
@@ -1246,7 +1243,7 @@ Public Class frmQRec
         If msngCurrentPage <= msngPages Then
             Dim Amount As Single
 
-            For intRow = 0 To intMaxRows
+            For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 704, intY, 70, 19, SN, fntArial10Reg)
                 BoxCenter(e, 606, intY, 90, 19, dsByDate.Tables(0).Rows(intRow).Item("fldRec"), fntArial10Reg)
                 BoxCenter(e, 501, intY, 92, 19, dsByDate.Tables(0).Rows(intRow).Item("fldDate"), fntArial10Reg)
@@ -1258,12 +1255,13 @@ Public Class frmQRec
                 intY = intY + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If intRow >= intRows Then
                     BoxAR(e, 630, intY + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntArial10Reg)
                     BoxEN(e, 40, intY + 40, 175, 19, "Receipt Vouchers Amount: ", fntArial10Reg)
                     fntArial10Reg = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, intY + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntArial10Reg)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
@@ -1438,7 +1436,7 @@ Public Class frmQRec
         If msngCurrentPage <= msngPages Then
             Dim Amount As Single
 
-            For intRow = 0 To intMaxRows
+            For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 704, intY, 70, 19, SN, fntArial10Reg)
                 BoxCenter(e, 606, intY, 90, 19, dsByNr.Tables(0).Rows(intRow).Item("fldRec"), fntArial10Reg)
                 BoxCenter(e, 501, intY, 92, 19, dsByNr.Tables(0).Rows(intRow).Item("fldDate"), fntArial10Reg)
@@ -1450,12 +1448,13 @@ Public Class frmQRec
                 intY = intY + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If intRow >= intRows Then
                     BoxAR(e, 630, intY + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntArial10Reg)
                     BoxEN(e, 40, intY + 40, 175, 19, "Receipt Vouchers Amount: ", fntArial10Reg)
                     fntArial10Reg = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, intY + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntArial10Reg)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If

@@ -726,8 +726,7 @@ Public Class frmQRecE
             'Calculte Total
             Dim c As Integer
             Dim dr As Integer
-            ' tRec is the figure printed at the foot, and TotalAmount below is the stop target for
-            ' the page handler. Both sum the same rows in the same order.
+            ' tRec is the figure printed at the foot, and TotalAmount below sums the same rows.
             For dr = 0 To dsPrint.Tables(0).Rows.Count - 1
                 tRec = tRec + dsPrint.Tables(0).Rows(dr).Item("SumOffldAmount")
 
@@ -768,10 +767,10 @@ Public Class frmQRecE
         msngPages = Convert.ToSingle((rowcount / PagelimitPS) + 1)
         fntPrint = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
-            ' 0 To PagelimitPS is 38 passes. The first row sits at y 310, just under the heading
-            ' boxes that end at 283 + 23 = 306. Each row steps 20 down, so the last row on a page
-            ' sits at 310 + 37 × 20 = 1050.
-            For i = 0 To PagelimitPS
+            ' SN - 1 to SN - 1 + PagelimitPS is 38 passes, and the next page goes on from SN. The
+            ' first row sits at y 310, just under the heading boxes that end at 283 + 23 = 306.
+            ' Each row steps 20 down, so the last row on a page sits at 310 + 37 × 20 = 1050.
+            For i = SN - 1 To SN - 1 + PagelimitPS
                 BoxCenter(e, 53, y, 90, 19, SN, fntPrint)
                 BoxCenter(e, 157, y, 100, 19, dsPrint.Tables(0).Rows(i).Item("fldRec"), fntPrint)
                 BoxCenter(e, 270, y, 110, 19, dsPrint.Tables(0).Rows(i).Item("fldDate"), fntPrint)
@@ -784,14 +783,10 @@ Public Class frmQRecE
                 y = y + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                ' The statement ends on the row where the running sum reaches TotalAmount, not
-                ' after a fixed number of rows. Both sums add the same Single values in the same
-                ' order, so they meet at the last row. This relies on no amount being negative:
-                ' with a negative voucher the running sum can reach the total earlier and end the
-                ' statement there. With no rows, the row reads raise and are skipped, CurAmount
-                ' stays 0, and 0 >= 0 holds. The page then prints only the headings and a zero
-                ' total.
-                If CurAmount >= TotalAmount Then
+                ' The statement ends on the last row, whatever the amounts. With no rows, the row
+                ' reads raise and are skipped, and row 0 is past the last (-1). The page then
+                ' prints only the headings and a zero total.
+                If i >= rowcount Then
                     ' y has already moved past the last drawn row, so the total line sits 40 below
                     ' the next free row position.
                     BoxAR(e, 630, y + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntPrint)
@@ -801,13 +796,14 @@ Public Class frmQRecE
                     ' unlike the grid total, it is not read as part of the format pattern.
                     BoxAR(e, 320, y + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntPrint)
                     ' Reset so that a second rendering of the same document, such as printing from
-                    ' the preview window, starts its running sum at zero.
+                    ' the preview window, starts its running sum at zero and its rows at the first.
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
             Next
-            ' Reached only when all 38 rows were drawn without meeting the total. The preview then
+            ' Reached only when all 38 rows were drawn without meeting the last. The preview then
             ' raises PrintPage again for another page.
             e.HasMorePages = True
         End If
@@ -896,14 +892,14 @@ Public Class frmQRecE
         PrintPageTitlesUser(e)
         Dim i As Integer
         Dim PagelimitPS As Integer = 37
-        Dim rowcount As Integer = dsPrint.Tables(0).Rows.Count - 1
+        Dim rowcount As Integer = dsByUser.Tables(0).Rows.Count - 1
         Dim fntPrint As Font
         Dim y As Integer = 310
         'Calculate Page Numbers
         msngPages = Convert.ToSingle((rowcount / PagelimitPS) + 1)
         fntPrint = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
-            For i = 0 To PagelimitPS
+            For i = SN - 1 To SN - 1 + PagelimitPS
                 BoxCenter(e, 53, y, 90, 19, SN, fntPrint)
                 ' pdUser prints straight from dsByUser, the rows shown in the grid, so the print
                 ' matches the last user search.
@@ -917,12 +913,13 @@ Public Class frmQRecE
                 y = y + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If i >= rowcount Then
                     BoxAR(e, 630, y + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntPrint)
                     BoxEN(e, 40, y + 40, 185, 19, "Receipt Vouchers Amount: ", fntPrint)
                     fntPrint = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, y + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntPrint)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
@@ -1106,7 +1103,7 @@ Public Class frmQRecE
         msngPages = Convert.ToSingle((rowcount / PagelimitPS) + 1)
         fntPrint = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
-            For i = 0 To PagelimitPS
+            For i = SN - 1 To SN - 1 + PagelimitPS
                 BoxCenter(e, 52, y, 70, 19, SN, fntPrint)
                 ' Prints straight from dsByDate, the rows of the last month search shown in the
                 ' grid.
@@ -1121,12 +1118,13 @@ Public Class frmQRecE
                 y = y + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If i >= rowcount Then
                     BoxAR(e, 630, y + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntPrint)
                     BoxEN(e, 40, y + 40, 185, 19, "Receipt Vouchers Amount: ", fntPrint)
                     fntPrint = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, y + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntPrint)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If
@@ -1229,7 +1227,7 @@ Public Class frmQRecE
         msngPages = Convert.ToSingle((rowcount / PagelimitPS) + 1)
         fntPrint = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
-            For i = 0 To PagelimitPS
+            For i = SN - 1 To SN - 1 + PagelimitPS
                 BoxCenter(e, 52, y, 70, 19, SN, fntPrint)
                 ' Prints straight from dsByNr, the rows of the last range search shown in the
                 ' grid.
@@ -1244,12 +1242,13 @@ Public Class frmQRecE
                 y = y + 20
                 SN = SN + 1
                 myLine = myLine - 1
-                If CurAmount >= TotalAmount Then
+                If i >= rowcount Then
                     BoxAR(e, 630, y + 40, 145, 19, " :اجمالي قيمة سندات القبض", fntPrint)
                     BoxEN(e, 40, y + 40, 185, 19, "Receipt Vouchers Amount: ", fntPrint)
                     fntPrint = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, y + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), fntPrint)
                     CurAmount = 0
+                    SN = 1
                     e.HasMorePages = False
                     Exit Sub
                 End If

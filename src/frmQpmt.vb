@@ -37,7 +37,7 @@ Public Class frmQPmt
     ''' </summary>
     Dim CurAmount As Single
     ''' <summary>
-    ''' TotalAmount is the sum at which printing stops. It is referred to below as totalAmount.
+    ''' TotalAmount is the sum of the printed rows. It is referred to below as totalAmount.
     ''' </summary>
     Dim TotalAmount As Single
     Dim strNo As String
@@ -961,9 +961,9 @@ Public Class frmQPmt
 
         If msngCurrentPage <= msngPages Then
 
-            ' j runs from 0 to 37, which is at most 38 rows per page. Rows start at y = 310 and
+            ' j runs from SN - 1 to SN - 1 + 37, which is at most 38 rows per page. Rows start at y = 310 and
             ' step by 20, so the 38th row sits at 310 + 37 × 20 = 1050.
-            For j = 0 To intBottomLine
+            For j = SN - 1 To SN - 1 + intBottomLine
                 BoxCenter(e, 682, Line, 90, 19, SN, ft)
                 BoxCenter(e, 572, Line, 100, 19, dsPrint.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsPrint.Tables(0).Rows(j).Item("fldDate"), ft)
@@ -975,15 +975,14 @@ Public Class frmQPmt
 
                 ' 20 units is the row pitch. The 19-unit cell height leaves one unit between rows.
                 Line += 20
-                ' SN is a form field, so the sequence number continues across pages. Each print
-                ' button resets it to 1.
+                ' SN is a form field, so the sequence number and the row continue across pages.
+                ' Each print button and the end of the statement reset it to 1.
                 SN += 1
                 myLine -= 1
 
-                ' curAmount and totalAmount are sums over the same rows, so the running sum
-                ' reaches the threshold on the last row. That row ends the statement with the
-                ' footer and HasMorePages = False.
-                If curAmount >= totalAmount Then
+                ' The last row ends the statement with the footer and HasMorePages = False, whatever
+                ' the amounts.
+                If j >= less Then
                     ' The footer goes 40 units below the position where the next row would have
                     ' been drawn.
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
@@ -992,16 +991,16 @@ Public Class frmQPmt
                     ' tRec is formatted with a leading space in the pattern, so the amount is
                     ' separated from the strCur prefix.
                     BoxAR(e, 320, Line + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), ft)
-                    ' curAmount is reset so that the next rendering of this document starts its
-                    ' running sum at zero.
+                    ' curAmount and SN are reset so that the next rendering of this document starts
+                    ' its running sum at zero and its rows at the first.
                     curAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
                 End If
             Next j
-            ' This is reached only when all 38 rows were drawn without the running sum reaching
-            ' the total. The preview then raises PrintPage again for another page.
+            ' This is reached only when all 38 rows were drawn without reaching the last row. The preview then raises PrintPage again for another page.
             e.HasMorePages = True
         End If
         ' A page that ends through the Exit Sub above never gets here. This block runs only on
@@ -1013,8 +1012,7 @@ Public Class frmQPmt
 
     ''' <summary>
     ''' This queries the customer's vouchers again into dsPrint rather than reusing dsByCus. The
-    ''' statement therefore reflects the database at print time. tRec is the footer total and
-    ''' totalAmount is the end-of-statement threshold.
+    ''' statement therefore reflects the database at print time. tRec is the footer total.
     ''' </summary>
     Private Sub btnPrintCus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCus.Click
         On Error Resume Next
@@ -1091,7 +1089,7 @@ Public Class frmQPmt
 
         If msngCurrentPage <= msngPages Then
 
-            For j = 0 To intBottomLine
+            For j = SN - 1 To SN - 1 + intBottomLine
                 BoxCenter(e, 682, Line, 90, 19, SN, ft)
                 BoxCenter(e, 572, Line, 100, 19, dsByUser.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsByUser.Tables(0).Rows(j).Item("fldDate"), ft)
@@ -1104,12 +1102,13 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If curAmount >= totalAmount Then
+                If j >= less Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Line + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), ft)
                     curAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
@@ -1179,7 +1178,7 @@ Public Class frmQPmt
 
         If msngCurrentPage <= msngPages Then
 
-            For j = 0 To intBottomLine
+            For j = SN - 1 To SN - 1 + intBottomLine
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByDate.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByDate.Tables(0).Rows(j).Item("fldDate"), ft)
@@ -1193,12 +1192,13 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If curAmount >= totalAmount Then
+                If j >= less Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Line + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), ft)
                     curAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub
@@ -1266,7 +1266,7 @@ Public Class frmQPmt
 
         If msngCurrentPage <= msngPages Then
 
-            For j = 0 To intBottomLine
+            For j = SN - 1 To SN - 1 + intBottomLine
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByNr.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByNr.Tables(0).Rows(j).Item("fldDate"), ft)
@@ -1280,12 +1280,13 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If curAmount >= totalAmount Then
+                If j >= less Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
                     BoxAR(e, 320, Line + 40, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), ft)
                     curAmount = 0
+                    SN = 1
                     e.HasMorePages = False
 
                     Exit Sub

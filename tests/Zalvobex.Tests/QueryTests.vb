@@ -18,7 +18,7 @@ Public Class QueryTests
         Raise(f.cboCus, "LostFocus")
         Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(150.0F, Field(f, "tRec"))
-        Assert.Equal(2, Field(f, "SN"))
+        Assert.Equal(-1, CInt(Field(f, "myLine")))
     End Sub
 
     <Fact>
@@ -57,6 +57,44 @@ Public Class QueryTests
             Raise(c("cboMonth"), "SelectedIndexChanged")
             titles.AddRange(Modal(Sub() CType(c(If(TypeOf f Is frmQRecE, "btnM", "btnPrintM")), Button).PerformClick()))
             Assert.Equal(3, titles.Except(refusals).Count())
+        Next
+    End Sub
+
+    ' 40 more receipts and payments for Ali, each of its own number's amount, and a last one of
+    ' nothing: every statement of the four query screens runs over two pages, and each row prints
+    ' once (myLine counts them down to -1), the last too; the serial starts again for the next
+    ' rendering, a print from the preview.
+    <Fact>
+    Public Sub LongStatementsPrintEachRowOnceAcrossPages()
+        Dim d As String = Today.ToString("yyyy-MM-dd")
+        For n As Integer = 4 To 44
+            Exec("INSERT INTO tblRec VALUES (?, ?, 1, 'Admin ')", n, d)
+            Exec("INSERT INTO tblPmt VALUES (?, ?, 1, 'Admin ')", n - 2, d)
+            Exec("INSERT INTO tblLine VALUES (?, 'REC', ?, 'Cash', '', '', ''), (?, 'PMT', ?, 'Cash', '', '', '')", n, n Mod 44, n - 2, n Mod 44)
+        Next
+        For Each f As Form In New Form() {New frmQRec, New frmQRecE, New frmQPmt, New frmQPmtE}
+            f.Show()
+            Dim c As Func(Of String, Control) = Function(name) f.Controls.Find(name, True).Single()
+            Dim print As Action(Of String) = Sub(name)
+                                                 Assert.Single(Modal(Sub() CType(c(name), Button).PerformClick()))
+                                                 Assert.Equal(-1, CInt(Field(f, "myLine")))
+                                                 Assert.Equal(1, CInt(Field(f, "SN")))
+                                             End Sub
+            Dim pmt As Boolean = TypeOf f Is frmQPmt Or TypeOf f Is frmQPmtE
+            CType(c("btnCus"), Button).PerformClick()
+            Raise(c("cboCus"), "SelectedIndexChanged")
+            print(If(pmt, "btnPrintCus", "btnPrint"))
+            CType(c("btnUser"), Button).PerformClick()
+            Raise(c("cboUser"), "SelectedIndexChanged")
+            print("btnPrintU")
+            CType(c("btnDate"), Button).PerformClick()
+            CType(c("cboMonth"), ComboBox).SelectedIndex = Today.Month - 1
+            print(If(TypeOf f Is frmQRecE, "btnM", "btnPrintM"))
+            CType(c("btnNumber"), Button).PerformClick()
+            c("txtFrom").Text = "1"
+            c("txtTo").Text = "50"
+            CType(c("btnNr"), Button).PerformClick()
+            print(If(TypeOf f Is frmQRecE, "btnNrPrint", "btnPrintNr"))
         Next
     End Sub
 
@@ -128,16 +166,28 @@ Public Class QueryTests
         Assert.Single(Modal(Sub() f.btnPrintPmt.PerformClick()))
     End Sub
 
+    ' A last voucher of nothing still prints, and a customer with no vouchers prints an empty
+    ' statement.
     <Fact>
     Public Sub StatementTotalsReceiptsAndPayments()
+        Exec("INSERT INTO tblPmt VALUES (2, ?, 1, 'Admin ')", Today.ToString("yyyy-MM-dd"))
+        Exec("INSERT INTO tblLine VALUES (2, 'PMT', 0, 'Cash', '', '', '')")
+        Exec("INSERT INTO tblCustomer (fldName) VALUES ('Zed')")
         Dim f As New frmAccE
         f.Show()
         f.Button1.PerformClick()
-        Assert.Equal(3, f.lvRec.Items.Count)
+        Assert.Equal(4, f.lvRec.Items.Count)
         Assert.Contains("220.00", f.lblTRec.Text)
         Assert.Contains("40.00", f.lblTPmt.Text)
         Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(40.0F, Field(f, "tPmt"))
+        Assert.Equal(-1, CInt(Field(f, "myLine")))
+        f.cboName.SelectedIndex = 2
+        Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
+        Dim a As New frmAcc
+        a.Show()
+        Assert.Single(Modal(Sub() a.btnPrint.PerformClick()))
+        Assert.Equal(-1, CInt(Field(a, "myLine")))
     End Sub
 
     <Fact>
