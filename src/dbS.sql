@@ -6,7 +6,7 @@ CREATE TABLE tblUser (fldUser TEXT);
 CREATE TABLE tblCur (fldD TEXT, fldDs TEXT, fldF TEXT, fldFs TEXT, fldE TEXT);
 CREATE TABLE tblRec (fldRec INTEGER PRIMARY KEY, fldDate TEXT, fldCus INTEGER, fldUser TEXT);
 CREATE TABLE tblPmt (fldPmt INTEGER PRIMARY KEY, fldDate TEXT, fldCus INTEGER, fldUser TEXT);
-CREATE TABLE tblLine (fldNr INTEGER, fldType TEXT, fldAmount REAL, fldMethod TEXT, fldChqDate TEXT, fldBank TEXT, fldDetails TEXT);
+CREATE TABLE tblLine (fldNr INTEGER, fldType TEXT, fldAmount DOUBLE, fldMethod TEXT, fldChqDate TEXT, fldBank TEXT, fldDetails TEXT);
 
 CREATE VIEW QRecYear AS SELECT tblRec.fldRec AS fldRec, tblRec.fldCus AS fldCus, fldName, fldDate, SUM(fldAmount) AS SumOffldAmount, fldUser, CAST(substr(fldDate, 1, 4) AS INTEGER) AS fldY
     FROM tblRec JOIN tblCustomer ON tblCustomer.fldCus = tblRec.fldCus JOIN tblLine ON fldNr = fldRec AND fldType = 'REC' GROUP BY fldRec;

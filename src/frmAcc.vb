@@ -12,7 +12,7 @@ Public Class frmAcc
     Dim msngCurrentPage As Single, msngPages As Single
     Dim myLine As Integer
     Dim CurAmount, TotalAmount As Single
-    Dim tRec, tPmt As Single
+    Dim tRec, tPmt As Decimal
     Dim SN, strNo As Integer, strName As String
 
     Public Sub New()
@@ -73,7 +73,7 @@ Public Class frmAcc
         lvRec.Columns.Add("رقم السند", 120, HorizontalAlignment.Center)
         lvRec.Columns.Add("نوع السند", 110, HorizontalAlignment.Center)
         Dim I As Integer
-        Dim curSumAmount, sumRec, sumPmt As Single
+        Dim curSumAmount, sumRec, sumPmt As Decimal
         Dim iDate As DateTime
         For I = 0 To dsR.Tables(0).Rows.Count - 1
             curSumAmount = dsR.Tables(0).Rows(I)("SumOffldAmount")
@@ -249,7 +249,7 @@ Public Class frmAcc
 
         pFont = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
-            Dim rowAmount As Single
+            Dim rowAmount As Decimal
             ' 0 To intRows runs 38 times, so a full page holds 38 rows, 20 units apart.
             For I = 0 To intRows
                 R = SN - 1

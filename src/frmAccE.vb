@@ -8,8 +8,8 @@ Public Class frmAccE
     Dim myLine As Integer
     Dim CurAmount As Single
     Dim TotalAmount As Single
-    Dim tRec As Single
-    Dim tPmt As Single
+    Dim tRec As Decimal
+    Dim tPmt As Decimal
     Dim SN As Integer
     Dim strNo As Integer
     Dim strName As String
@@ -53,7 +53,7 @@ Public Class frmAccE
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' With On Error Resume Next, a failing step is skipped and the next one still runs.
         On Error Resume Next
-        Dim CurAmount As Single
+        Dim CurAmount As Decimal
         Dim str_no As Integer
         str_no = lblNo.Text
         Dim objComm As New OleDb.OleDbCommand
@@ -69,7 +69,7 @@ Public Class frmAccE
         lvRec.Columns.Add("Voucher No.", 120, HorizontalAlignment.Center)
         lvRec.Columns.Add("Date", 120, HorizontalAlignment.Center)
         lvRec.Columns.Add("Amount", 130, HorizontalAlignment.Right)
-        Dim PMtAmount As Single, RecAmount As Single
+        Dim PMtAmount As Decimal, RecAmount As Decimal
         Dim i As Integer
         For i = 0 To dsVch.Tables(0).Rows.Count - 1
             If dsVch.Tables(0).Rows(i).Item("fldType") = "REC" Then
@@ -239,7 +239,7 @@ Public Class frmAccE
         ' Body rows start at 310, just under the two header rows at 260 and 283. Each row then
         ' moves down 20, so row 38 of a page sits at 310 + 37 * 20 = 1050.
         Dim myy As Integer = 310
-        Dim LineAmount As Single
+        Dim LineAmount As Decimal
         Dim i As Integer
         ' For example, 80 rows give s = 79 and 79 / 37 + 1 ≈ 3.14.
         msngPages = Convert.ToSingle(s / myx + 1)

@@ -6,7 +6,7 @@ Public Class frmListALl
 
 
         Dim da As OleDb.OleDbDataAdapter
-        Dim vv As Single
+        Dim vv As Decimal
         Dim cmd1 As New OleDb.OleDbCommand
         cmd1.CommandText = "SELECT * FROM QAll ORDER BY fldNr DESC"
         cmd1.Connection = Conn
@@ -43,7 +43,7 @@ Public Class frmListALl
             lvRec.Items(zz).SubItems.Add(ds3.Tables(0).Rows(0).Item("fldName"))
 
 
-            vv = CSng((ds.Tables(0).Rows(zz).Item("SumOffldAmount")))
+            vv = CDec((ds.Tables(0).Rows(zz).Item("SumOffldAmount")))
 
             ' The # placeholders hide leading zeros, so 1234.5 shows as 1,234.50 and 0.5 as .50.
             lvRec.Items(zz).SubItems.Add(vv.ToString("###,###,###.00"))

@@ -12,6 +12,7 @@ Public Class frmPmt
         strDetail = "QPmtDetail"
         strKind = "سند صرف"
         strKindE = "Payment Voucher"
+        strFrom = "Pay To Mr/MS......................................................................................................يصرف الى  السيد/السادة  "
     End Sub
 
 End Class

@@ -51,7 +51,7 @@ Public Class frmQDetailedE
         On Error Resume Next
         Dim n As Integer
         Dim cmd As New OleDbCommand
-        Dim myTotal As Single
+        Dim myTotal As Decimal
         DSii.Clear()
         lblDate.Text = dsR.Tables(0).Rows(cboRec.SelectedIndex)("fldDate")
         lblUser.Text = dsR.Tables(0).Rows(cboRec.SelectedIndex)("fldUser")

@@ -59,7 +59,7 @@ Partial Public Class frmQDetailedPmtE
         daP.Fill(DSii, "QDPmt")
 
         Dim Ii As Integer
-        Dim Total As Single
+        Dim Total As Decimal
         ' With no lines the loop does not run and Total stays 0, which this format shows as ".00"
         ' after strCur.
         For Ii = 0 To DSii.Tables(0).Rows.Count - 1

@@ -30,7 +30,7 @@ Public Class frmQPmtE
     ''' handler, and the button resets them before showing the preview.
     ''' </summary>
     Dim SN As Integer
-    Dim tRec As Single
+    Dim tRec As Decimal
     Dim CurAmount As Single
     Dim TotalAmount As Single
     Dim strNo As String
@@ -337,7 +337,7 @@ Public Class frmQPmtE
         Dim i As Integer
         ' This local TotalAmount hides the form field of the same name, so running a search leaves
         ' the print total untouched.
-        Dim TotalAmount As Single
+        Dim TotalAmount As Decimal
         For i = 0 To dsByCus.Tables(0).Rows.Count - 1
             TotalAmount = TotalAmount + dsByCus.Tables(0).Rows(i)("SumOffldAmount")
         Next
@@ -411,7 +411,7 @@ Public Class frmQPmtE
         ts.GridColumnStyles(6).Width = 0
 
         Dim i As Integer
-        Dim TotalAmount As Single
+        Dim TotalAmount As Decimal
 
         For i = 0 To dsByUser.Tables(0).Rows.Count - 1
             TotalAmount = TotalAmount + dsByUser.Tables(0).Rows(i)("SumOffldAmount")
@@ -484,7 +484,7 @@ Public Class frmQPmtE
             ts.GridColumnStyles(6).Width = 0
 
             Dim i As Integer
-            Dim TotalAmount As Single
+            Dim TotalAmount As Decimal
 
             For i = 0 To dsByNr.Tables(0).Rows.Count - 1
                 TotalAmount = TotalAmount + dsByNr.Tables(0).Rows(i)("SumOffldAmount")
@@ -552,7 +552,7 @@ Public Class frmQPmtE
         ts.GridColumnStyles(6).Width = 0
 
         Dim i As Integer
-        Dim TotalAmount As Single
+        Dim TotalAmount As Decimal
 
         For i = 0 To dsByDate.Tables(0).Rows.Count - 1
             TotalAmount = TotalAmount + dsByDate.Tables(0).Rows(i)("SumOffldAmount")
@@ -688,7 +688,7 @@ Public Class frmQPmtE
                 BoxCenter(e, 53, Row, 90, 19, SN, drawFont)
                 BoxCenter(e, 157, Row, 100, 19, dsPrint.Tables(0).Rows(i)("fldPmt"), drawFont)
                 BoxCenter(e, 270, Row, 110, 19, dsPrint.Tables(0).Rows(i)("fldDate"), drawFont)
-                Dim blnceAmount As Single
+                Dim blnceAmount As Decimal
                 blnceAmount = dsPrint.Tables(0).Rows(i)("SumOffldAmount")
                 BoxAR(e, 395, Row, 150, 19, blnceAmount.ToString("###,###,###.00"), drawFont)
                 BoxCenter(e, 560, Row, 220, 19, dsPrint.Tables(0).Rows(i)("fldUser"), drawFont)
@@ -1103,7 +1103,7 @@ Public Class frmQPmtE
                 BoxCenter(e, 53, Row, 90, 19, SN, drawFont)
                 BoxCenter(e, 157, Row, 100, 19, dsByUser.Tables(0).Rows(i)("fldPmt"), drawFont)
                 BoxCenter(e, 270, Row, 110, 19, dsByUser.Tables(0).Rows(i)("fldDate"), drawFont)
-                Dim blnceAmount As Single
+                Dim blnceAmount As Decimal
                 blnceAmount = dsByUser.Tables(0).Rows(i)("SumOffldAmount")
                 BoxAR(e, 395, Row, 150, 19, blnceAmount.ToString("###,###,###.00"), drawFont)
                 BoxCenter(e, 560, Row, 220, 19, dsByUser.Tables(0).Rows(i)("fldName"), drawFont)
@@ -1199,7 +1199,7 @@ Public Class frmQPmtE
                 BoxCenter(e, 52, Row, 70, 19, SN, drawFont)
                 BoxCenter(e, 137, Row, 90, 19, dsByDate.Tables(0).Rows(i)("fldPmt"), drawFont)
                 BoxCenter(e, 235, Row, 92, 19, dsByDate.Tables(0).Rows(i)("fldDate"), drawFont)
-                Dim blnceAmount As Single
+                Dim blnceAmount As Decimal
                 blnceAmount = dsByDate.Tables(0).Rows(i)("SumOffldAmount")
                 BoxAR(e, 340, Row, 115, 19, blnceAmount.ToString("###,###,###.00"), drawFont)
                 BoxCenter(e, 466, Row, 212, 19, dsByDate.Tables(0).Rows(i)("fldName"), drawFont)
@@ -1291,7 +1291,7 @@ Public Class frmQPmtE
                 BoxCenter(e, 52, Row, 70, 19, SN, drawFont)
                 BoxCenter(e, 137, Row, 90, 19, dsByNr.Tables(0).Rows(i)("fldPmt"), drawFont)
                 BoxCenter(e, 235, Row, 92, 19, dsByNr.Tables(0).Rows(i)("fldDate"), drawFont)
-                Dim blnceAmount As Single
+                Dim blnceAmount As Decimal
                 blnceAmount = dsByNr.Tables(0).Rows(i)("SumOffldAmount")
                 BoxAR(e, 340, Row, 115, 19, blnceAmount.ToString("###,###,###.00"), drawFont)
                 BoxCenter(e, 466, Row, 212, 19, dsByNr.Tables(0).Rows(i)("fldName"), drawFont)

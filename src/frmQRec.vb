@@ -40,7 +40,7 @@ Public Class frmQRec
     ''' sum of all rows and tRec the total printed at the end. The print buttons reset them before each preview.
     ''' </summary>
     Dim SN As Integer
-    Dim tRec As Single
+    Dim tRec As Decimal
     Dim CurAmount As Single
     Dim TotalAmount As Single
     Dim strNo As String
@@ -266,7 +266,7 @@ Public Class frmQRec
         ' Width 0 hides the seventh column from the grid without removing it from the data.
         MyTableStyle.GridColumnStyles.Item(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim i As Integer
         ' After the loop, i equals the row count and is shown as the voucher count. For 3 rows, i
         ' runs 0 to 2 and exits at 3; with no rows it is 0.
@@ -342,7 +342,7 @@ Public Class frmQRec
         MyTableStyle.GridColumnStyles.Item(5).Width = 90
         MyTableStyle.GridColumnStyles.Item(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim i As Integer
         For i = 0 To dsByCus.Tables(0).Rows.Count - 1
             Total += dsByCus.Tables(0).Rows(i).Item("SumOffldAmount")
@@ -422,7 +422,7 @@ Public Class frmQRec
             MyTableStyle.GridColumnStyles.Item(6).Width = 0
 
 
-            Dim Total As Single
+            Dim Total As Decimal
 
             Dim IntC As Integer
             For IntC = 0 To dsByNr.Tables(0).Rows.Count - 1
@@ -595,7 +595,7 @@ Public Class frmQRec
         MyTableStyle.GridColumnStyles.Item(5).Width = 90
         MyTableStyle.GridColumnStyles.Item(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim i As Integer
         For i = 0 To dsByDate.Tables(0).Rows.Count - 1
             Total += dsByDate.Tables(0).Rows(i).Item("SumOffldAmount")
@@ -735,7 +735,7 @@ Public Class frmQRec
         ' Holds while msngCurrentPage is 0; the end of printing is decided by the last-row check
         ' below.
         If msngCurrentPage <= msngPages Then
-            Dim Amount As Single
+            Dim Amount As Decimal
 
             For intRow = SN - 1 To SN - 1 + intMaxRows
                 ' The x positions and widths match the column boxes drawn in PrintPageTitles.
@@ -903,7 +903,7 @@ Public Class frmQRec
 
 
         If msngCurrentPage <= msngPages Then
-            Dim Amount As Single
+            Dim Amount As Decimal
 
             For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 682, intY, 90, 19, SN, fntArial10Reg)
@@ -1241,7 +1241,7 @@ Public Class frmQRec
         fntArial10Reg = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
-            Dim Amount As Single
+            Dim Amount As Decimal
 
             For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 704, intY, 70, 19, SN, fntArial10Reg)
@@ -1434,7 +1434,7 @@ Public Class frmQRec
         fntArial10Reg = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
-            Dim Amount As Single
+            Dim Amount As Decimal
 
             For intRow = SN - 1 To SN - 1 + intMaxRows
                 BoxCenter(e, 704, intY, 70, 19, SN, fntArial10Reg)

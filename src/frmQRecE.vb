@@ -22,7 +22,7 @@ Public Class frmQRecE
     ''' print button resets them before opening the preview.
     ''' </summary>
     Dim SN As Integer
-    Dim tRec As Single
+    Dim tRec As Decimal
     Dim CurAmount As Single
     Dim TotalAmount As Single
     Dim strNo As String
@@ -116,10 +116,8 @@ Public Class frmQRecE
         End With
         'Calculte Total And Count
         Dim c As Integer
-        Dim cTotal As Single
+        Dim cTotal As Decimal
         For c = 0 To dsByCus.Tables(0).Rows.Count - 1
-            ' The sum is kept as a Single, which holds about seven significant digits. Totals past
-            ' about a million cannot hold exact cents.
             cTotal = cTotal + dsByCus.Tables(0).Rows(c).Item("SumOffldAmount")
         Next
         ' strCur becomes part of the custom format string, so any 0, #, period or comma in it is
@@ -251,7 +249,7 @@ Public Class frmQRecE
         End With
         'Calculte Total And Count
         Dim c As Integer
-        Dim cTotal As Single
+        Dim cTotal As Decimal
         For c = 0 To dsByDate.Tables(0).Rows.Count - 1
             cTotal = cTotal + dsByDate.Tables(0).Rows(c).Item("SumOffldAmount")
         Next
@@ -515,7 +513,7 @@ Public Class frmQRecE
         End With
         'Calculte Total And Count
         Dim c As Integer
-        Dim cTotal As Single
+        Dim cTotal As Decimal
         For c = 0 To dsByUser.Tables(0).Rows.Count - 1
             cTotal = cTotal + dsByUser.Tables(0).Rows(c).Item("SumOffldAmount")
         Next
@@ -525,7 +523,7 @@ Public Class frmQRecE
 
     Private Sub btnNr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNr.Click
         'If Number Not Specified
-        Dim tRec As Single
+        Dim tRec As Decimal
         If txtFrom.Text = "" Or txtTo.Text = "" Then
             MessageBox.Show("Please Specify Vouchers Range", "Vouchers Range", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -774,7 +772,7 @@ Public Class frmQRecE
                 BoxCenter(e, 53, y, 90, 19, SN, fntPrint)
                 BoxCenter(e, 157, y, 100, 19, dsPrint.Tables(0).Rows(i).Item("fldRec"), fntPrint)
                 BoxCenter(e, 270, y, 110, 19, dsPrint.Tables(0).Rows(i).Item("fldDate"), fntPrint)
-                Dim tAmount As Single
+                Dim tAmount As Decimal
                 tAmount = dsPrint.Tables(0).Rows(i).Item("SumOffldAmount")
                 ' Formatted without strCur; only the foot total carries the currency text.
                 BoxAR(e, 395, y, 150, 19, tAmount.ToString("###,###,###.00"), fntPrint)
@@ -905,7 +903,7 @@ Public Class frmQRecE
                 ' matches the last user search.
                 BoxCenter(e, 157, y, 100, 19, dsByUser.Tables(0).Rows(i).Item("fldRec"), fntPrint)
                 BoxCenter(e, 270, y, 110, 19, dsByUser.Tables(0).Rows(i).Item("fldDate"), fntPrint)
-                Dim tAmount As Single
+                Dim tAmount As Decimal
                 tAmount = dsByUser.Tables(0).Rows(i).Item("SumOffldAmount")
                 BoxAR(e, 395, y, 150, 19, tAmount.ToString("###,###,###.00"), fntPrint)
                 BoxCenter(e, 560, y, 220, 19, dsByUser.Tables(0).Rows(i).Item("fldName"), fntPrint)
@@ -1109,7 +1107,7 @@ Public Class frmQRecE
                 ' grid.
                 BoxCenter(e, 137, y, 90, 19, dsByDate.Tables(0).Rows(i).Item("fldRec"), fntPrint)
                 BoxCenter(e, 235, y, 92, 19, dsByDate.Tables(0).Rows(i).Item("fldDate"), fntPrint)
-                Dim tAmount As Single
+                Dim tAmount As Decimal
                 tAmount = dsByDate.Tables(0).Rows(i).Item("SumOffldAmount")
                 BoxAR(e, 340, y, 115, 19, tAmount.ToString("###,###,###.00"), fntPrint)
                 BoxCenter(e, 466, y, 212, 19, dsByDate.Tables(0).Rows(i).Item("fldName"), fntPrint)
@@ -1233,7 +1231,7 @@ Public Class frmQRecE
                 ' grid.
                 BoxCenter(e, 137, y, 90, 19, dsByNr.Tables(0).Rows(i).Item("fldRec"), fntPrint)
                 BoxCenter(e, 235, y, 92, 19, dsByNr.Tables(0).Rows(i).Item("fldDate"), fntPrint)
-                Dim tAmount As Single
+                Dim tAmount As Decimal
                 tAmount = dsByNr.Tables(0).Rows(i).Item("SumOffldAmount")
                 BoxAR(e, 340, y, 115, 19, tAmount.ToString("###,###,###.00"), fntPrint)
                 BoxCenter(e, 466, y, 212, 19, dsByNr.Tables(0).Rows(i).Item("fldName"), fntPrint)

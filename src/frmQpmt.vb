@@ -30,7 +30,7 @@ Public Class frmQPmt
     ''' <summary>
     ''' tRec is the total printed in the statement footer.
     ''' </summary>
-    Dim tRec As Single
+    Dim tRec As Decimal
     ''' <summary>
     ''' CurAmount is the running sum of printed amounts. VB names are case-insensitive, so the code
     ''' below refers to it as curAmount.
@@ -187,7 +187,7 @@ Public Class frmQPmt
         ' order must not change.
         tbls.GridColumnStyles(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim counter As Integer
         For counter = 0 To dsByCus.Tables(0).Rows.Count - 1
             Total += dsByCus.Tables(0).Rows(counter).Item("SumOffldAmount")
@@ -294,7 +294,7 @@ Public Class frmQPmt
 
         tbls.GridColumnStyles(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim counter As Integer
         For counter = 0 To dsByUser.Tables(0).Rows.Count - 1
             Total += dsByUser.Tables(0).Rows(counter).Item("SumOffldAmount")
@@ -361,7 +361,7 @@ Public Class frmQPmt
 
         tbls.GridColumnStyles(6).Width = 0
 
-        Dim Total As Single
+        Dim Total As Decimal
         Dim counter As Integer
         For counter = 0 To dsByDate.Tables(0).Rows.Count - 1
             Total += dsByDate.Tables(0).Rows(counter).Item("SumOffldAmount")
@@ -473,7 +473,7 @@ Public Class frmQPmt
 
             tbls.GridColumnStyles(6).Width = 0
 
-            Dim Total As Single
+            Dim Total As Decimal
             Dim counter As Integer
             For counter = 0 To dsByNr.Tables(0).Rows.Count - 1
                 Total += dsByNr.Tables(0).Rows(counter).Item("SumOffldAmount")
@@ -967,8 +967,8 @@ Public Class frmQPmt
                 BoxCenter(e, 682, Line, 90, 19, SN, ft)
                 BoxCenter(e, 572, Line, 100, 19, dsPrint.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsPrint.Tables(0).Rows(j).Item("fldDate"), ft)
-                ' A Single formatted this way shows 1500 as "1,500.00" and 0.5 as ".50".
-                Dim count As Single = dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
+                ' A Decimal formatted this way shows 1500 as "1,500.00" and 0.5 as ".50".
+                Dim count As Decimal = dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
                 BoxAR(e, 300, Line, 120, 19, count.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 62, Line, 222, 19, dsPrint.Tables(0).Rows(j).Item("fldUser"), ft)
                 curAmount += dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
@@ -1093,7 +1093,7 @@ Public Class frmQPmt
                 BoxCenter(e, 682, Line, 90, 19, SN, ft)
                 BoxCenter(e, 572, Line, 100, 19, dsByUser.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsByUser.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Single = dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
+                Dim count As Decimal = dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
                 BoxAR(e, 300, Line, 120, 19, count.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 62, Line, 222, 19, dsByUser.Tables(0).Rows(j).Item("fldName"), ft)
                 curAmount += dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
@@ -1182,7 +1182,7 @@ Public Class frmQPmt
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByDate.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByDate.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Single = dsByDate.Tables(0).Rows(j).Item("SumOffldAmount")
+                Dim count As Decimal = dsByDate.Tables(0).Rows(j).Item("SumOffldAmount")
                 BoxAR(e, 375, Line, 115, 19, count.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 142, Line, 220, 19, dsByDate.Tables(0).Rows(j).Item("fldName"), ft)
                 BoxCenter(e, 50, Line, 80, 19, dsByDate.Tables(0).Rows(j).Item("fldUser"), ft)
@@ -1270,7 +1270,7 @@ Public Class frmQPmt
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByNr.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByNr.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Single = dsByNr.Tables(0).Rows(j).Item("SumOffldAmount")
+                Dim count As Decimal = dsByNr.Tables(0).Rows(j).Item("SumOffldAmount")
                 BoxAR(e, 375, Line, 115, 19, count.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 142, Line, 220, 19, dsByNr.Tables(0).Rows(j).Item("fldName"), ft)
                 BoxCenter(e, 50, Line, 80, 19, dsByNr.Tables(0).Rows(j).Item("fldUser"), ft)

@@ -70,8 +70,7 @@ Public Class frmQuickSearch
             lblUser.Text = dsm.Tables(0).Rows(0)("fldUser")
             lblCus.Text = dsm.Tables(0).Rows(0)("fldCus")
             lblName.Text = dsm.Tables(0).Rows(0)("fldName")
-            ' Single keeps about seven significant digits, so large totals lose their cents.
-            Dim Amount As Single = dsm.Tables(0).Rows(0)("SumOffldAmount")
+            Dim Amount As Decimal = dsm.Tables(0).Rows(0)("SumOffldAmount")
             ' strCur becomes part of the custom format string, so any 0, #, comma, period or % in
             ' it acts as a format character. For example, 1234.5 gives "1,234.50", while 0.5 gives
             ' ".50" with no leading zero.
@@ -149,7 +148,7 @@ Public Class frmQuickSearch
             lblUser.Text = dsm.Tables(0).Rows(0)("fldUser")
             lblCus.Text = dsm.Tables(0).Rows(0)("fldCus")
             lblName.Text = dsm.Tables(0).Rows(0)("fldName")
-            Dim Amount As Single = dsm.Tables(0).Rows(0)("SumOffldAmount")
+            Dim Amount As Decimal = dsm.Tables(0).Rows(0)("SumOffldAmount")
             lblAmount.Text = Amount.ToString(strCur & " ###,###,###.00")
         Catch ex As Exception
             Timer1.Enabled = True
@@ -426,9 +425,8 @@ Public Class frmQuickSearch
         End If
         Dim cmdm As New OleDb.OleDbCommand
         cmdm.CommandText = "SELECT * FROM QRecDetail WHERE fldNr = ?"
-        ' The lines are fetched by txtFind while the printed number comes from lblNo, so this
-        ' assumes txtFind still holds the number last looked up.
-        cmdm.Parameters.AddWithValue("?", txtFind.Text)
+        ' The lines are fetched by lblNo, the number last looked up, which the page prints too.
+        cmdm.Parameters.AddWithValue("?", lblNo.Text)
         cmdm.Connection = Conn
         Dim adam As New OleDb.OleDbDataAdapter
         adam.SelectCommand = cmdm
@@ -507,7 +505,7 @@ Public Class frmQuickSearch
     Private Sub pdS_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdS.PrintPage
         On Error Resume Next
         PrintPageTitles(e)
-        Dim amount As Single
+        Dim amount As Decimal
         Dim f As New Font("Arial", 12, FontStyle.Bold)
         ' Number and date are taken from the screen labels, so the page shows what the last lookup
         ' displayed.
@@ -537,13 +535,13 @@ Public Class frmQuickSearch
     Private Sub pdM_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdM.PrintPage
         On Error Resume Next
         PrintPageTitlesB(e)
-        Dim amount As Single
+        Dim amount As Decimal
         Dim f As New Font("Arial", 12, FontStyle.Bold)
         Module1.BoxRed(e, 90, 180, 80, 20, lblNo.Text, f)
         Module1.BoxCenter(e, 615, 180, 110, 20, lblDate.Text, f)
         Module1.BoxAR(e, 245, 280, 390, 20, lblName.Text, f)
         f = New Font("Arial", 10, FontStyle.Regular)
-        Dim rowAmount As Single
+        Dim rowAmount As Decimal
         Dim P As New Pen(Color.Black)
         ' Data starts at 370, just below the two header bands at 320 and 343, each 23 high and
         ' ending at 366. Each line takes 22 units, with a rule 20 below its top. For example, with
@@ -559,8 +557,6 @@ Public Class frmQuickSearch
             Module1.BoxCenter(e, 459, y, 100, 19, dsPrint.Tables(0).Rows(r)("fldChqDate"), f)
             Module1.BoxCenter(e, 301, y, 148, 19, dsPrint.Tables(0).Rows(r)("fldBank"), f)
             Module1.BoxCenter(e, 50, y, 243, 19, dsPrint.Tables(0).Rows(r)("fldDetails"), f)
-            ' The total is a Single, so it keeps about seven significant digits. For example,
-            ' 12,345,678.91 prints as 12,345,679.00.
             amount = amount + dsPrint.Tables(0).Rows(r)("fldAmount")
             e.Graphics.DrawLine(P, 50, y + 20, 780, y + 20)
             y = y + 22
@@ -661,7 +657,7 @@ Public Class frmQuickSearch
     Private Sub pdSP_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdSP.PrintPage
         On Error Resume Next
         PrintPageTitlesC(e)
-        Dim amount As Single
+        Dim amount As Decimal
         Dim f As New Font("Arial", 12, FontStyle.Bold)
         Module1.BoxRed(e, 90, 180, 80, 20, lblNo.Text, f)
         Module1.BoxCenter(e, 615, 180, 110, 20, lblDate.Text, f)
@@ -692,7 +688,7 @@ Public Class frmQuickSearch
         End If
         Dim cmdm As New OleDb.OleDbCommand
         cmdm.CommandText = "SELECT * FROM QPmtDetail WHERE fldNr = ?"
-        cmdm.Parameters.AddWithValue("?", txtFind.Text)
+        cmdm.Parameters.AddWithValue("?", lblNo.Text)
         cmdm.Connection = Conn
         Dim adam As New OleDb.OleDbDataAdapter
         adam.SelectCommand = cmdm
@@ -781,13 +777,13 @@ Public Class frmQuickSearch
     Private Sub pdMP_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdMP.PrintPage
         On Error Resume Next
         PrintPageTitlesD(e)
-        Dim amount As Single
+        Dim amount As Decimal
         Dim f As New Font("Arial", 12, FontStyle.Bold)
         Module1.BoxRed(e, 90, 180, 80, 20, lblNo.Text, f)
         Module1.BoxCenter(e, 615, 180, 110, 20, lblDate.Text, f)
         Module1.BoxAR(e, 245, 280, 390, 20, lblName.Text, f)
         f = New Font("Arial", 10, FontStyle.Regular)
-        Dim rowAmount As Single
+        Dim rowAmount As Decimal
         Dim P As New Pen(Color.Black)
         Dim y As Integer = 370
         Dim r As Integer
@@ -855,7 +851,7 @@ Public Class frmQuickSearch
         Dim PP As New Pen(Color.Black)
         Dim RO As New Rectangle(90, 222, 160, 30)
         ev.Graphics.DrawRectangle(PP, RO)
-        ev.Graphics.DrawString("Received From Mr/MS.........................................................................................استلمنا من السيد/السادة ", f, Brushes.Black, 45, 280)
+        ev.Graphics.DrawString("Pay To Mr/MS......................................................................................................يصرف الى  السيد/السادة  ", f, Brushes.Black, 45, 280)
         ev.Graphics.DrawString("The Amount Of .............................................................................................................. مبلغ و قدره ", f, Brushes.Black, 45, 310)
         ev.Graphics.DrawString("Cash/Chq. No.....................نقدا /شيك رقم", f, Brushes.Black, 475, 340)
         ev.Graphics.DrawString("Date........................بتاريخ", f, Brushes.Black, 285, 340)

@@ -61,10 +61,10 @@ Public Class frmQuickSearchE
             lblUser.Text = ds.Tables(0).Rows(0).Item("fldUser")
             lblCus.Text = ds.Tables(0).Rows(0).Item("fldCus")
             lblName.Text = ds.Tables(0).Rows(0).Item("fldName")
-            ' sum is Single, so 1234.5 formats as the currency text, a space and 1,234.50. The
+            ' sum is Decimal, so 1234.5 formats as the currency text, a space and 1,234.50. The
             ' pattern has only # before the point, so 0.5 shows as .50 and 0 as .00. Any format
             ' character inside strCur would be read as part of the pattern rather than as text.
-            Dim sum As Single = ds.Tables(0).Rows(0).Item("SumOffldAmount")
+            Dim sum As Decimal = ds.Tables(0).Rows(0).Item("SumOffldAmount")
             lblAmount.Text = sum.ToString(strCur & " ###,###,###.00")
 
         Catch ex As Exception
@@ -100,7 +100,7 @@ Public Class frmQuickSearchE
             lblUser.Text = ds.Tables(0).Rows(0).Item("fldUser")
             lblCus.Text = ds.Tables(0).Rows(0).Item("fldCus")
             lblName.Text = ds.Tables(0).Rows(0).Item("fldName")
-            Dim sum As Single = ds.Tables(0).Rows(0).Item("SumOffldAmount")
+            Dim sum As Decimal = ds.Tables(0).Rows(0).Item("SumOffldAmount")
             lblAmount.Text = sum.ToString(strCur & " ###,###,###.00")
 
         Catch ex As Exception
@@ -547,7 +547,7 @@ Public Class frmQuickSearchE
 
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM QRecDetail WHERE fldNr = ?"
-        cmd.Parameters.AddWithValue("?", txtFind.Text)
+        cmd.Parameters.AddWithValue("?", lblNo.Text)
         cmd.Connection = Conn
         Dim adp As New OleDbDataAdapter
         adp.SelectCommand = cmd
@@ -585,7 +585,7 @@ Public Class frmQuickSearchE
         BoxRed(e, 90, 180, 80, 20, lblNo.Text, fnt)
         BoxCenter(e, 615, 180, 110, 20, lblDate.Text, fnt)
 
-        Dim Amt As Single = dsPrint.Tables(0).Rows(0).Item("fldAmount")
+        Dim Amt As Decimal = dsPrint.Tables(0).Rows(0).Item("fldAmount")
         ' The figure sits inside the 160 by 30 box drawn at (90, 222). DR is written to its right
         ' and DRE to its left.
         BoxCenter(e, 92, 227, 150, 25, Amt.ToString("###,###,###.00"), fnt)
@@ -619,7 +619,7 @@ Public Class frmQuickSearchE
 
         PrintPageTitlesB(e)
 
-        Dim Amt As Single
+        Dim Amt As Decimal
         Dim fnt As New System.Drawing.Font("Arial", 12, FontStyle.Bold)
         BoxRed(e, 90, 180, 80, 20, lblNo.Text, fnt)
         BoxCenter(e, 615, 180, 110, 20, lblDate.Text, fnt)
@@ -632,7 +632,7 @@ Public Class frmQuickSearchE
 
         For I = 0 To dsPrint.Tables(0).Rows.Count - 1
 
-            Dim amount As Single = dsPrint.Tables(0).Rows(I).Item("fldAmount")
+            Dim amount As Decimal = dsPrint.Tables(0).Rows(I).Item("fldAmount")
             ' Each cell's x is its header box's left edge from PrintPageTitlesB plus 2 to 5 units.
             ' Move cells and boxes together.
             BoxAR(e, 682, Y, 100, 19, amount.ToString("###,###,###.00"), fnt)
@@ -693,7 +693,7 @@ Public Class frmQuickSearchE
 
         Dim cmd As New OleDbCommand
         cmd.CommandText = "SELECT * FROM QPmtDetail WHERE fldNr = ?"
-        cmd.Parameters.AddWithValue("?", txtFind.Text)
+        cmd.Parameters.AddWithValue("?", lblNo.Text)
         cmd.Connection = Conn
         Dim adp As New OleDbDataAdapter
         adp.SelectCommand = cmd
@@ -726,7 +726,7 @@ Public Class frmQuickSearchE
         BoxRed(e, 90, 180, 80, 20, lblNo.Text, fnt)
         BoxCenter(e, 615, 180, 110, 20, lblDate.Text, fnt)
 
-        Dim Amt As Single = dsPrintP.Tables(0).Rows(0).Item("fldAmount")
+        Dim Amt As Decimal = dsPrintP.Tables(0).Rows(0).Item("fldAmount")
         BoxCenter(e, 92, 227, 150, 25, Amt.ToString("###,###,###.00"), fnt)
         BoxEN(e, 256, 227, 100, 20, DR, fnt)
         BoxAR(e, 38, 227, 45, 20, DRE, fnt)
@@ -753,7 +753,7 @@ Public Class frmQuickSearchE
 
         PrintPageTitlesD(e)
 
-        Dim Amt As Single
+        Dim Amt As Decimal
         Dim fnt As New System.Drawing.Font("Arial", 12, FontStyle.Bold)
         BoxRed(e, 90, 180, 80, 20, lblNo.Text, fnt)
         BoxCenter(e, 615, 180, 110, 20, lblDate.Text, fnt)
@@ -766,7 +766,7 @@ Public Class frmQuickSearchE
 
         For I = 0 To dsPrintP.Tables(0).Rows.Count - 1
 
-            Dim amount As Single = dsPrintP.Tables(0).Rows(I).Item("fldAmount")
+            Dim amount As Decimal = dsPrintP.Tables(0).Rows(I).Item("fldAmount")
             ' Each cell's x matches its header box in PrintPageTitlesD, offset by 2 to 5 units.
             BoxAR(e, 682, Y, 100, 19, amount.ToString("###,###,###.00"), fnt)
             BoxCenter(e, 571, Y, 100, 19, dsPrintP.Tables(0).Rows(I).Item("fldMethod"), fnt)
@@ -843,7 +843,7 @@ Public Class frmQuickSearchE
         Dim pn As New Pen(Color.Black)
         ' This box holds the figure that pdSP draws at (92, 227).
         ev.Graphics.DrawRectangle(pn, New Rectangle(90, 222, 160, 30))
-        ev.Graphics.DrawString("Received From Mr/MS.........................................................................................استلمنا من السيد/السادة ", fnt, Brushes.Black, 45, 280)
+        ev.Graphics.DrawString("Pay To Mr/MS......................................................................................................يصرف الى  السيد/السادة  ", fnt, Brushes.Black, 45, 280)
         ev.Graphics.DrawString("The Amount Of .............................................................................................................. مبلغ و قدره ", fnt, Brushes.Black, 45, 310)
         ev.Graphics.DrawString("Cash/Chq. No.....................نقدا /شيك رقم", fnt, Brushes.Black, 475, 340)
         ev.Graphics.DrawString("Date........................بتاريخ", fnt, Brushes.Black, 285, 340)

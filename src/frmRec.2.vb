@@ -60,8 +60,8 @@ Partial Public Class frmRec
         myPen = New Pen(System.Drawing.Color.Black)
         ev.Graphics.DrawRectangle(myPen, New Rectangle(90, 222, 160, 30))
 
-        'Received From Mr.
-        ev.Graphics.DrawString("Received From Mr/MS.........................................................................................استلمنا من السيد/السادة ", myFont, Brushes.Black, 45, 280)
+        'Received From Mr. (Pay To on a payment)
+        ev.Graphics.DrawString(strFrom, myFont, Brushes.Black, 45, 280)
 
         'Amount
         ev.Graphics.DrawString("The Amount Of .............................................................................................................. مبلغ و قدره ", myFont, Brushes.Black, 45, 310)

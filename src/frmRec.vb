@@ -573,6 +573,7 @@ Partial Public Class frmRec
     Protected strDetail As String = "QRecDetail"
     Protected strKind As String = "سند قبض"
     Protected strKindE As String = "Receipt Voucher"
+    Protected strFrom As String = "Received From Mr/MS.........................................................................................استلمنا من السيد/السادة "
 
     Private Sub frmRec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
@@ -757,7 +758,7 @@ Partial Public Class frmRec
     Private Sub pd_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
         On Error Resume Next
         PrintPageTitles(e)
-        Dim amount As Single = CSng(txtAmount.Text)
+        Dim amount As Decimal = CDec(txtAmount.Text)
         Dim f As New Font("Arial", 12, FontStyle.Bold)
         BoxRed(e, 90, 180, 80, 20, cboRec.Text, f)
         BoxCenter(e, 615, 180, 110, 20, txtDate.Text, f)

@@ -23,9 +23,9 @@ Public Class frmRecMulti
     End Sub
 
     Private Sub dtLines_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles dtLines.ColumnChanged, dtLines.RowChanged, dtLines.RowDeleted, dtLines.TableCleared
-        Dim total As Single
+        Dim total As Decimal
         For Each r As DataRow In dtLines.Rows
-            If r.RowState <> DataRowState.Deleted AndAlso IsNumeric(r(0)) Then total = total + CSng(r(0))
+            If r.RowState <> DataRowState.Deleted AndAlso IsNumeric(r(0)) Then total = total + CDec(r(0))
         Next
         lblTotal.Text = total.ToString(strCur & " ###,###,###.00")
     End Sub

@@ -96,6 +96,25 @@ Public Module Db
         Return dg.BindingContext(dg.DataSource, dg.DataMember).Count
     End Function
 
+    ' Whether two documents' first pages, as their PrintPage handlers draw them, differ inside a
+    ' box given in hundredths of an inch.
+    Public Function PagesDiffer(ByVal a As Printing.PrintDocument, ByVal b As Printing.PrintDocument, ByVal box As Rectangle) As Boolean
+        Dim pages As New List(Of Bitmap)
+        For Each doc As Printing.PrintDocument In {a, b}
+            Dim pc As New Printing.PreviewPrintController
+            doc.PrintController = pc
+            doc.Print()
+            pages.Add(CType(pc.GetPreviewPageInfo()(0).Image, Bitmap))
+        Next
+        Dim k As Double = pages(0).Width / a.DefaultPageSettings.PaperSize.Width
+        For x As Integer = CInt(box.Left * k) To CInt(box.Right * k)
+            For y As Integer = CInt(box.Top * k) To CInt(box.Bottom * k)
+                If pages(0).GetPixel(x, y) <> pages(1).GetPixel(x, y) Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).LastOrDefault()
     End Function

@@ -46,6 +46,7 @@ Public Class PmtTests
         Assert.Equal(0L, Exec("SELECT COUNT(*) FROM tblRec"))
         Assert.Equal({"طباعة سند صرف قياسي"}, Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(TAF.Digital(25.5, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        Assert.True(PagesDiffer(New frmRec().pd, f.pd, New Rectangle(45, 280, 175, 17)))
     End Sub
 
     <Fact>

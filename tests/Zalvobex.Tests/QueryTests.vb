@@ -17,7 +17,7 @@ Public Class QueryTests
         Assert.Equal(1, Rows(f.dg))
         Raise(f.cboCus, "LostFocus")
         Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
-        Assert.Equal(150.0F, Field(f, "tRec"))
+        Assert.Equal(150D, Field(f, "tRec"))
         Assert.Equal(-1, CInt(Field(f, "myLine")))
     End Sub
 
@@ -144,10 +144,53 @@ Public Class QueryTests
         Assert.Equal({"تفاصيل سند قبض رقم 2"}, Modal(Sub() f.btnDetailsRec.PerformClick()))
         Assert.Equal({"طباعة سند قبض قياسي"}, Modal(Sub() f.btnPrintRec.PerformClick()))
         Assert.Equal(TAF.Digital(300, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        ' The print is of the voucher found, whatever the box holds since.
         f.txtFind.Text = "1"
+        Assert.Equal({"طباعة سند قبض قياسي"}, Modal(Sub() f.btnPrintRec.PerformClick()))
+        Assert.Equal(TAF.Digital(300, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
         f.btnRec.PerformClick()
         Assert.Equal({"طباعة سند قبض متعدد"}, Modal(Sub() f.btnPrintRec.PerformClick()))
         Assert.Equal(TAF.Digital(150, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        ' A payment is made out to the payee, where a receipt reads received from.
+        Assert.True(PagesDiffer(f.pdS, f.pdSP, New Rectangle(45, 280, 175, 17)))
+    End Sub
+
+    ' A voucher of a million and more keeps its cents on every screen that shows it and in words.
+    <Fact>
+    Public Sub LargeAmountsKeepTheirCents()
+        Dim d As String = Today.ToString("yyyy-MM-dd")
+        Exec("INSERT INTO tblRec VALUES (4, ?, 2, 'Admin ')", d)
+        Exec("INSERT INTO tblPmt VALUES (2, ?, 2, 'Admin ')", d)
+        Exec("INSERT INTO tblLine VALUES (4, 'REC', 1234567.89, 'Cash', '', '', ''), (2, 'PMT', 1234567.89, 'Cash', '', '', '')")
+        Dim q As New frmQuickSearch
+        q.Show()
+        q.txtFind.Text = "4"
+        q.btnRec.PerformClick()
+        Assert.Contains("1,234,567.89", q.lblAmount.Text)
+        Modal(Sub() q.btnPrintRec.PerformClick())
+        Assert.Equal(TAF.Digital(1234567.89D, "درهم", "دراهم", "فلس", "فلوس"), Field(q, "Words"))
+        Dim qe As New frmQuickSearchE
+        qe.Show()
+        qe.rbPmt.Checked = True
+        qe.txtFind.Text = "2"
+        qe.btnPmt.PerformClick()
+        Assert.Contains("1,234,567.89", qe.lblAmount.Text)
+        Dim dr As New frmQDetailedE
+        dr.Show()
+        dr.cboName.SelectedIndex = 1
+        dr.cboRec.SelectedIndex = 1
+        Assert.Contains("1,234,567.89", dr.lblTotal.Text)
+        Dim dp As New frmQDetailedPmtE
+        dp.Show()
+        dp.cboName.SelectedIndex = 1
+        Assert.Contains("1,234,567.89", dp.lblTotal.Text)
+        Dim l As New frmListALl
+        l.Show()
+        Assert.Contains("1,234,567.89", l.lvRec.Items(0).SubItems(2).Text)
+        Dim p As New frmQPmt
+        p.Show()
+        p.cboCus.SelectedIndex = 1
+        Assert.Contains("1,234,567.89", p.lblTotal.Text)
     End Sub
 
     <Fact>
@@ -163,7 +206,10 @@ Public Class QueryTests
         f.btnPmt.PerformClick()
         Assert.False(f.Timer1.Enabled)
         Assert.Equal("Ali", f.lblName.Text)
+        f.txtFind.Text = "99"
         Assert.Single(Modal(Sub() f.btnPrintPmt.PerformClick()))
+        Assert.Equal(TAF.Digital(40, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        Assert.True(PagesDiffer(f.pdS, f.pdSP, New Rectangle(45, 280, 175, 17)))
     End Sub
 
     ' A last voucher of nothing still prints, and a customer with no vouchers prints an empty
@@ -180,7 +226,7 @@ Public Class QueryTests
         Assert.Contains("220.00", f.lblTRec.Text)
         Assert.Contains("40.00", f.lblTPmt.Text)
         Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
-        Assert.Equal(40.0F, Field(f, "tPmt"))
+        Assert.Equal(40D, Field(f, "tPmt"))
         Assert.Equal(-1, CInt(Field(f, "myLine")))
         f.cboName.SelectedIndex = 2
         Assert.Single(Modal(Sub() f.btnPrint.PerformClick()))
