@@ -15,8 +15,11 @@ Module TAF
         STR2 = " " & Fils & " "
         STR2s = " " & Filses & " "
         STR3 = " " & Dinars & " "
-        ' The sign is dropped, so a negative amount reads the same as its absolute value.
-        IntAmount = Int(Math.Abs(AMOUNT))
+        ' The sign is dropped, so a negative amount reads the same as its absolute value. The whole
+        ' part is taken after rounding to the fils, as the fraction below is, so 5.996 reads six.
+        IntAmount = Int(Math.Abs(Math.Round(AMOUNT, 2, MidpointRounding.AwayFromZero)))
+        ' Three to ten whole units take the plural name.
+        If IntAmount >= 3 And IntAmount <= 10 Then STRD3 = STR3
         ' The fraction comes from the last two characters of the formatted amount, rounded to two
         ' places. For example, 12.5 gives "000000000012.50", so D3 is 50.
         D3 = Val(Microsoft.VisualBasic.Right(Format(AMOUNT, "000000000000.00"), 2))

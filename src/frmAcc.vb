@@ -159,7 +159,9 @@ Public Class frmAcc
     ''' </summary>
     Private Sub PrintPageTitles(ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim LogoPath As String = CStr(dsCo.Tables(0).Rows(0)("fldLogo"))
-        ev.Graphics.DrawImage(Image.FromFile(LogoPath), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(LogoPath)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         Dim pFont As New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, pFont.Height + 5, CStr(dsCo.Tables(0).Rows(0)("fldNameE")), pFont)
 

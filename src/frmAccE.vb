@@ -149,6 +149,7 @@ Public Class frmAccE
         strLogo = dsCo.Tables(0).Rows(0).Item("fldLogo")
         objImage = System.Drawing.Image.FromFile(strLogo)
         ev.Graphics.DrawImage(objImage, 360, 55, 100, 100)
+        objImage.Dispose()
         Dim myFont As New Font("Arial", 14, FontStyle.Bold)
         ' English boxes sit on the left and Arabic boxes on the right, both measured from
         ' PageBounds.

@@ -265,7 +265,8 @@ Public Class frmQPmtE
         ' customer number from here. The lookup by SelectedIndex relies on the combo listing
         ' tblCustomer rows in table order, which holds because it is bound straight to dsCus. With
         ' no selection the index is -1, the lookup raises, and On Error Resume Next moves on with
-        ' the old text.
+        ' lblNo empty.
+        lblNo.Text = ""
         lblNo.Text = dsCus.Tables(0).Rows(cboCus.SelectedIndex)("fldCus")
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -635,7 +636,8 @@ Public Class frmQPmtE
             strName = Nothing
 
             strNo = lblNo.Text
-            strName = cboCus.Text
+            ' The printed customer's name, not a name typed into the combo.
+            strName = dsCus.Tables(0).Select("fldCus = " & cusNr)(0)("fldName")
 
 
             ' myLine starts at the last row index, and pdCus_PrintPage decrements it once per
@@ -742,7 +744,9 @@ Public Class frmQPmtE
         ' fldLogo holds a file path, and the image is loaded from disk on every page. If the file
         ' is missing, the DrawImage line is skipped and the rest of the header still prints.
         img = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(img), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(img)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         drawFont = New Font("Arial", 14, FontStyle.Bold)
         ' The company block is placed relative to PageBounds, while the column headers below use
@@ -832,7 +836,9 @@ Public Class frmQPmtE
 
         Dim img As String
         img = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(img), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(img)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         drawFont = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, drawFont.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), drawFont)
@@ -911,7 +917,9 @@ Public Class frmQPmtE
 
         Dim img As String
         img = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(img), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(img)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         drawFont = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, drawFont.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), drawFont)
@@ -1000,7 +1008,9 @@ Public Class frmQPmtE
 
         Dim img As String
         img = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(img), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(img)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         drawFont = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, drawFont.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), drawFont)

@@ -289,7 +289,8 @@ Public Class frmQRec
         On Error Resume Next
         blnCus = True
         ' cboCus also accepts typed text. With SelectedIndex -1, this lookup fails, the error is
-        ' skipped and lblNo keeps its last number, which the query then uses.
+        ' skipped and lblNo stays empty, so no customer's vouchers are shown or printed.
+        lblNo.Text = ""
         lblNo.Text = dsCus.Tables(0).Rows(cboCus.SelectedIndex).Item("fldCus")
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -686,9 +687,10 @@ Public Class frmQRec
             strNo = Nothing
             strName = Nothing
 
-            ' Read by PrintPageTitles for the customer number and name in the heading.
+            ' Read by PrintPageTitles for the customer number and name in the heading. The name is
+            ' the printed customer's, not a name typed into the combo.
             strNo = lblNo.Text
-            strName = cboCus.Text
+            strName = dsCus.Tables(0).Select("fldCus = " & intNo)(0)("fldName")
 
             myLine = dsPrint.Tables(0).Rows.Count - 1
 
@@ -786,9 +788,11 @@ Public Class frmQRec
 
         Dim strPictureFile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
 
-        ' FromFile runs on every page. If the logo path is missing or unreadable, the exception
-        ' skips this whole line and the page prints without a logo.
-        ev.Graphics.DrawImage(System.Drawing.Image.FromFile(strPictureFile), 360, 55, 100, 100)
+        ' FromFile runs on every page, and the image is released once drawn. If the logo path is
+        ' missing or unreadable, the exception skips the drawing and the page prints without a logo.
+        Using imgLogo As Image = Image.FromFile(strPictureFile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fntArial14Bold = New Font("Arial", 14, FontStyle.Bold)
         ' Page-relative positions: English on the left half, Arabic right-aligned on the right
@@ -944,7 +948,9 @@ Public Class frmQRec
 
         Dim strPictureFile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
 
-        ev.Graphics.DrawImage(System.Drawing.Image.FromFile(strPictureFile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(strPictureFile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fntArial14Bold = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntArial14Bold.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntArial14Bold)
@@ -1085,7 +1091,9 @@ Public Class frmQRec
 
         Dim strPictureFile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
 
-        ev.Graphics.DrawImage(System.Drawing.Image.FromFile(strPictureFile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(strPictureFile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fntArial14Bold = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntArial14Bold.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntArial14Bold)
@@ -1331,7 +1339,9 @@ Public Class frmQRec
 
         Dim strPictureFile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
 
-        ev.Graphics.DrawImage(System.Drawing.Image.FromFile(strPictureFile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(strPictureFile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fntArial14Bold = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntArial14Bold.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntArial14Bold)

@@ -49,7 +49,8 @@ Public Class frmQRecE
         blnCus = True
         ' Looking up the row by SelectedIndex works only while cboCus stays bound to this same
         ' tblCustomer table in the same order. Sorting one and not the other picks the wrong
-        ' customer number.
+        ' customer number. A typed name that is no item leaves lblNo empty.
+        lblNo.Text = ""
         lblNo.Text = dsCus.Tables(0).Rows(cboCus.SelectedIndex).Item("fldCus")
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -614,7 +615,9 @@ Public Class frmQRecE
         ' A missing or unreadable logo file raises, and only the logo is skipped. It is drawn 100
         ' by 100 at (360, 55), between the English block on the left and the Arabic block on the
         ' right.
-        ev.Graphics.DrawImage(Image.FromFile(logofile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(logofile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         'Company Name 
         Dim fntTitle As New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntTitle.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntTitle)
@@ -733,7 +736,8 @@ Public Class frmQRecE
 
             strName = Nothing
             strNo = lblNo.Text
-            strName = cboCus.Text
+            ' The printed customer's name, not a name typed into the combo.
+            strName = dsCus.Tables(0).Select("fldCus = " & lngNo)(0)("fldName")
 
             '***********************************************************
             myLine = dsPrint.Tables(0).Rows.Count - 1
@@ -816,7 +820,9 @@ Public Class frmQRecE
         On Error Resume Next
         'Get Logo File
         Dim logofile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(logofile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(logofile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         'Company Name 
         Dim fntTitle As New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntTitle.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntTitle)
@@ -1014,7 +1020,9 @@ Public Class frmQRecE
         On Error Resume Next
         'Get Logo File
         Dim logofile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(logofile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(logofile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         'Company Name 
         Dim fntTitle As New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntTitle.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntTitle)
@@ -1140,7 +1148,9 @@ Public Class frmQRecE
         On Error Resume Next
         'Get Logo File
         Dim logofile As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(logofile), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(logofile)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         'Company Name 
         Dim fntTitle As New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, fntTitle.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fntTitle)

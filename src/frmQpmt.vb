@@ -119,7 +119,9 @@ Public Class frmQPmt
         blnCus = True
         ' SelectedIndex is used as a row index into dsCus.Tables(0). This works because cboCus is
         ' bound to that same table, so list position and row position match. lblNo then carries
-        ' the customer number to this query and to btnPrintCus_Click.
+        ' the customer number to this query and to btnPrintCus_Click. A typed name that is no item
+        ' leaves it empty.
+        lblNo.Text = ""
         lblNo.Text = dsCus.Tables(0).Rows(cboCus.SelectedIndex).Item("fldCus")
         lblTotal.Text = ""
         lblCount.Text = ""
@@ -606,7 +608,9 @@ Public Class frmQPmt
         ' Every letterhead field reads row 0 of tblCo. If that row is missing, each of those lines
         ' fails and On Error Resume Next skips it, so only the fixed labels and boxes are drawn.
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         ft = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, ft.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), ft)
@@ -694,7 +698,9 @@ Public Class frmQPmt
         Dim ft As Font
         Dim pn As Pen
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         ft = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, ft.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), ft)
@@ -775,7 +781,9 @@ Public Class frmQPmt
         Dim ft As Font
         Dim pn As Pen
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         ft = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, ft.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), ft)
@@ -863,7 +871,9 @@ Public Class frmQPmt
         Dim ft As Font
         Dim pn As Pen
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         ft = New Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 30, ev.PageBounds.Top + 25, 380, ft.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), ft)
@@ -1051,7 +1061,8 @@ Public Class frmQPmt
             strNo = vbNullString
             strName = vbNullString
             strNo = lblNo.Text
-            strName = cboCus.Text
+            ' The printed customer's name, not a name typed into the combo.
+            strName = dsCus.Tables(0).Select("fldCus = " & Cus)(0)("fldName")
 
             myLine = dsPrint.Tables(0).Rows.Count - 1
 

@@ -313,6 +313,7 @@ Public Class frmQuickSearch
             End With
         End With
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub btnDetailsPmt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -389,6 +390,7 @@ Public Class frmQuickSearch
             End With
         End With
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub txtFind_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFind.TextChanged
@@ -464,7 +466,9 @@ Public Class frmQuickSearch
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
         ' The logo path comes from tblCo and the file is read on every page. If it cannot be
         ' loaded, only the logo is skipped.
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         f = New Font("Arial", 14, FontStyle.Bold)
         Module1.BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), f)
         Module1.BoxAR(ev, ev.PageBounds.Left + 415, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameA"), f)
@@ -595,7 +599,9 @@ Public Class frmQuickSearch
         Dim f As Font
 
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         f = New Font("Arial", 14, FontStyle.Bold)
         Module1.BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), f)
         Module1.BoxAR(ev, ev.PageBounds.Left + 415, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameA"), f)
@@ -715,7 +721,9 @@ Public Class frmQuickSearch
         Dim f As Font
 
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         f = New Font("Arial", 14, FontStyle.Bold)
         Module1.BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), f)
         Module1.BoxAR(ev, ev.PageBounds.Left + 415, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameA"), f)
@@ -829,7 +837,9 @@ Public Class frmQuickSearch
         Dim borderPen As New Pen(Color.Black)
         g.DrawRectangle(borderPen, ev.PageBounds.Left + 40, ev.PageBounds.Top + 165, ev.PageBounds.Right - 85, ev.PageBounds.Top + 400)
         Dim Logo As String = dsCo.Tables(0).Rows(0)("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(Logo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(Logo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
         f = New Font("Arial", 14, FontStyle.Bold)
         Module1.BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameE"), f)
         Module1.BoxAR(ev, ev.PageBounds.Left + 415, ev.PageBounds.Top + 25, 370, f.Height + 5, dsCo.Tables(0).Rows(0)("fldNameA"), f)

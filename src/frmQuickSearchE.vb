@@ -263,6 +263,7 @@ Public Class frmQuickSearchE
         End With
 
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub txtFind_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFind.TextChanged
@@ -338,6 +339,7 @@ Public Class frmQuickSearchE
         End With
 
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -366,7 +368,9 @@ Public Class frmQuickSearchE
         Dim pic As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
         ' fldLogo holds a file path. If the file cannot be loaded, the error is skipped and the
         ' header prints without a logo.
-        ev.Graphics.DrawImage(Image.FromFile(pic), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(pic)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fnt = New System.Drawing.Font("Arial", 14, FontStyle.Bold)
         ' English text starts at the left and Arabic at x 415 or 485. Each column is 300 to 370
@@ -415,7 +419,9 @@ Public Class frmQuickSearchE
 
         Dim fnt As Font
         Dim pic As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(pic), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(pic)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fnt = New System.Drawing.Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, fnt.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fnt)
@@ -477,7 +483,9 @@ Public Class frmQuickSearchE
 
         Dim fnt As Font
         Dim pic As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(pic), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(pic)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fnt = New System.Drawing.Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, fnt.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fnt)
@@ -817,7 +825,9 @@ Public Class frmQuickSearchE
         ev.Graphics.DrawRectangle(pen, ev.PageBounds.Left + 40, ev.PageBounds.Top + 165, ev.PageBounds.Right - 85, ev.PageBounds.Top + 400)
 
         Dim pic As String = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(pic), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(pic)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         fnt = New System.Drawing.Font("Arial", 14, FontStyle.Bold)
         BoxEN(ev, ev.PageBounds.Left + 40, ev.PageBounds.Top + 25, 370, fnt.Height + 5, dsCo.Tables(0).Rows(0).Item("fldNameE"), fnt)

@@ -20,7 +20,9 @@ Partial Public Class frmRec
         ev.Graphics.DrawRectangle(myPen, ev.PageBounds.Left + 40, ev.PageBounds.Top + 165, ev.PageBounds.Right - 85, ev.PageBounds.Top + 400)
         ' fldLogo holds a file path, and the image is read from disk on every print.
         strLogo = dsCo.Tables(0).Rows(0).Item("fldLogo")
-        ev.Graphics.DrawImage(Image.FromFile(strLogo), 360, 55, 100, 100)
+        Using imgLogo As Image = Image.FromFile(strLogo)
+            ev.Graphics.DrawImage(imgLogo, 360, 55, 100, 100)
+        End Using
 
         'Co Name
         myFont = New Font("Arial", 14, FontStyle.Bold)

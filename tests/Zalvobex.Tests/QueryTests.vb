@@ -49,6 +49,12 @@ Public Class QueryTests
             Assert.Contains(Modal(Sub() printCus.PerformClick()).Single(), refusals)
             Raise(c("cboCus"), "SelectedIndexChanged")
             Dim titles As List(Of String) = Modal(Sub() printCus.PerformClick())
+            ' A name typed into the combo is no customer: the print is titled with the customer it
+            ' lists.
+            CType(c("cboCus"), ComboBox).SelectedIndex = 1
+            c("cboCus").Text = "Zed"
+            Modal(Sub() printCus.PerformClick())
+            Assert.Equal("Sara", Field(f, "strName"))
             CType(c("btnUser"), Button).PerformClick()
             Assert.Contains(Modal(Sub() CType(c("btnPrintU"), Button).PerformClick()).Single(), refusals)
             Raise(c("cboUser"), "SelectedIndexChanged")

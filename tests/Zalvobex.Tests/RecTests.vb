@@ -55,6 +55,11 @@ Public Class RecTests
         Save(f)
         Assert.Equal({"طباعة سند قبض قياسي"}, Modal(Sub() f.btnPrint.PerformClick()))
         Assert.Equal(TAF.Digital(1250.75, "درهم", "دراهم", "فلس", "فلوس"), Field(f, "Words"))
+        ' Three to ten whole dirhams take the plural.
+        f.txtAmount.Text = "5"
+        Save(f)
+        Modal(Sub() f.btnPrint.PerformClick())
+        Assert.Equal("خمسة دراهم فقط لاغير ", Field(f, "Words"))
     End Sub
 
     <Fact>
