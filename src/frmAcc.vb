@@ -252,8 +252,9 @@ Public Class frmAcc
         pFont = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
             Dim rowAmount As Decimal
-            ' 0 To intRows runs 38 times, so a full page holds 38 rows, 20 units apart.
-            For I = 0 To intRows
+            ' 0 To intRows runs 38 times, so a full page holds 38 rows, 20 units apart, and none
+            ' past the last row.
+            For I = 0 To Math.Min(intRows, intSn - SN + 1)
                 R = SN - 1
                 BoxCenter(e, 682, curY, 90, 19, CStr(SN), pFont)
                 If dsPrint.Tables(0).Rows(R)("fldType") = "REC" Then
@@ -291,9 +292,9 @@ Public Class frmAcc
                     Exit Sub
                 End If
             Next
-            ' The page filled up before the total was reached, so another page follows, continuing
-            ' from SN.
-            e.HasMorePages = True
+            ' The page filled up before the last row, so another page follows, continuing from SN. A
+            ' customer with no vouchers has no rows, and the statement ends with the headings alone.
+            e.HasMorePages = SN - 1 <= intSn
         End If
 
     End Sub

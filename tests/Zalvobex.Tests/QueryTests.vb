@@ -240,6 +240,9 @@ Public Class QueryTests
         a.Show()
         Assert.Single(Modal(Sub() a.btnPrint.PerformClick()))
         Assert.Equal(-1, CInt(Field(a, "myLine")))
+        a.cboName.SelectedIndex = 2
+        Assert.Single(Modal(Sub() a.btnPrint.PerformClick()))
+        Assert.Equal(-1, CInt(Field(a, "myLine")))
     End Sub
 
     <Fact>
