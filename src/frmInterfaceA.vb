@@ -26,7 +26,7 @@ Public Class frmInterfaceA
     End Sub
 
     Private Sub btnListAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListAll.Click
-        Dim dlg As New frmListALl
+        Dim dlg As New frmListAll
         dlg.Show()
     End Sub
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmListALl
+Partial Class frmListAll
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -21,7 +21,7 @@ Partial Class frmListALl
     'using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmListALl))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmListAll))
         Me.lvRec = New System.Windows.Forms.ListView
         Me.SuspendLayout()
         '
@@ -37,7 +37,7 @@ Partial Class frmListALl
         Me.lvRec.TabIndex = 26
         Me.lvRec.View = System.Windows.Forms.View.Details
         '
-        'frmListALl
+        'frmListAll
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 14)
         Me.BackColor = System.Drawing.Color.Lavender
@@ -47,7 +47,7 @@ Partial Class frmListALl
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
-        Me.Name = "frmListALl"
+        Me.Name = "frmListAll"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "قائمة سندات القبض و الصرف"
         Me.ResumeLayout(False)

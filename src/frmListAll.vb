@@ -1,5 +1,5 @@
-Public Class frmListALl
-    Private Sub frmListALl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+Public Class frmListAll
+    Private Sub frmListAll_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each failing statement is skipped, so a bad row can leave cells unfilled rather than
         ' stop the load.
         On Error Resume Next

@@ -190,7 +190,7 @@ Public Class QueryTests
         dp.Show()
         dp.cboName.SelectedIndex = 1
         Assert.Contains("1,234,567.89", dp.lblTotal.Text)
-        Dim l As New frmListALl
+        Dim l As New frmListAll
         l.Show()
         Assert.Contains("1,234,567.89", l.lvRec.Items(0).SubItems(2).Text)
         Dim p As New frmQPmt
@@ -288,7 +288,7 @@ Public Class QueryTests
 
     <Fact>
     Public Sub ListAllNamesEachVouchersCustomer()
-        Dim f As New frmListALl
+        Dim f As New frmListAll
         f.Show()
         Assert.Equal(4, f.lvRec.Items.Count)
         Assert.Equal({"Ali", "Ali", "Ali", "Sara"}, f.lvRec.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).OrderBy(Function(x) x))

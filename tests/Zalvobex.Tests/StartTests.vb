@@ -24,7 +24,7 @@ Public Class StartTests
         Opens(Of frmQPmt)(f.btnQPmt)
         Opens(Of frmQuickSearch)(f.btnQuickSearch)
         Opens(Of frmAcc)(f.btnAcc)
-        Opens(Of frmListALl)(f.btnListAll)
+        Opens(Of frmListAll)(f.btnListAll)
         Opens(Of frmAddressBook)(f.btnAddressBook)
         Opens(Of frmArchive)(f.btnArchive)
         Opens(Of frmCalc)(f.btnCalc)
