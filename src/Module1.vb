@@ -17,7 +17,7 @@ Module Module1
     ''' These edit forms are created once when the module loads, so every caller shares the same
     ''' instances.
     ''' </summary>
-    Public frmEditRecA As New frmEditRec3
+    Public frmEditRecA As New frmEditRec
     Public frmEditRecEn As New frmEditRecE
     Public frmEditPmtA As New frmEditPmt
     Public frmEditPmtEn As New frmEditPmtE

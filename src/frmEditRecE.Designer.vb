@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditRecE
-    Inherits frmEditRec3
+    Inherits frmEditRec
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()

@@ -69,7 +69,7 @@ Public Class frmMain
 
     Private Sub mEditRed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mEditRed.Click
         On Error Resume Next
-        Dim dlg As New frmEditRec3
+        Dim dlg As New frmEditRec
         dlg.MdiParent = Me
         dlg.Show()
     End Sub

@@ -8,7 +8,7 @@ Public Module Db
     Public Sub Fresh()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             ' Module1's shared editors live as long as the program; closing only hides them.
-            If TypeOf f Is frmEditRec3 AndAlso f.MdiParent Is Nothing Then f.Close() Else f.Dispose()
+            If TypeOf f Is frmEditRec AndAlso f.MdiParent Is Nothing Then f.Close() Else f.Dispose()
         Next
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "zalvobex-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)

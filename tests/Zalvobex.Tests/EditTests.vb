@@ -7,7 +7,7 @@ Public Class EditTests
         isSaved = False
     End Sub
 
-    Private Shared Function OpenArabic() As frmEditRec3
+    Private Shared Function OpenArabic() As frmEditRec
         Dim main As New frmInterfaceA
         main.Show()
         main.btnEditRec.PerformClick()
@@ -16,7 +16,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub ArabicEditorChangesAReceiptsCustomerAndAmount()
-        Dim f As frmEditRec3 = OpenArabic()
+        Dim f As frmEditRec = OpenArabic()
         f.txtNo.Text = "2"
         f.btnFind.PerformClick()
         Assert.Equal("Sara", f.cboName.Text)
@@ -31,7 +31,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub ASharedEditorReopensWithFreshData()
-        Dim f As frmEditRec3 = OpenArabic()
+        Dim f As frmEditRec = OpenArabic()
         f.txtNo.Text = "1"
         f.btnFind.PerformClick()
         Assert.Equal(2, f.dtLines.Rows.Count)
@@ -47,7 +47,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub AFindShowsOnlyTheStoredLinesWhateverWasTyped()
-        Dim f As frmEditRec3 = OpenArabic()
+        Dim f As frmEditRec = OpenArabic()
         For Each reopen As Boolean In {False, True}
             f.txtNo.Text = "1"
             f.btnFind.PerformClick()
@@ -64,7 +64,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub ALineAddedAtTheEndKeepsTheFirstValueTyped()
-        Dim f As frmEditRec3 = OpenArabic()
+        Dim f As frmEditRec = OpenArabic()
         f.txtNo.Text = "2"
         f.btnFind.PerformClick()
         ' The new row, left and entered again.
@@ -80,7 +80,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub RefusesAnUnknownNumberAndANonNumericAmount()
-        Dim f As frmEditRec3 = OpenArabic()
+        Dim f As frmEditRec = OpenArabic()
         f.txtNo.Text = "99"
         Assert.Equal({"رقم السند"}, Modal(Sub() f.btnFind.PerformClick()))
         Assert.Equal({"رقم السند"}, Modal(Sub() f.btnSave.PerformClick()))
@@ -100,7 +100,7 @@ Public Class EditTests
         Dim main As New frmInterfaceE
         main.Show()
         main.btnEditPmt.PerformClick()
-        Dim f As frmEditRec3 = frmEditPmtEn
+        Dim f As frmEditRec = frmEditPmtEn
         Assert.Equal("Edit Payment Voucher", f.Text)
         f.txtNo.Text = "1"
         f.btnFind.PerformClick()

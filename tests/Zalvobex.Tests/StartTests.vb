@@ -28,7 +28,7 @@ Public Class StartTests
         Opens(Of frmAddressBook)(f.btnAddressBook)
         Opens(Of frmArchive)(f.btnArchive)
         Opens(Of frmCalc)(f.btnCalc)
-        Opens(Of frmEditRec3)(f.btnEditRec)
+        Opens(Of frmEditRec)(f.btnEditRec)
         Opens(Of frmEditPmt)(f.btnEditPmt)
         Opens(Of frmActivate)(f.btnActivate)
         Opens(Of frmInterfaceE)(f.btnEnglish)
@@ -59,7 +59,7 @@ Public Class StartTests
         Dim f As New frmMain
         f.Show()
         Dim items() As MenuItem = {f.mCus, f.mRec, f.mRecMulti, f.mPmt, f.mEditRed, f.mCalcPmt}
-        Dim kinds() As Type = {GetType(frmCustomer), GetType(frmRec), GetType(frmRecMulti), GetType(frmPmt), GetType(frmEditRec3), GetType(frmCalc)}
+        Dim kinds() As Type = {GetType(frmCustomer), GetType(frmRec), GetType(frmRecMulti), GetType(frmPmt), GetType(frmEditRec), GetType(frmCalc)}
         For i As Integer = 0 To items.Length - 1
             items(i).PerformClick()
             Assert.IsType(kinds(i), f.MdiChildren.Last())

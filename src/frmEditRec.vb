@@ -4,7 +4,7 @@
 ''' loads, so nothing here touches the database before the form is shown, and closing a shared
 ''' instance only hides it; each showing reloads its data.
 ''' </summary>
-Public Class frmEditRec3
+Public Class frmEditRec
     Dim dsCus As DataSet
     Friend dtLines As New DataTable("tblLine")
     ''' <summary>
@@ -34,7 +34,7 @@ Public Class frmEditRec3
         Return en
     End Function
 
-    Private Sub frmEditRec3_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub frmEditRec_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
         If dtLines.Columns.Count = 0 Then
             For Each col As String In New String() {Msg("المبلغ", "Amount"), Msg("نقدا\شيك", "Cash/Chq. No."), Msg("تاريخ الشيك", "Chq. Date"), Msg("البنك", "Bank"), Msg("التفاصيل", "Being")}
@@ -51,7 +51,7 @@ Public Class frmEditRec3
         dtLines.Clear()
     End Sub
 
-    Private Sub frmEditRec3_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEditRec_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If MdiParent Is Nothing And e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             Hide()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmEditRec3
+Partial Class frmEditRec
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -97,7 +97,7 @@ Partial Class frmEditRec3
         Me.btnClose.Size = New System.Drawing.Size(80, 30)
         Me.btnClose.Text = "اغلاق"
         '
-        'frmEditRec3
+        'frmEditRec
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.Lavender
@@ -113,7 +113,7 @@ Partial Class frmEditRec3
         Me.Controls.Add(Me.btnSave)
         Me.Controls.Add(Me.btnClose)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Name = "frmEditRec3"
+        Me.Name = "frmEditRec"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.Text = "تعديل سند قبض"
         CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
