@@ -29,7 +29,7 @@ Partial Class frmMain
         Me.MenuItem4 = New System.Windows.Forms.MenuItem
         Me.mExit = New System.Windows.Forms.MenuItem
         Me.MenuItem5 = New System.Windows.Forms.MenuItem
-        Me.mEditRed = New System.Windows.Forms.MenuItem
+        Me.mEditRec = New System.Windows.Forms.MenuItem
         Me.mTools = New System.Windows.Forms.MenuItem
         Me.mSB = New System.Windows.Forms.MenuItem
         Me.mPanel = New System.Windows.Forms.MenuItem
@@ -102,13 +102,13 @@ Partial Class frmMain
         'MenuItem5
         '
         Me.MenuItem5.Index = 1
-        Me.MenuItem5.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mEditRed})
+        Me.MenuItem5.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mEditRec})
         Me.MenuItem5.Text = "تعديل"
         '
-        'mEditRed
+        'mEditRec
         '
-        Me.mEditRed.Index = 0
-        Me.mEditRed.Text = "تعديل سند قبض"
+        Me.mEditRec.Index = 0
+        Me.mEditRec.Text = "تعديل سند قبض"
         '
         'mTools
         '
@@ -250,7 +250,7 @@ Partial Class frmMain
     Friend WithEvents mCus As System.Windows.Forms.MenuItem
     Friend WithEvents mPanel As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
-    Friend WithEvents mEditRed As System.Windows.Forms.MenuItem
+    Friend WithEvents mEditRec As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
     Friend WithEvents mExit As System.Windows.Forms.MenuItem
     Friend WithEvents mPmt As System.Windows.Forms.MenuItem

@@ -67,7 +67,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub mEditRed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mEditRed.Click
+    Private Sub mEditRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mEditRec.Click
         On Error Resume Next
         Dim dlg As New frmEditRec
         dlg.MdiParent = Me

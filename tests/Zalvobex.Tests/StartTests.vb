@@ -58,7 +58,7 @@ Public Class StartTests
         Db.Fresh()
         Dim f As New frmMain
         f.Show()
-        Dim items() As MenuItem = {f.mCus, f.mRec, f.mRecMulti, f.mPmt, f.mEditRed, f.mCalcPmt}
+        Dim items() As MenuItem = {f.mCus, f.mRec, f.mRecMulti, f.mPmt, f.mEditRec, f.mCalcPmt}
         Dim kinds() As Type = {GetType(frmCustomer), GetType(frmRec), GetType(frmRecMulti), GetType(frmPmt), GetType(frmEditRec), GetType(frmCalc)}
         For i As Integer = 0 To items.Length - 1
             items(i).PerformClick()
