@@ -6,7 +6,7 @@ Module Module1
     ''' </summary>
     Public Conn As New OleDbConnection
     Public Path As String
-    Public str As String
+    Public strConn As String
     Public strUser As String
     Public strCur As String
     Public strID As String
@@ -73,10 +73,10 @@ Module Module1
         Return ds
     End Function
     'Begin functions
-    Public Sub G(ByVal lbl As Windows.Forms.Label)
+    Public Sub Highlight(ByVal lbl As Windows.Forms.Label)
         lbl.BackColor = Drawing.Color.LightSteelBlue
     End Sub
-    Public Sub L(ByVal lbl As Windows.Forms.Label)
+    Public Sub Unhighlight(ByVal lbl As Windows.Forms.Label)
         lbl.BackColor = Drawing.Color.Lavender
     End Sub
     Public Sub BoxEN(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal s As String, ByVal F As Font)

@@ -39,10 +39,10 @@ Public Class frmMain
         ' The folder is the working directory at launch, not the executable's, so dbS.mdb must sit
         ' wherever the app is started from.
         Path = IO.Directory.GetCurrentDirectory
-        ' Conn and STR carry the same string, so change both together. Jet 4.0 runs only in 32-bit
-        ' processes.
+        ' Conn and strConn carry the same string, so change both together. Jet 4.0 runs only in
+        ' 32-bit processes.
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
-        STR = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
+        strConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
 
         strUser = "Admin "
         strCur = "AED"

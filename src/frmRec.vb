@@ -690,11 +690,11 @@ Partial Public Class frmRec
     End Sub
 
     Private Sub Box_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRec.GotFocus, txtAmount.GotFocus, txtBank.GotFocus, txtChq.GotFocus, txtChqDate.GotFocus, txtFor.GotFocus
-        G(Caption(sender))
+        Highlight(Caption(sender))
     End Sub
 
     Private Sub Box_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRec.LostFocus, txtAmount.LostFocus, txtBank.LostFocus, txtChq.LostFocus, txtChqDate.LostFocus, txtFor.LostFocus
-        L(Caption(sender))
+        Unhighlight(Caption(sender))
     End Sub
 
     ''' <summary>

@@ -4,7 +4,7 @@ Public Class frmSplash
         ' The same settings as frmMain_Load, so the first query finds dbS.mdb in the working folder.
         Path = IO.Directory.GetCurrentDirectory
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
-        STR = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
+        strConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & "\dbS.mdb"
         strUser = "Admin "
         strCur = "AED"
         tmr.Start()
