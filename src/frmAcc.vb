@@ -74,16 +74,13 @@ Public Class frmAcc
         lvRec.Columns.Add("نوع السند", 110, HorizontalAlignment.Center)
         Dim I As Integer
         Dim curSumAmount, sumRec, sumPmt As Decimal
-        Dim iDate As DateTime
         For I = 0 To dsR.Tables(0).Rows.Count - 1
             curSumAmount = dsR.Tables(0).Rows(I)("SumOffldAmount")
             ' With this pattern 1234.5 shows as "1,234.50" and 0 shows as ".00".
             lvRec.Items.Add(curSumAmount.ToString("###,###,###.00"))
             Dim curDate As DateTime = Convert.ToDateTime(dsR.Tables(0).Rows(I)("fldDate"))
-            ' Going through ToShortDateString drops the time of day, in the current culture's date
-            ' format.
-            iDate = CDate(curDate.ToShortDateString)
-            lvRec.Items(I).SubItems.Add(iDate)
+            ' ToShortDateString drops the time of day, in the current culture's date format.
+            lvRec.Items(I).SubItems.Add(curDate.ToShortDateString)
             lvRec.Items(I).SubItems.Add(dsR.Tables(0).Rows(I)("fldNr"))
             ' Rows whose fldType is neither REC nor PMT still get a list row, but have no type
             ' cell and count toward neither total.

@@ -73,10 +73,10 @@ Public Class frmAccE
         Dim i As Integer
         For i = 0 To dsVch.Tables(0).Rows.Count - 1
             If dsVch.Tables(0).Rows(i).Item("fldType") = "REC" Then
-                lvRec.Items.Add(("Receipt Voucher"))
+                lvRec.Items.Add("Receipt Voucher")
                 RecAmount = RecAmount + dsVch.Tables(0).Rows(i).Item("SumOffldAmount")
             ElseIf dsVch.Tables(0).Rows(i).Item("fldType") = "PMT" Then
-                lvRec.Items.Add(("Payment Voucher"))
+                lvRec.Items.Add("Payment Voucher")
                 PMtAmount = PMtAmount + dsVch.Tables(0).Rows(i).Item("SumOffldAmount")
                 ' Items(i) matches row i only while every row adds an item, which means fldType
                 ' must be REC or PMT.
@@ -85,9 +85,7 @@ Public Class frmAccE
             lvRec.Items.Item(i).SubItems.Add(dsVch.Tables(0).Rows(i).Item("fldNr"))
             Dim myDate As Date
             myDate = Convert.ToDateTime(dsVch.Tables(0).Rows(i).Item("fldDate"))
-            Dim mydat As Date
-            mydat = myDate.ToShortDateString
-            lvRec.Items.Item(i).SubItems.Add(mydat)
+            lvRec.Items.Item(i).SubItems.Add(myDate.ToShortDateString)
             CurAmount = dsVch.Tables(0).Rows(i).Item("SumOffldAmount")
             ' With leading # placeholders, 1234.5 shows as "1,234.50" and 0.5 shows as ".50".
             lvRec.Items.Item(i).SubItems.Add(CurAmount.ToString("###,###,###.00"))

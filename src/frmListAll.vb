@@ -43,20 +43,15 @@ Public Class frmListAll
             lvRec.Items(zz).SubItems.Add(ds3.Tables(0).Rows(0).Item("fldName"))
 
 
-            vv = CDec((ds.Tables(0).Rows(zz).Item("SumOffldAmount")))
+            vv = CDec(ds.Tables(0).Rows(zz).Item("SumOffldAmount"))
 
             ' The # placeholders hide leading zeros, so 1234.5 shows as 1,234.50 and 0.5 as .50.
             lvRec.Items(zz).SubItems.Add(vv.ToString("###,###,###.00"))
 
 
-            ' The short date string round trip drops the time, so the String conversion below
-            ' prints only the date.
+            ' The short date string drops the time, so only the date is shown.
             Dim t As Date = Convert.ToDateTime(ds.Tables(0).Rows(zz).Item("fldDate"))
-            Dim ts As String = t.ToShortDateString
-            Dim dts As Date = CType(ts, Date)
-
-
-            lvRec.Items(zz).SubItems.Add(CType(dts, String))
+            lvRec.Items(zz).SubItems.Add(t.ToShortDateString)
 
             lvRec.Items(zz).SubItems.Add(ds.Tables(0).Rows(zz).Item("fldNr"))
             ' A type other than REC or PMT gets no type cell.
