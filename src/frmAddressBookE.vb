@@ -21,49 +21,49 @@ Public Class frmAddressBookE
         Adp.Fill(Ds, "tblCustomer")
         dgAll.DataSource = Ds
         dgAll.DataMember = "tblCustomer"
-        Dim tsInvoice As New DataGridTableStyle
-        tsInvoice.AlternatingBackColor = System.Drawing.Color.LightBlue
-        tsInvoice.GridLineStyle = DataGridLineStyle.Solid
-        tsInvoice.GridLineColor = System.Drawing.Color.Navy
-        tsInvoice.ReadOnly = True
+        Dim tsCustomer As New DataGridTableStyle
+        tsCustomer.AlternatingBackColor = System.Drawing.Color.LightBlue
+        tsCustomer.GridLineStyle = DataGridLineStyle.Solid
+        tsCustomer.GridLineColor = System.Drawing.Color.Navy
+        tsCustomer.ReadOnly = True
         ' The style only applies when this matches the table name passed to Fill, which is
         ' tblCustomer.
-        tsInvoice.MappingName = Ds.Tables(0).TableName
+        tsCustomer.MappingName = Ds.Tables(0).TableName
         ' Adding the style to a grid already bound to a table with the same MappingName fills
         ' GridColumnStyles with one style per column. The indexed settings below only work after
         ' this Add; before it the collection is empty.
-        dgAll.TableStyles.Add(tsInvoice)
+        dgAll.TableStyles.Add(tsCustomer)
         ' Indices 0 to 6 follow the column order that SELECT * returns from tblCustomer. The first
         ' seven columns must be number, name, telephone, fax, mobile, e-mail and address, or the
         ' headers land on the wrong data.
-        tsInvoice.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
-        tsInvoice.GridColumnStyles(0).HeaderText = "Customer No."
-        tsInvoice.GridColumnStyles(0).NullText = ""
-        tsInvoice.GridColumnStyles(0).Width = 80
-        tsInvoice.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(1).HeaderText = "Customer Name"
-        tsInvoice.GridColumnStyles(1).NullText = ""
-        tsInvoice.GridColumnStyles(1).Width = 190
-        tsInvoice.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(2).HeaderText = "Telephone"
-        tsInvoice.GridColumnStyles(2).NullText = ""
-        tsInvoice.GridColumnStyles(2).Width = 90
-        tsInvoice.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(3).HeaderText = "Fax"
-        tsInvoice.GridColumnStyles(3).NullText = ""
-        tsInvoice.GridColumnStyles(3).Width = 90
-        tsInvoice.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(4).HeaderText = "Mobile"
-        tsInvoice.GridColumnStyles(4).NullText = ""
-        tsInvoice.GridColumnStyles(4).Width = 90
-        tsInvoice.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(5).HeaderText = "Email"
-        tsInvoice.GridColumnStyles(5).NullText = ""
-        tsInvoice.GridColumnStyles(5).Width = 190
-        tsInvoice.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(6).HeaderText = "Address"
-        tsInvoice.GridColumnStyles(6).NullText = ""
-        tsInvoice.GridColumnStyles(6).Width = 240
+        tsCustomer.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
+        tsCustomer.GridColumnStyles(0).HeaderText = "Customer No."
+        tsCustomer.GridColumnStyles(0).NullText = ""
+        tsCustomer.GridColumnStyles(0).Width = 80
+        tsCustomer.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(1).HeaderText = "Customer Name"
+        tsCustomer.GridColumnStyles(1).NullText = ""
+        tsCustomer.GridColumnStyles(1).Width = 190
+        tsCustomer.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(2).HeaderText = "Telephone"
+        tsCustomer.GridColumnStyles(2).NullText = ""
+        tsCustomer.GridColumnStyles(2).Width = 90
+        tsCustomer.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(3).HeaderText = "Fax"
+        tsCustomer.GridColumnStyles(3).NullText = ""
+        tsCustomer.GridColumnStyles(3).Width = 90
+        tsCustomer.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(4).HeaderText = "Mobile"
+        tsCustomer.GridColumnStyles(4).NullText = ""
+        tsCustomer.GridColumnStyles(4).Width = 90
+        tsCustomer.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(5).HeaderText = "Email"
+        tsCustomer.GridColumnStyles(5).NullText = ""
+        tsCustomer.GridColumnStyles(5).Width = 190
+        tsCustomer.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(6).HeaderText = "Address"
+        tsCustomer.GridColumnStyles(6).NullText = ""
+        tsCustomer.GridColumnStyles(6).Width = 240
     End Sub
 
     '===============================================================
@@ -88,41 +88,41 @@ Public Class frmAddressBookE
         Adp.Fill(Ds, "tblCustomer")
         dgName.DataSource = Ds
         dgName.DataMember = "tblCustomer"
-        Dim tsInvoice As New DataGridTableStyle
-        tsInvoice.AlternatingBackColor = System.Drawing.Color.LightBlue
-        tsInvoice.GridLineStyle = DataGridLineStyle.Solid
-        tsInvoice.GridLineColor = System.Drawing.Color.Navy
-        tsInvoice.ReadOnly = True
-        tsInvoice.MappingName = Ds.Tables(0).TableName
-        dgName.TableStyles.Add(tsInvoice)
-        tsInvoice.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
-        tsInvoice.GridColumnStyles(0).HeaderText = "Customer No."
-        tsInvoice.GridColumnStyles(0).NullText = ""
-        tsInvoice.GridColumnStyles(0).Width = 80
-        tsInvoice.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(1).HeaderText = "Customer Name"
-        tsInvoice.GridColumnStyles(1).NullText = ""
-        tsInvoice.GridColumnStyles(1).Width = 190
-        tsInvoice.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(2).HeaderText = "Telephone"
-        tsInvoice.GridColumnStyles(2).NullText = ""
-        tsInvoice.GridColumnStyles(2).Width = 90
-        tsInvoice.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(3).HeaderText = "Fax"
-        tsInvoice.GridColumnStyles(3).NullText = ""
-        tsInvoice.GridColumnStyles(3).Width = 90
-        tsInvoice.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(4).HeaderText = "Mobile"
-        tsInvoice.GridColumnStyles(4).NullText = ""
-        tsInvoice.GridColumnStyles(4).Width = 90
-        tsInvoice.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(5).HeaderText = "Email"
-        tsInvoice.GridColumnStyles(5).NullText = ""
-        tsInvoice.GridColumnStyles(5).Width = 190
-        tsInvoice.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(6).HeaderText = "Address"
-        tsInvoice.GridColumnStyles(6).NullText = ""
-        tsInvoice.GridColumnStyles(6).Width = 240
+        Dim tsCustomer As New DataGridTableStyle
+        tsCustomer.AlternatingBackColor = System.Drawing.Color.LightBlue
+        tsCustomer.GridLineStyle = DataGridLineStyle.Solid
+        tsCustomer.GridLineColor = System.Drawing.Color.Navy
+        tsCustomer.ReadOnly = True
+        tsCustomer.MappingName = Ds.Tables(0).TableName
+        dgName.TableStyles.Add(tsCustomer)
+        tsCustomer.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
+        tsCustomer.GridColumnStyles(0).HeaderText = "Customer No."
+        tsCustomer.GridColumnStyles(0).NullText = ""
+        tsCustomer.GridColumnStyles(0).Width = 80
+        tsCustomer.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(1).HeaderText = "Customer Name"
+        tsCustomer.GridColumnStyles(1).NullText = ""
+        tsCustomer.GridColumnStyles(1).Width = 190
+        tsCustomer.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(2).HeaderText = "Telephone"
+        tsCustomer.GridColumnStyles(2).NullText = ""
+        tsCustomer.GridColumnStyles(2).Width = 90
+        tsCustomer.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(3).HeaderText = "Fax"
+        tsCustomer.GridColumnStyles(3).NullText = ""
+        tsCustomer.GridColumnStyles(3).Width = 90
+        tsCustomer.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(4).HeaderText = "Mobile"
+        tsCustomer.GridColumnStyles(4).NullText = ""
+        tsCustomer.GridColumnStyles(4).Width = 90
+        tsCustomer.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(5).HeaderText = "Email"
+        tsCustomer.GridColumnStyles(5).NullText = ""
+        tsCustomer.GridColumnStyles(5).Width = 190
+        tsCustomer.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(6).HeaderText = "Address"
+        tsCustomer.GridColumnStyles(6).NullText = ""
+        tsCustomer.GridColumnStyles(6).Width = 240
     End Sub
     '===============================================================
     Private Sub txtTel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTel.TextChanged
@@ -143,41 +143,41 @@ Public Class frmAddressBookE
         Adp.Fill(Ds, "tblCustomer")
         dgTel.DataSource = Ds
         dgTel.DataMember = "tblCustomer"
-        Dim tsInvoice As New DataGridTableStyle
-        tsInvoice.AlternatingBackColor = System.Drawing.Color.LightBlue
-        tsInvoice.GridLineStyle = DataGridLineStyle.Solid
-        tsInvoice.GridLineColor = System.Drawing.Color.Navy
-        tsInvoice.ReadOnly = True
-        tsInvoice.MappingName = Ds.Tables(0).TableName
-        dgTel.TableStyles.Add(tsInvoice)
-        tsInvoice.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
-        tsInvoice.GridColumnStyles(0).HeaderText = "Customer No."
-        tsInvoice.GridColumnStyles(0).NullText = ""
-        tsInvoice.GridColumnStyles(0).Width = 80
-        tsInvoice.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(1).HeaderText = "Customer Name"
-        tsInvoice.GridColumnStyles(1).NullText = ""
-        tsInvoice.GridColumnStyles(1).Width = 190
-        tsInvoice.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(2).HeaderText = "Telephone"
-        tsInvoice.GridColumnStyles(2).NullText = ""
-        tsInvoice.GridColumnStyles(2).Width = 90
-        tsInvoice.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(3).HeaderText = "Fax"
-        tsInvoice.GridColumnStyles(3).NullText = ""
-        tsInvoice.GridColumnStyles(3).Width = 90
-        tsInvoice.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(4).HeaderText = "Mobile"
-        tsInvoice.GridColumnStyles(4).NullText = ""
-        tsInvoice.GridColumnStyles(4).Width = 90
-        tsInvoice.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(5).HeaderText = "Email"
-        tsInvoice.GridColumnStyles(5).NullText = ""
-        tsInvoice.GridColumnStyles(5).Width = 190
-        tsInvoice.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
-        tsInvoice.GridColumnStyles(6).HeaderText = "Address"
-        tsInvoice.GridColumnStyles(6).NullText = ""
-        tsInvoice.GridColumnStyles(6).Width = 240
+        Dim tsCustomer As New DataGridTableStyle
+        tsCustomer.AlternatingBackColor = System.Drawing.Color.LightBlue
+        tsCustomer.GridLineStyle = DataGridLineStyle.Solid
+        tsCustomer.GridLineColor = System.Drawing.Color.Navy
+        tsCustomer.ReadOnly = True
+        tsCustomer.MappingName = Ds.Tables(0).TableName
+        dgTel.TableStyles.Add(tsCustomer)
+        tsCustomer.GridColumnStyles(0).Alignment = HorizontalAlignment.Center
+        tsCustomer.GridColumnStyles(0).HeaderText = "Customer No."
+        tsCustomer.GridColumnStyles(0).NullText = ""
+        tsCustomer.GridColumnStyles(0).Width = 80
+        tsCustomer.GridColumnStyles(1).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(1).HeaderText = "Customer Name"
+        tsCustomer.GridColumnStyles(1).NullText = ""
+        tsCustomer.GridColumnStyles(1).Width = 190
+        tsCustomer.GridColumnStyles(2).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(2).HeaderText = "Telephone"
+        tsCustomer.GridColumnStyles(2).NullText = ""
+        tsCustomer.GridColumnStyles(2).Width = 90
+        tsCustomer.GridColumnStyles(3).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(3).HeaderText = "Fax"
+        tsCustomer.GridColumnStyles(3).NullText = ""
+        tsCustomer.GridColumnStyles(3).Width = 90
+        tsCustomer.GridColumnStyles(4).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(4).HeaderText = "Mobile"
+        tsCustomer.GridColumnStyles(4).NullText = ""
+        tsCustomer.GridColumnStyles(4).Width = 90
+        tsCustomer.GridColumnStyles(5).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(5).HeaderText = "Email"
+        tsCustomer.GridColumnStyles(5).NullText = ""
+        tsCustomer.GridColumnStyles(5).Width = 190
+        tsCustomer.GridColumnStyles(6).Alignment = HorizontalAlignment.Left
+        tsCustomer.GridColumnStyles(6).HeaderText = "Address"
+        tsCustomer.GridColumnStyles(6).NullText = ""
+        tsCustomer.GridColumnStyles(6).Width = 240
     End Sub
     '===============================================================
     Private Sub dgAll_Navigate(ByVal sender As Object, ByVal ne As System.Windows.Forms.NavigateEventArgs) Handles dgAll.Navigate
