@@ -36,17 +36,17 @@ Public Class frmAccE
         ' binding position. Picking a name therefore moves lblNo to that customer's fldCus.
         cboName.DataSource = dsCus.Tables("tblCustomer")
         cboName.DisplayMember = "fldName"
-        Dim bind2 As New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus")
-        lblNo.DataBindings.Add(bind2)
+        Dim binding As New Binding("Text", dsCus.Tables("tblCustomer"), "fldCus")
+        lblNo.DataBindings.Add(binding)
 
-        Dim objComm5 As New OleDb.OleDbCommand
-        objComm5.CommandText = "SELECT * FROM tblCo"
-        objComm5.Connection = Conn
-        Dim DA5 As New OleDb.OleDbDataAdapter
-        DA5.SelectCommand = objComm5
+        Dim cmdCo As New OleDb.OleDbCommand
+        cmdCo.CommandText = "SELECT * FROM tblCo"
+        cmdCo.Connection = Conn
+        Dim daCo As New OleDb.OleDbDataAdapter
+        daCo.SelectCommand = cmdCo
         ' The letterhead always reads row 0 of tblCo, so this table needs at least one row before
         ' printing.
-        DA5.Fill(dsCo, "tblCo")
+        daCo.Fill(dsCo, "tblCo")
 
     End Sub
 
@@ -233,52 +233,52 @@ Public Class frmAccE
 
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
         PrintPageTitles(e)
-        Dim myx As Integer = 37
-        Dim s As Integer = dsPrint.Tables(0).Rows.Count - 1
+        Dim intRows As Integer = 37
+        Dim LastRow As Integer = dsPrint.Tables(0).Rows.Count - 1
         ' Body rows start at 310, just under the two header rows at 260 and 283. Each row then
         ' moves down 20, so row 38 of a page sits at 310 + 37 * 20 = 1050.
-        Dim myy As Integer = 310
+        Dim curY As Integer = 310
         Dim LineAmount As Decimal
         Dim i As Integer
-        ' For example, 80 rows give s = 79 and 79 / 37 + 1 ≈ 3.14.
-        msngPages = Convert.ToSingle(s / myx + 1)
+        ' For example, 80 rows give LastRow = 79 and 79 / 37 + 1 ≈ 3.14.
+        msngPages = Convert.ToSingle(LastRow / intRows + 1)
         Dim myFont As Font = New Font("Arial", 10, FontStyle.Regular)
         If msngCurrentPage <= msngPages Then
 
             ' Each page draws rows SN-1 through SN-1+37, which is 38 rows, and none past the last.
             ' SN carries over between pages, so with 80 rows page one draws rows 0 to 37 and page
             ' two starts at row 38.
-            For i = SN - 1 To Math.Min(SN - 1 + myx, s)
-                BoxCenter(e, 682, myy, 90, 19, SN, myFont)
+            For i = SN - 1 To Math.Min(SN - 1 + intRows, LastRow)
+                BoxCenter(e, 682, curY, 90, 19, SN, myFont)
                 If dsPrint.Tables(0).Rows(i).Item("fldType") = "REC" Then
-                    BoxCenter(e, 575, myy, 90, 19, "سند قبض", myFont)
+                    BoxCenter(e, 575, curY, 90, 19, "سند قبض", myFont)
                 ElseIf dsPrint.Tables(0).Rows(i).Item("fldType") = "PMT" Then
-                    BoxCenter(e, 575, myy, 90, 19, "سند صرف", myFont)
+                    BoxCenter(e, 575, curY, 90, 19, "سند صرف", myFont)
                 End If
-                BoxCenter(e, 429, myy, 130, 19, dsPrint.Tables(0).Rows(i).Item("fldNr"), myFont)
-                BoxCenter(e, 300, myy, 120, 19, dsPrint.Tables(0).Rows(i).Item("fldDate"), myFont)
+                BoxCenter(e, 429, curY, 130, 19, dsPrint.Tables(0).Rows(i).Item("fldNr"), myFont)
+                BoxCenter(e, 300, curY, 120, 19, dsPrint.Tables(0).Rows(i).Item("fldDate"), myFont)
 
                 LineAmount = dsPrint.Tables(0).Rows(i).Item("SumOffldAmount")
-                BoxAR(e, 63, myy, 222, 19, LineAmount.ToString("###,###,###.00"), myFont)
+                BoxAR(e, 63, curY, 222, 19, LineAmount.ToString("###,###,###.00"), myFont)
 
                 CurAmount = CurAmount + dsPrint.Tables(0).Rows(i).Item("SumOffldAmount")
-                myy = myy + 20
+                curY = curY + 20
                 SN = SN + 1
 
                 myLine = myLine - 1
                 ' The statement ends on the last row, whatever its amount. The totals are drawn
                 ' only on that page, below it.
-                If i >= s Then
-                    BoxAR(e, 630, myy + 20, 145, 19, " :اجمالي قيمة سندات القبض", myFont)
-                    BoxEN(e, 40, myy + 20, 175, 19, "Receipt Vouchers Amount: ", myFont)
+                If i >= LastRow Then
+                    BoxAR(e, 630, curY + 20, 145, 19, " :اجمالي قيمة سندات القبض", myFont)
+                    BoxEN(e, 40, curY + 20, 175, 19, "Receipt Vouchers Amount: ", myFont)
                     myFont = New Font("Arial", 10, FontStyle.Bold)
-                    BoxAR(e, 90, myy + 20, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), myFont)
+                    BoxAR(e, 90, curY + 20, 300, 20, strCur & tRec.ToString(" ###,###,###.00"), myFont)
 
                     myFont = New Font("Arial", 10, FontStyle.Regular)
-                    BoxAR(e, 630, myy + 42, 145, 19, " :اجمالي قيمة سندات الصرف", myFont)
-                    BoxEN(e, 40, myy + 42, 175, 19, "Payment Vouchers Amount: ", myFont)
+                    BoxAR(e, 630, curY + 42, 145, 19, " :اجمالي قيمة سندات الصرف", myFont)
+                    BoxEN(e, 40, curY + 42, 175, 19, "Payment Vouchers Amount: ", myFont)
                     myFont = New Font("Arial", 10, FontStyle.Bold)
-                    BoxAR(e, 320, myy + 42, 300, 20, strCur & tPmt.ToString(" ###,###,###.00"), myFont)
+                    BoxAR(e, 320, curY + 42, 300, 20, strCur & tPmt.ToString(" ###,###,###.00"), myFont)
                     ' CurAmount is reset so the next rendering of the document, such as printing
                     ' after preview, counts again from zero.
                     CurAmount = 0
@@ -288,7 +288,7 @@ Public Class frmAccE
             Next
             ' A full page leaves i on the next row. A customer with no vouchers has no rows, and
             ' the statement ends with the headings alone.
-            e.HasMorePages = i <= s
+            e.HasMorePages = i <= LastRow
         End If
     End Sub
 

@@ -6,7 +6,7 @@ Public Class frmListAll
 
 
         Dim da As OleDb.OleDbDataAdapter
-        Dim vv As Decimal
+        Dim amount As Decimal
         Dim cmd1 As New OleDb.OleDbCommand
         cmd1.CommandText = "SELECT * FROM QAll ORDER BY fldNr DESC"
         cmd1.Connection = Conn
@@ -24,15 +24,15 @@ Public Class frmListAll
         lvRec.Columns.Add("رقم السند", 110, HorizontalAlignment.Center)
         lvRec.Columns.Add("نوع السند", 100, HorizontalAlignment.Center)
 
-        For zz = 0 To ds.Tables(0).Rows.Count - 1
+        For i = 0 To ds.Tables(0).Rows.Count - 1
 
 
-            lvRec.Items.Add(ds.Tables(0).Rows(zz).Item("tblRec.fldCus"))
-            lvRec.Items.Add(ds.Tables(0).Rows(zz).Item("tblPmt.fldCus"))
+            lvRec.Items.Add(ds.Tables(0).Rows(i).Item("tblRec.fldCus"))
+            lvRec.Items.Add(ds.Tables(0).Rows(i).Item("tblPmt.fldCus"))
             Dim cmd3 As New OleDb.OleDbCommand
             ' OleDb binds ? parameters by position, and the name given below is ignored.
             cmd3.CommandText = "SELECT fldCus, fldName FROM tblCustomer WHERE fldCus = ?"
-            cmd3.Parameters.AddWithValue("?", lvRec.Items(zz).Text)
+            cmd3.Parameters.AddWithValue("?", lvRec.Items(i).Text)
             cmd3.Connection = Conn
             Dim da3 As New OleDb.OleDbDataAdapter
             da3.SelectCommand = cmd3
@@ -40,29 +40,29 @@ Public Class frmListAll
             da3.Fill(ds3, "tblCustomer")
 
 
-            lvRec.Items(zz).SubItems.Add(ds3.Tables(0).Rows(0).Item("fldName"))
+            lvRec.Items(i).SubItems.Add(ds3.Tables(0).Rows(0).Item("fldName"))
 
 
-            vv = CDec(ds.Tables(0).Rows(zz).Item("SumOffldAmount"))
+            amount = CDec(ds.Tables(0).Rows(i).Item("SumOffldAmount"))
 
             ' The # placeholders hide leading zeros, so 1234.5 shows as 1,234.50 and 0.5 as .50.
-            lvRec.Items(zz).SubItems.Add(vv.ToString("###,###,###.00"))
+            lvRec.Items(i).SubItems.Add(amount.ToString("###,###,###.00"))
 
 
             ' The short date string drops the time, so only the date is shown.
-            Dim t As Date = Convert.ToDateTime(ds.Tables(0).Rows(zz).Item("fldDate"))
-            lvRec.Items(zz).SubItems.Add(t.ToShortDateString)
+            Dim t As Date = Convert.ToDateTime(ds.Tables(0).Rows(i).Item("fldDate"))
+            lvRec.Items(i).SubItems.Add(t.ToShortDateString)
 
-            lvRec.Items(zz).SubItems.Add(ds.Tables(0).Rows(zz).Item("fldNr"))
+            lvRec.Items(i).SubItems.Add(ds.Tables(0).Rows(i).Item("fldNr"))
             ' A type other than REC or PMT gets no type cell.
-            If (ds.Tables(0).Rows(zz).Item("fldType") = "REC") Then
+            If (ds.Tables(0).Rows(i).Item("fldType") = "REC") Then
 
-                lvRec.Items(zz).SubItems.Add("سند قبض")
-            ElseIf (ds.Tables(0).Rows(zz).Item("fldType") = "PMT") Then
-                lvRec.Items(zz).SubItems.Add("سند صرف")
+                lvRec.Items(i).SubItems.Add("سند قبض")
+            ElseIf (ds.Tables(0).Rows(i).Item("fldType") = "PMT") Then
+                lvRec.Items(i).SubItems.Add("سند صرف")
 
 
-                lvRec.Items(zz).ForeColor = System.Drawing.Color.Blue()
+                lvRec.Items(i).ForeColor = System.Drawing.Color.Blue()
 
             End If
         Next

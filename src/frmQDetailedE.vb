@@ -6,7 +6,7 @@ Public Class frmQDetailedE
     Inherits System.Windows.Forms.Form
     Dim dsCus As New DataSet
     Dim dsR As New DataSet
-    Dim DSii As New DataSet
+    Dim dsLines As New DataSet
     Private Sub frmQDetailedE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A failing statement is skipped and the next one runs, so a failed load leaves the list
         ' empty without an error.
@@ -34,7 +34,7 @@ Public Class frmQDetailedE
         da.SelectCommand = cmd
         ' Clears the previous receipt's lines, date, user and total when another customer is
         ' picked, before the bound combo shows the first receipt's.
-        DSii.Clear()
+        dsLines.Clear()
         lblDate.Text = ""
         lblUser.Text = ""
         lblTotal.Text = ""
@@ -52,7 +52,7 @@ Public Class frmQDetailedE
         Dim n As Integer
         Dim cmd As New OleDbCommand
         Dim myTotal As Decimal
-        DSii.Clear()
+        dsLines.Clear()
         lblDate.Text = dsR.Tables(0).Rows(cboRec.SelectedIndex)("fldDate")
         lblUser.Text = dsR.Tables(0).Rows(cboRec.SelectedIndex)("fldUser")
         cmd.CommandText = "SELECT * FROM QDRec WHERE fldRec = ?"
@@ -60,14 +60,14 @@ Public Class frmQDetailedE
         cmd.Connection = Conn
         Dim da As New OleDbDataAdapter
         da.SelectCommand = cmd
-        da.Fill(DSii, "QDRec")
-        For n = 0 To DSii.Tables(0).Rows.Count - 1
-            myTotal = myTotal + DSii.Tables(0).Rows(n)("fldAmount")
+        da.Fill(dsLines, "QDRec")
+        For n = 0 To dsLines.Tables(0).Rows.Count - 1
+            myTotal = myTotal + dsLines.Tables(0).Rows(n)("fldAmount")
         Next
         ' strCur becomes part of the custom format. 1234.5 shows as strCur followed by 1,234.50,
         ' and a receipt with no lines shows only .00 after it.
         lblTotal.Text = myTotal.ToString(strCur & " ###,###,###.00")
-        dg.DataSource = DSii
+        dg.DataSource = dsLines
         dg.DataMember = "QDRec"
         ' Adding a second style with the same MappingName throws, so the previous receipt's style
         ' is removed first.
@@ -78,7 +78,7 @@ Public Class frmQDetailedE
         ts.GridLineColor = Color.Navy
         ts.RowHeadersVisible = False
         ts.ReadOnly = True
-        ts.MappingName = DSii.Tables(0).TableName
+        ts.MappingName = dsLines.Tables(0).TableName
         dg.TableStyles.Add(ts)
         ' Column styles exist only after the style is added while the grid is bound to a table of
         ' the same MappingName. Indexes 0 to 6 follow the column order of QDRec's SELECT *.

@@ -14,7 +14,7 @@ Partial Public Class frmQDetailedPmtE
 
     Dim dsCus As New DataSet
     Dim dsP As New DataSet
-    Dim DSii As New DataSet
+    Dim dsLines As New DataSet
 
     Private Sub frmQDetailedPmtE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -41,7 +41,7 @@ Partial Public Class frmQDetailedPmtE
 
         ' Fill appends to an existing table, so the previous voucher's lines must be cleared first
         ' or the grid and total would mix vouchers.
-        DSii.Clear()
+        dsLines.Clear()
 
         ' Row lookup by SelectedIndex assumes cboPmt lists dsP's rows in table order, which holds
         ' because cboPmt is bound to dsP. An index of -1 throws here and On Error Resume Next
@@ -56,18 +56,18 @@ Partial Public Class frmQDetailedPmtE
         cmdP.Connection = Conn
         Dim daP As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
         daP.SelectCommand = cmdP
-        daP.Fill(DSii, "QDPmt")
+        daP.Fill(dsLines, "QDPmt")
 
-        Dim Ii As Integer
+        Dim i As Integer
         Dim Total As Decimal
         ' With no lines the loop does not run and Total stays 0, which this format shows as ".00"
         ' after strCur.
-        For Ii = 0 To DSii.Tables(0).Rows.Count - 1
-            Total += DSii.Tables(0).Rows(Ii).Item("fldAmount")
+        For i = 0 To dsLines.Tables(0).Rows.Count - 1
+            Total += dsLines.Tables(0).Rows(i).Item("fldAmount")
         Next
         ' For example, a total of 1234.5 is shown as strCur followed by "1,234.50".
         lblTotal.Text = Total.ToString(strCur & " ###,###,###.00")
-        dg.DataSource = DSii
+        dg.DataSource = dsLines
         dg.DataMember = "QDPmt"
         dg.TableStyles.Clear()
 
@@ -77,7 +77,7 @@ Partial Public Class frmQDetailedPmtE
         grdTS.GridLineColor = Color.Navy
         grdTS.RowHeadersVisible = False
         grdTS.ReadOnly = True
-        grdTS.MappingName = DSii.Tables(0).TableName
+        grdTS.MappingName = dsLines.Tables(0).TableName
         ' The column styles read below exist only after this Add, once MappingName matches the
         ' bound table. Their indexes follow the column order that SELECT * returns from QDPmt.
         dg.TableStyles.Add(grdTS)
@@ -125,12 +125,12 @@ Partial Public Class frmQDetailedPmtE
         Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
         da.SelectCommand = cmd
 
-        DSii.Clear()
+        dsLines.Clear()
         lblDate.Text = ""
         lblUser.Text = ""
         lblTotal.Text = ""
 
-        ' Cleared before Fill for the same reason as DSii, so one customer's vouchers do not pile
+        ' Cleared before Fill for the same reason as dsLines, so one customer's vouchers do not pile
         ' up on the next, with the combo off the table as in frmQDetailedE.
         cboPmt.DataSource = Nothing
         dsP.Clear()
