@@ -958,15 +958,15 @@ Public Class frmQPmt
 
         Dim j As Integer
         Dim intBottomLine As Integer = 37
-        Dim less As Integer = dsPrint.Tables(0).Rows.Count - 1
+        Dim LastRow As Integer = dsPrint.Tables(0).Rows.Count - 1
         Dim Line As Integer = 310
 
         Dim ft As Font
 
-        ' This is the page estimate for 38 rows per page. For example, 75 rows give less = 74, and
-        ' 74 / 37 + 1 = 3. 10 rows give about 1.24. The "/" operator yields a fractional result,
+        ' This is the page estimate for 38 rows per page. For example, 75 rows give LastRow = 74,
+        ' and 74 / 37 + 1 = 3. 10 rows give about 1.24. The "/" operator yields a fractional result,
         ' which is why msngPages is a Single.
-        msngPages = less / intBottomLine + 1
+        msngPages = LastRow / intBottomLine + 1
         ft = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
@@ -978,8 +978,8 @@ Public Class frmQPmt
                 BoxCenter(e, 572, Line, 100, 19, dsPrint.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsPrint.Tables(0).Rows(j).Item("fldDate"), ft)
                 ' A Decimal formatted this way shows 1500 as "1,500.00" and 0.5 as ".50".
-                Dim count As Decimal = dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
-                BoxAR(e, 300, Line, 120, 19, count.ToString("###,###,###.00"), ft)
+                Dim rowAmount As Decimal = dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
+                BoxAR(e, 300, Line, 120, 19, rowAmount.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 62, Line, 222, 19, dsPrint.Tables(0).Rows(j).Item("fldUser"), ft)
                 curAmount += dsPrint.Tables(0).Rows(j).Item("SumOffldAmount")
 
@@ -992,7 +992,7 @@ Public Class frmQPmt
 
                 ' The last row ends the statement with the footer and HasMorePages = False, whatever
                 ' the amounts.
-                If j >= less Then
+                If j >= LastRow Then
                     ' The footer goes 40 units below the position where the next row would have
                     ' been drawn.
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
@@ -1090,12 +1090,12 @@ Public Class frmQPmt
         PrintPageTitlesUser(e)
         Dim j As Integer
         Dim intBottomLine As Integer = 37
-        Dim less As Integer = dsByUser.Tables(0).Rows.Count - 1
+        Dim LastRow As Integer = dsByUser.Tables(0).Rows.Count - 1
         Dim Line As Integer = 310
 
         Dim ft As Font
 
-        msngPages = less / intBottomLine + 1
+        msngPages = LastRow / intBottomLine + 1
         ft = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
@@ -1104,8 +1104,8 @@ Public Class frmQPmt
                 BoxCenter(e, 682, Line, 90, 19, SN, ft)
                 BoxCenter(e, 572, Line, 100, 19, dsByUser.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 432, Line, 120, 19, dsByUser.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Decimal = dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
-                BoxAR(e, 300, Line, 120, 19, count.ToString("###,###,###.00"), ft)
+                Dim rowAmount As Decimal = dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
+                BoxAR(e, 300, Line, 120, 19, rowAmount.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 62, Line, 222, 19, dsByUser.Tables(0).Rows(j).Item("fldName"), ft)
                 curAmount += dsByUser.Tables(0).Rows(j).Item("SumOffldAmount")
 
@@ -1113,7 +1113,7 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If j >= less Then
+                If j >= LastRow Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
@@ -1179,12 +1179,12 @@ Public Class frmQPmt
         PrintPageTitlesMonth(e)
         Dim j As Integer
         Dim intBottomLine As Integer = 37
-        Dim less As Integer = dsByDate.Tables(0).Rows.Count - 1
+        Dim LastRow As Integer = dsByDate.Tables(0).Rows.Count - 1
         Dim Line As Integer = 310
 
         Dim ft As Font
 
-        msngPages = less / intBottomLine + 1
+        msngPages = LastRow / intBottomLine + 1
         ft = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
@@ -1193,8 +1193,8 @@ Public Class frmQPmt
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByDate.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByDate.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Decimal = dsByDate.Tables(0).Rows(j).Item("SumOffldAmount")
-                BoxAR(e, 375, Line, 115, 19, count.ToString("###,###,###.00"), ft)
+                Dim rowAmount As Decimal = dsByDate.Tables(0).Rows(j).Item("SumOffldAmount")
+                BoxAR(e, 375, Line, 115, 19, rowAmount.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 142, Line, 220, 19, dsByDate.Tables(0).Rows(j).Item("fldName"), ft)
                 BoxCenter(e, 50, Line, 80, 19, dsByDate.Tables(0).Rows(j).Item("fldUser"), ft)
                 curAmount += dsByDate.Tables(0).Rows(j).Item("SumOffldAmount")
@@ -1203,7 +1203,7 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If j >= less Then
+                If j >= LastRow Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
@@ -1267,12 +1267,12 @@ Public Class frmQPmt
         PrintPageTitlesNr(e)
         Dim j As Integer
         Dim intBottomLine As Integer = 37
-        Dim less As Integer = dsByNr.Tables(0).Rows.Count - 1
+        Dim LastRow As Integer = dsByNr.Tables(0).Rows.Count - 1
         Dim Line As Integer = 310
 
         Dim ft As Font
 
-        msngPages = less / intBottomLine + 1
+        msngPages = LastRow / intBottomLine + 1
         ft = New Font("Arial", 10, FontStyle.Regular)
 
         If msngCurrentPage <= msngPages Then
@@ -1281,8 +1281,8 @@ Public Class frmQPmt
                 BoxCenter(e, 704, Line, 70, 19, SN, ft)
                 BoxCenter(e, 606, Line, 90, 19, dsByNr.Tables(0).Rows(j).Item("fldPmt"), ft)
                 BoxCenter(e, 501, Line, 92, 19, dsByNr.Tables(0).Rows(j).Item("fldDate"), ft)
-                Dim count As Decimal = dsByNr.Tables(0).Rows(j).Item("SumOffldAmount")
-                BoxAR(e, 375, Line, 115, 19, count.ToString("###,###,###.00"), ft)
+                Dim rowAmount As Decimal = dsByNr.Tables(0).Rows(j).Item("SumOffldAmount")
+                BoxAR(e, 375, Line, 115, 19, rowAmount.ToString("###,###,###.00"), ft)
                 BoxCenter(e, 142, Line, 220, 19, dsByNr.Tables(0).Rows(j).Item("fldName"), ft)
                 BoxCenter(e, 50, Line, 80, 19, dsByNr.Tables(0).Rows(j).Item("fldUser"), ft)
                 curAmount += dsByNr.Tables(0).Rows(j).Item("SumOffldAmount")
@@ -1291,7 +1291,7 @@ Public Class frmQPmt
                 SN += 1
                 myLine -= 1
 
-                If j >= less Then
+                If j >= LastRow Then
                     BoxAR(e, 630, Line + 40, 145, 19, " :اجمالي قيمة سندات الصرف", ft)
                     BoxEN(e, 40, Line + 40, 185, 19, "Payment Vouchers Amount: ", ft)
                     ft = New Font("Arial", 10, FontStyle.Bold)
